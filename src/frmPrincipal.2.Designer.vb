@@ -1,0 +1,53 @@
+Partial Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnSpriteBaixo2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSpriteBaixo3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lstSpriteCaptura As System.Windows.Forms.ListBox
+    Friend WithEvents menSeparadorD1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnSpriteAlteraOk As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteAlteraCancel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tabSpriteTela As System.Windows.Forms.TabControl
+    Friend WithEvents tabSpriteTela1 As System.Windows.Forms.TabPage
+    Friend WithEvents tabSpriteTela2 As System.Windows.Forms.TabPage
+    Friend WithEvents btnSprite8x8 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSprite8x16 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents menSeparadorD2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnSpriteMover As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents lstSpriteCapturaTemp As System.Windows.Forms.ListBox
+    Friend WithEvents btnSpriteExcluiTudo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteAbaIncluir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteAbaExcluir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteAbaExcluirTudo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents menSeparadorC3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents txtSpriteAbaNome As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents txtSpriteConst As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents btnSpriteAbaNomeOk As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteAbaNomeCancel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteInclui As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lstTela As System.Windows.Forms.ListBox
+    Friend WithEvents menArqProjeto As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menArqProjetoNovo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menArqProjetoAbrir As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menArqProjetoSalvar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menArqProjetoSalvarComo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menArqCodigo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menArqNovo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menArqAbrir As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menArqSalvar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menArqSalvarComo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menArqProjetoSeparador0 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menArqSeparador0 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menArqProjetoFechar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menArqFechar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSpriteGirar As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents btnSpriteGirar1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSpriteGirar2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSpriteGirar3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tabSpriteTela3 As System.Windows.Forms.TabPage
+    Friend WithEvents picTelaGrade As System.Windows.Forms.PictureBox
+    Friend WithEvents picTela As System.Windows.Forms.PictureBox
+    Friend WithEvents menBotoesTela As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnTelaEdicaoGrade As System.Windows.Forms.ToolStripButton
+    Friend WithEvents menSeparadorF1 As System.Windows.Forms.ToolStripSeparator
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmbTelaNome As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents menSeparadorF2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents picSpriteLibIcone As System.Windows.Forms.PictureBox
+    Friend WithEvents menBotoesSpriteLib As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnSpriteLibOk As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteLibCancelar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents menSeparadorE1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnSpriteLibExportar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteLibImportar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteLibRenomear As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteLibExcluir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents menSeparadorE2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents lstSpriteLibTemp As System.Windows.Forms.ListBox
+    Friend WithEvents pnlSpriteLibIcone As System.Windows.Forms.Panel
+    Friend WithEvents btnSpriteLibLibs As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents btnSpriteLibLibsNova As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSpriteLibLibsSepara As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents txtSpriteLibIcone As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents menSeparadorE3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents txtCodigoTemp As FastColoredTextBoxNS.FastColoredTextBox
+    Friend WithEvents tabAcessorios As System.Windows.Forms.TabPage
+    Friend WithEvents tabAcessoriosProgs As System.Windows.Forms.TabControl
+    Friend WithEvents tabAcessoriosProgs2 As System.Windows.Forms.TabPage
+    Friend WithEvents picTelaBurgerGrade As System.Windows.Forms.PictureBox
+    Friend WithEvents picTelaBurger As System.Windows.Forms.PictureBox
+    Friend WithEvents menBotoesAcessoriosBurger As System.Windows.Forms.ToolStrip
+    Friend WithEvents menSeparadorH1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tabAcessoriosProgs1 As System.Windows.Forms.TabPage
+    Friend WithEvents picTelaBurgerIcones As System.Windows.Forms.PictureBox
+    Friend WithEvents picTelaBurgerCuca As System.Windows.Forms.PictureBox
+    Friend WithEvents btnBurgerGrade As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lstTelaBurgerSpriteLibTemp As System.Windows.Forms.ListBox
+    Friend WithEvents cmbTelaBurgerNome As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents menSeparadorH2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents lstTelaBurger As System.Windows.Forms.ListBox
+    Friend WithEvents btnBurgerLimpar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnBurgerAbrir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents picTelaBurgerCucaBackup As System.Windows.Forms.PictureBox
+    Friend WithEvents btnBurgerSalvar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents menSeparadorH3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents txtTelaBurgerArquivo As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents btnBurgerSalvarComo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnBurgerLimparTudo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents menSeparadorH4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnBurgerTestar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnBurgerExportar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnBurgerExtrair As System.Windows.Forms.ToolStripButton
+    Friend WithEvents menSeparadorH5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnBurgerNovo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents menBotoesAcessoriosBin2Rom As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnBin2RomAbrir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnBin2RomSalvar As System.Windows.Forms.ToolStripButton
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblBin2RomSaida As System.Windows.Forms.Label
+    Friend WithEvents txtBin2RomSaida As System.Windows.Forms.TextBox
+    Friend WithEvents lblBin2RomEntrada As System.Windows.Forms.Label
+    Friend WithEvents txtBin2RomEntrada As System.Windows.Forms.TextBox
+    Friend WithEvents picSpriteSobreposicao As System.Windows.Forms.PictureBox
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteCapturar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteSubir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteDescer As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteSobreposicao As System.Windows.Forms.ToolStripButton
+    Friend WithEvents menBotoesCodigo As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnCodigoNovo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnCodigoAbrir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnCodigoSalvar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnCodigoSalvarComo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnCodigoExportar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents menSeparadorB1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnCodigoBas As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnCodigoAsm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnCodigoComentar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents menSeparadorB2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnCodigoBreak As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents btnCodigoBreakInclui As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnCodigoBreakExclui As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtCodigoBreakLinha As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents menSeparadorB3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnCodigoSpriteLista As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents btnCodigoSpriteInserir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents menSeparadorB4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menSeparadorB5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnCodigoTestar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnCodigoDebug As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnCodigoBreakExcluiTudo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents chkSpriteCorTodos As System.Windows.Forms.CheckBox
+    Friend WithEvents lstTemp As System.Windows.Forms.ListBox
+    Friend WithEvents menSeparadorB6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnCodigoParmBasic As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents btnCodigoParmBasicJlp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCodigoParmBasicCc3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCodigoParmBasicParms As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCodigoParmBasicParmsTxt As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents btnCodigoParmBasicTitulo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCodigoParmBasicTituloTxt As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents btnCodigoParmJz As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents btnCodigoParmJzVoice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCodigoParmJzEcs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCodigoParmJzSom As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnTelaSalvarTodos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTelaNomeOpcoes As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents btnTelaNomeIncluir As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTelaNomeExcluir As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTelaNomeExcluirTudo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTelaNomeAlterar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTelaEdicaoOpcoes As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents btnTelaEdicaoLimpar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTelaEdicaoRecortar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTelaEdicaoCopiar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTelaEdicaoColar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTelaEdicaoFlipX As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTelaEdicaoFlipY As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblTelaStatus5 As System.Windows.Forms.Label
+    Friend WithEvents tabBin2RomLog As System.Windows.Forms.TabControl
+    Friend WithEvents tabBin2RomLog1 As System.Windows.Forms.TabPage
+    Friend WithEvents txtBin2RomLog As System.Windows.Forms.TextBox
+    Friend WithEvents tabBurgerLog As System.Windows.Forms.TabControl
+    Friend WithEvents tabBurgerLog1 As System.Windows.Forms.TabPage
+    Friend WithEvents txtBurgerLog As System.Windows.Forms.TextBox
+    Friend WithEvents btnBurgerTelaAtalho As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents btnBurgerTelaAtalho1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnBurgerTelaAtalho2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnBurgerTelaAtalho3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnBurgerTelaAtalho4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnBurgerTelaAtalho5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnBurgerTelaAtalho6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnBurgerTelaAtalho7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents picSpriteCor2a As System.Windows.Forms.PictureBox
+    Friend WithEvents picSpriteCor2b As System.Windows.Forms.PictureBox
+    Friend WithEvents lblTelaStatus0c As System.Windows.Forms.Label
+    Friend WithEvents lblTelaStatus4 As System.Windows.Forms.Label
+    Friend WithEvents tabTilesLog4 As System.Windows.Forms.TabPage
+    Friend WithEvents picTelaReport As System.Windows.Forms.PictureBox
+    Friend WithEvents picTelaPreview As System.Windows.Forms.PictureBox
+    Friend WithEvents btnTelaEdicaoTrocarCor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTelaHScroll2 As System.Windows.Forms.Button
+    Friend WithEvents btnTelaHScroll1 As System.Windows.Forms.Button
+    Friend WithEvents btnTelaVScroll2 As System.Windows.Forms.Button
+    Friend WithEvents btnTelaVScroll1 As System.Windows.Forms.Button
+    Friend WithEvents picSpriteCorSwap As System.Windows.Forms.PictureBox
+    Friend WithEvents btnTelaNomeDuplicar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTelaEdicaoSeparador1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnTelaEdicaoBit14 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTelaEdicaoBit15 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lstTelaBit14 As System.Windows.Forms.ListBox
+    Friend WithEvents picTelaBit14 As System.Windows.Forms.PictureBox
+    Friend WithEvents btnTelaParmSeparador1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnTelaParmBit14 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTelaParmBit15 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTelaEdicaoBit14Limpar As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents menBotoesPrincipal As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnMenuAbrir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnMenuSalvar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnMenuSalvarComo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents menSeparadorA1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnMenuConfig As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnMenuSobre As System.Windows.Forms.ToolStripButton
+    Friend WithEvents menMenu As System.Windows.Forms.MenuStrip
+    Friend WithEvents menArquivo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnMenuNovo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents menArqSepara1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menArqSair As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menTestar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menTestarNormal As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menTestarDebug As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menOpcoes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menOpcoesConfig As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menOpcoesAjuda As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menOpcoesSobre As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dlgOpenFile As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents dlgSaveFile As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents tipPrincipal As System.Windows.Forms.ToolTip
+    Friend WithEvents ilsStatus As System.Windows.Forms.ImageList
+    Friend WithEvents lstParms As System.Windows.Forms.ListBox
+    Friend WithEvents tabGeralCodigo As System.Windows.Forms.TabPage
+    Friend WithEvents tabCodigo As IntelliTool.TabControlX
+    Friend WithEvents tabGeral As System.Windows.Forms.TabControl
+    Friend WithEvents lstMsgs As System.Windows.Forms.ListBox
+    Friend WithEvents tabSprite As System.Windows.Forms.TabPage
+    Friend WithEvents picSprite As System.Windows.Forms.PictureBox
+    Friend WithEvents tabSpriteIcones As System.Windows.Forms.TabControl
+    Friend WithEvents picSpriteCor As System.Windows.Forms.PictureBox
+    Friend WithEvents menBotoesSprite As System.Windows.Forms.ToolStrip
+    Friend WithEvents menSeparadorC1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnSpriteExclui As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteDuplica As System.Windows.Forms.ToolStripButton
+    Friend WithEvents menSeparadorC2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menBotoesSpriteDesenho As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnSpriteLimpar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteInverterCor As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteFlipH As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteFlipV As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents btnSpriteFlipV1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSpriteFlipV2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSpriteFlipV3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSpriteEsquerda As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteDireita As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSpriteCima As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents btnSpriteCima1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSpriteCima2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSpriteCima3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSpriteBaixo As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents btnSpriteBaixo1 As System.Windows.Forms.ToolStripMenuItem
+End Class

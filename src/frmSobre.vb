@@ -1,0 +1,16 @@
+Public Class frmSobre
+
+    Private Sub frmSobre_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Closing is always cancelled, so only the Ok button's Dispose removes the form.
+        e.Cancel = True
+    End Sub
+
+    Private Sub frmSobre_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        AtualizaRotulos(Me, 6)
+    End Sub
+
+    Private Sub btnSobre_Click(sender As Object, e As EventArgs) Handles btnSobre.Click
+        Dispose()
+    End Sub
+
+End Class
