@@ -464,5 +464,9 @@ Partial Public Class TabControlX
         ''' </summary>
         Public pt As Point
         Public flags As TCHITTESTFLAGS
+
+        Public Sub New(x As Integer, y As Integer)
+            pt = New Point(x, y)
+        End Sub
     End Structure
 End Class

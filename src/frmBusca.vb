@@ -4,9 +4,9 @@ Public Class frmBusca
         ' for about a tenth of a second; the dialog goes away only through Dispose.
         e.Cancel = True
         Dim sngTempo As Single
-        sngTempo = Timer
+        sngTempo = Microsoft.VisualBasic.DateAndTime.Timer
         menBotoesBuscaCancela.BackColor = Color.Tomato
-        Do Until Timer >= sngTempo + 0.1
+        Do Until Microsoft.VisualBasic.DateAndTime.Timer >= sngTempo + 0.1
             Application.DoEvents()
         Loop
         menBotoesBuscaCancela.BackColor = Color.Gainsboro

@@ -40,9 +40,9 @@ Public Class frmDebug
         ' The close box never closes the form. It flashes the cancel button for 0.1 seconds, and
         ' that button is the way out.
         e.Cancel = True
-        Dim Inicio As Single = Timer()
+        Dim Inicio As Single = Microsoft.VisualBasic.DateAndTime.Timer()
         menDebugBotoesCancela.BackColor = Color.Tomato
-        Do While Timer < Inicio + 0.1
+        Do While Microsoft.VisualBasic.DateAndTime.Timer < Inicio + 0.1
             Application.DoEvents()
         Loop
         menDebugBotoesCancela.BackColor = Color.Gainsboro
@@ -547,6 +547,29 @@ Public Class frmDebug
         End Try
         Resposta = True
 
+    End Sub
+
+    ''' <summary>
+    ''' The buttons that take #1/#2 show as tooltip the command they would send with these values,
+    ''' with the defaults of DebugEnviarComando.
+    ''' </summary>
+    Private Sub DefineTooltip()
+        Dim Botoes() As Control = {btnDebugRunRun, btnDebugRunStep, btnDebugRunTrace, btnDebugRunFF, btnDebugBreakSet, btnDebugBreakUnset, btnDebugSticNonInterrupt,
+            btnDebugHistoryPrint, btnDebugStateEnterVal, btnDebugStatePokeVal, btnDebugStateWriteReg, btnDebugStateWtchRead, btnDebugStateWtchWrite,
+            btnDebugStateUnassemble, btnDebugStateMemory, btnDebugSticGramText}
+        Dim Opcoes() As String = {"r", "s", "t", "f", "b", "n", "ni", "!", "e", "p", "g", "@", "w", "u", "m", "gt"}
+        Dim Parms(1) As String
+        For i = 0 To UBound(Botoes)
+            Parms(0) = Trim(txtDebugParm1.Text)
+            Parms(1) = Trim(txtDebugParm2.Text)
+            ' The first eight take #1 only.
+            If i < 8 Then Parms(1) = ""
+            If Opcoes(i) = "!" And Val(Parms(0)) = 0 Then Parms(0) = "40"
+            If Opcoes(i) = "u" And Parms(1) = "" Then Parms(1) = "10"
+            If (Opcoes(i) = "m" Or Opcoes(i) = "gt") And Parms(1) = "" Then Parms(1) = "64"
+            If Opcoes(i) = "m" Then Parms(1) = Hex(Val(Parms(1)))
+            tipDebug.SetToolTip(Botoes(i), Opcoes(i) & Parms(0) & " " & Parms(1))
+        Next
     End Sub
 
     ''' <summary>

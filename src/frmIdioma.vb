@@ -32,6 +32,8 @@ Public Class frmIdioma
 
             Me.Hide()
             frmAbertura.ShowDialog()
+            ' frmPrincipal is open now; a hidden frmIdioma would keep the program running after it.
+            Me.Dispose()
 
         End With
 

@@ -287,11 +287,11 @@ menOpcoesAjudaInToolEN_Click_Error:
         If txtSpriteAbaNome.Enabled = True Then
             ' Timer counts seconds since midnight. The loop waits about 0.1 s and pumps messages
             ' so the Tomato colour actually gets painted before it is reset.
-            Dim Time As Single = Timer
+            Dim Time As Single = Microsoft.VisualBasic.DateAndTime.Timer
             btnSpriteAbaNomeOk.BackColor = Color.Tomato
             btnSpriteAbaNomeCancel.BackColor = Color.Tomato
             'Atrasa o desligamento de modo edição do nome para que o usuário veja que foi acionado
-            Do While Timer < (Time + 0.1)
+            Do While Microsoft.VisualBasic.DateAndTime.Timer < (Time + 0.1)
                 Application.DoEvents()
             Loop
             btnSpriteAbaNomeOk.BackColor = Color.Gainsboro

@@ -56,8 +56,8 @@ Partial Public Class frmPrincipal
             ' rows are added or dropped. Example: going from 20 to 24 pads each data row by 16
             ' zeros and each bit row by 4.
             If nmTileH > CSng(NumTela(1)) Then
-                novastr(n) = novastr(n) + StrDup((nmTileH - CSng(NumTela(1))) * 4, "0")
-                novastrBit14(n) = novastrBit14(n) + StrDup(nmTileH - CSng(NumTela(1)), "0")
+                novastr(n) = novastr(n) + StrDup(CInt((nmTileH - CSng(NumTela(1))) * 4), "0")
+                novastrBit14(n) = novastrBit14(n) + StrDup(CInt(nmTileH - CSng(NumTela(1))), "0")
             End If
             If nmTileH < CSng(NumTela(1)) Then
                 novastr(n) = Microsoft.VisualBasic.Left(novastr(n), nmTileH * 4)
@@ -71,8 +71,8 @@ Partial Public Class frmPrincipal
             ReDim Preserve novastr(nmTileV)
             ReDim Preserve novastrBit14(nmTileV)
             For n = ptM To UBound(novastr) - 1
-                novastr(n) = StrDup(nmTileH * 4, "0")
-                novastrBit14(n) = StrDup(nmTileH, "0")
+                novastr(n) = StrDup(CInt(nmTileH * 4), "0")
+                novastrBit14(n) = StrDup(CInt(nmTileH), "0")
             Next
         End If
         If nmTileV < CSng(NumTela(2)) Then

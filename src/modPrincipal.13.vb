@@ -138,7 +138,7 @@ Partial Module modPrincipal
         ' The exact upper-case INCLUDE line is removed from the log when both the editor and the
         ' log already include constants.bas. Replace is case-sensitive here, so other spellings
         ' stay. The full log is kept in Linha_ADD(2) and put back afterwards.
-        If InStr(LCase(ADDcb.Text), "include " & Chr$(34) & "constants.bas" & Chr$(34)) > 0 And InStr(LCase(frmPrincipal.txtTilesLog2.Text), "include " & Chr$(34) & "constants.bas" & Chr$(34)) > 0 Then
+        If InStr(LCase(ADDcb.Text), "include " & Chr(34) & "constants.bas" & Chr(34)) > 0 And InStr(LCase(frmPrincipal.txtTilesLog2.Text), "include " & Chr(34) & "constants.bas" & Chr(34)) > 0 Then
             Linha_ADD(2) = frmPrincipal.txtTilesLog2.Text
             frmPrincipal.txtTilesLog2.Text = Replace(frmPrincipal.txtTilesLog2.Text, "INCLUDE " & Chr(34) & "constants.bas" & Chr(34), "")
         End If

@@ -6,9 +6,9 @@ Imports System.Media
 
 Partial Module modPrincipal
     Public AbaAtiva As Integer
-    Public CaminhoAppData As String
+    Public CaminhoAppData As String = Replace(Application.StartupPath, "/", "\") & "\"
     Public CaminhoApp As String
-    Public CaminhoLib As String
+    Public CaminhoLib As String = Replace(Application.StartupPath, "/", "\") & "\prg"
     Public EstiloCorSelect As Style
     Public LinhaVoltar() As String
     Public picSpriteAnimaTempPic As PictureBox

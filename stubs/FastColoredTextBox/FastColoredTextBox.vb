@@ -1,0 +1,464 @@
+' Stand-in for the FastColoredTextBox library, written for this project: only the members IntelliTool calls.
+' A UserControl holding a RichTextBox and a painted gutter (line numbers, bookmarks). The document is kept
+' here as a list of lines (the inner box holds it joined with vbLf), with its own undo stack, because under
+' Mono the text boxes do not break lines on a lone vbCr, raise no Paint and undo unreliably.
+
+Public Class FastColoredTextBox
+    Inherits UserControl
+
+    Private ReadOnly pLinhas As New List(Of String) From {""}
+    Private ReadOnly pLinhasLeitura As IList(Of String) = pLinhas.AsReadOnly()
+    Private ReadOnly pVisitas As New List(Of Line) From {New Line}
+    Private ReadOnly pSelection As Range
+    Private ReadOnly pBookmarks As Bookmarks
+    Friend ReadOnly Caixa As New RichTextBox
+    Friend Documento As String = ""                ' pLinhas joined with vbLf, as in Caixa
+    Private Quieto As Integer                      ' > 0 while this code drives Caixa itself
+    Private ReadOnly Desfazer As New Stack(Of KeyValuePair(Of String, Integer))
+    Private ReadOnly Refazer As New Stack(Of KeyValuePair(Of String, Integer))
+    Private UltimaDigitacao As Date
+    Private Agrupando As Boolean                   ' edits between InicioGrupo and FimGrupo undo together
+    Private Relogio As System.Windows.Forms.Timer
+    Private ReadOnly Trechos As New List(Of Trecho)   ' styled spans, kept to clear them and follow edits
+    Friend Menu As AutocompleteMenu
+    Private pCurrentLineColor As Color = Color.Transparent
+
+    Private Class Trecho
+        Public Estilo As Style
+        Public A, B As Integer
+    End Class
+
+    Public Event SelectionChangedDelayed As EventHandler
+
+    Public Property AutoIndent As Boolean = True
+    Public Property AutoIndentChars As Boolean = True
+
+    Public Sub New()
+        pSelection = New Range(Me, Place.Empty, Place.Empty)
+        pBookmarks = New Bookmarks(Me)
+        With Caixa
+            .Dock = DockStyle.Fill
+            .BorderStyle = BorderStyle.None
+            .WordWrap = False
+            .AcceptsTab = True
+            .HideSelection = False
+            .DetectUrls = False
+            .Font = New Font(FontFamily.GenericMonospace, 9.75F)
+        End With
+        BackColor = Color.White
+        Padding = New Padding(LarguraMargem(), 0, 0, 0)
+        Controls.Add(Caixa)
+        AddHandler Caixa.TextChanged, AddressOf Caixa_TextChanged
+        AddHandler Caixa.SelectionChanged, AddressOf Caixa_SelectionChanged
+        AddHandler Caixa.KeyUp, AddressOf Caixa_SelectionChanged
+        AddHandler Caixa.MouseUp, AddressOf Caixa_SelectionChanged
+        AddHandler Caixa.KeyDown, AddressOf Caixa_KeyDown
+        AddHandler Caixa.MouseDown, Sub(s, e) OnMouseDown(New MouseEventArgs(e.Button, e.Clicks, e.X + Caixa.Left, e.Y + Caixa.Top, e.Delta))
+        AddHandler Caixa.MouseEnter, Sub(s, e) OnMouseEnter(e)
+        AddHandler Caixa.MouseLeave, Sub(s, e) OnMouseLeave(e)
+        AddHandler Caixa.MouseHover, Sub(s, e) OnMouseHover(e)
+        AddHandler Caixa.MouseMove, Sub(s, e) OnMouseMove(New MouseEventArgs(e.Button, e.Clicks, e.X + Caixa.Left, e.Y + Caixa.Top, e.Delta))
+        AddHandler Caixa.MouseWheel, Sub(s, e) Invalidate()
+        AddHandler Caixa.VScroll, Sub(s, e) Invalidate()
+        AddHandler Caixa.HandleCreated, Sub(s, e) ReaplicaEstilos(0, Documento.Length)
+    End Sub
+
+    ' ---- document ----
+
+    ''' <summary>The whole document, lines joined with CRLF. Setting it replaces everything.</summary>
+    Public Overrides Property Text As String
+        Get
+            Return String.Join(vbCrLf, pLinhas)
+        End Get
+        Set(value As String)
+            Edita(0, Documento.Length, If(value, ""))
+            Selection.Start = Place.Empty
+        End Set
+    End Property
+
+    Public ReadOnly Property Lines As IList(Of String)
+        Get
+            Return pLinhasLeitura
+        End Get
+    End Property
+
+    Public ReadOnly Property LinesCount As Integer
+        Get
+            Return pLinhas.Count
+        End Get
+    End Property
+
+    Default Public ReadOnly Property Item(iLine As Integer) As Line
+        Get
+            Return pVisitas(iLine)
+        End Get
+    End Property
+
+    Public ReadOnly Property Selection As Range
+        Get
+            Return pSelection
+        End Get
+    End Property
+
+    ''' <summary>The lines on screen (the whole document while the editor is not shown).</summary>
+    Public ReadOnly Property VisibleRange As Range
+        Get
+            Dim ultima = New Place(pLinhas(pLinhas.Count - 1).Length, pLinhas.Count - 1)
+            If Not Caixa.IsHandleCreated OrElse Not Visible Then Return New Range(Me, Place.Empty, ultima)
+            Dim a = Posicao(Caixa.GetCharIndexFromPosition(New Point(0, 0)))
+            Dim b = Posicao(Caixa.GetCharIndexFromPosition(New Point(0, Caixa.ClientSize.Height)))
+            b = If(b.iLine + 1 < pLinhas.Count, New Place(pLinhas(b.iLine + 1).Length, b.iLine + 1), ultima)
+            Return New Range(Me, New Place(0, a.iLine), b)
+        End Get
+    End Property
+
+    Public ReadOnly Property Bookmarks As Bookmarks
+        Get
+            Return pBookmarks
+        End Get
+    End Property
+
+    Public Property SelectedText As String
+        Get
+            Return Selection.Text
+        End Get
+        Set(value As String)
+            InsertText(value)
+        End Set
+    End Property
+
+    Public Property SelectionLength As Integer
+        Get
+            Return Indice(Selection.Fim) - Indice(Selection.Inicio)
+        End Get
+        Set(value As Integer)
+            If value > 0 Then Selection.End = Posicao(Indice(Selection.Start) + value)
+        End Set
+    End Property
+
+    Public Property CurrentLineColor As Color
+        Get
+            Return pCurrentLineColor
+        End Get
+        Set(value As Color)
+            pCurrentLineColor = value
+            Invalidate()
+        End Set
+    End Property
+
+    Public Property WordWrap As Boolean
+        Get
+            Return Caixa.WordWrap
+        End Get
+        Set(value As Boolean)
+            Caixa.WordWrap = value
+        End Set
+    End Property
+
+    ''' <summary>Inserts text at the caret, replacing the selection; vbCrLf, vbCr and vbLf each break a line.</summary>
+    Public Sub InsertText(text As String)
+        Dim a = Indice(Selection.Inicio)
+        Edita(a, Indice(Selection.Fim) - a, text)
+    End Sub
+
+    Public Sub GoEnd()
+        Selection.Start = New Place(pLinhas(pLinhas.Count - 1).Length, pLinhas.Count - 1)
+    End Sub
+
+    Public Sub DoSelectionVisible()
+        Caixa.ScrollToCaret()
+        Invalidate()
+    End Sub
+
+    Public Sub Undo()
+        If Desfazer.Count = 0 Then Return
+        Refazer.Push(Estado())
+        Restaura(Desfazer.Pop())
+    End Sub
+
+    Public Sub Redo()
+        If Refazer.Count = 0 Then Return
+        Desfazer.Push(Estado())
+        Restaura(Refazer.Pop())
+    End Sub
+
+    ''' <summary>Gives each selected line the indentation of the nearest non-blank line above it.</summary>
+    Public Sub DoAutoIndent()
+        Dim sel = Selection.Clone()
+        Dim resto = pLinhas(sel.Start.iLine).Length - sel.Start.iChar   ' the caret keeps its distance from the line end
+        Dim linhas As New List(Of String)(pLinhas)
+        For i = Math.Max(1, sel.FromLine) To sel.ToLine
+            Dim j = i - 1
+            While j > 0 AndAlso linhas(j).Trim() = ""
+                j -= 1
+            End While
+            Dim margem = linhas(j).Substring(0, linhas(j).Length - linhas(j).TrimStart().Length)
+            If linhas(i).Trim() <> "" Then linhas(i) = margem & linhas(i).TrimStart()
+        Next
+        If linhas.SequenceEqual(pLinhas) Then Return
+        Dim a = Indice(New Place(0, sel.FromLine)), b = Indice(New Place(pLinhas(sel.ToLine).Length, sel.ToLine))
+        Edita(a, b - a, String.Join(vbLf, linhas.GetRange(sel.FromLine, sel.ToLine - sel.FromLine + 1)))
+        Selection.Start = New Place(pLinhas(sel.Start.iLine).Length - resto, sel.Start.iLine)
+    End Sub
+
+    ' ---- places and char indexes in Documento ----
+
+    Friend Function Indice(p As Place) As Integer
+        Dim n = 0
+        For i = 0 To Math.Min(p.iLine, pLinhas.Count) - 1
+            n += pLinhas(i).Length + 1
+        Next
+        Return Math.Min(n + p.iChar, Documento.Length)
+    End Function
+
+    Friend Function Posicao(indice As Integer) As Place
+        Dim i = 0
+        indice = Math.Max(0, indice)
+        While i < pLinhas.Count - 1 AndAlso indice > pLinhas(i).Length
+            indice -= pLinhas(i).Length + 1
+            i += 1
+        End While
+        Return New Place(Math.Min(indice, pLinhas(i).Length), i)
+    End Function
+
+    Friend Function Limita(p As Place) As Place
+        Dim l = Math.Max(0, Math.Min(p.iLine, pLinhas.Count - 1))
+        Return New Place(Math.Max(0, Math.Min(p.iChar, pLinhas(l).Length)), l)
+    End Function
+
+    ' ---- editing ----
+
+    Private Function Estado() As KeyValuePair(Of String, Integer)
+        Return New KeyValuePair(Of String, Integer)(Documento, Indice(Selection.Fim))
+    End Function
+
+    ' Replaces length chars at a with text, in Caixa and in the document.
+    Private Sub Edita(a As Integer, length As Integer, text As String)
+        text = text.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf)
+        If length = 0 AndAlso text = "" Then Return
+        If Not Agrupando Then Desfazer.Push(Estado())
+        Refazer.Clear()
+        UltimaDigitacao = Date.MinValue
+        Quieto += 1
+        Caixa.Select(a, length)
+        Caixa.SelectedText = text
+        Quieto -= 1
+        Atualiza(Documento.Substring(0, a) & text & Documento.Substring(a + length), a + text.Length)
+    End Sub
+
+    Friend Sub InicioGrupo()
+        Desfazer.Push(Estado())
+        Refazer.Clear()
+        Agrupando = True
+    End Sub
+
+    Friend Sub FimGrupo()
+        Agrupando = False
+    End Sub
+
+    Private Sub Restaura(estado As KeyValuePair(Of String, Integer))
+        Quieto += 1
+        Caixa.Text = estado.Key
+        Quieto -= 1
+        Atualiza(estado.Key, estado.Value)
+        ReaplicaEstilos(0, Documento.Length)
+    End Sub
+
+    ' Takes the new document: moves styled spans, bookmarks and line data past the changed part, then the caret.
+    Private Sub Atualiza(novo As String, cursor As Integer)
+        Dim p = 0, q = 0
+        Dim menor = Math.Min(Documento.Length, novo.Length)
+        While p < menor AndAlso Documento(p) = novo(p)
+            p += 1
+        End While
+        While q < menor - p AndAlso Documento(Documento.Length - 1 - q) = novo(novo.Length - 1 - q)
+            q += 1
+        End While
+        Dim saiu = Documento.Length - p - q, entrou = novo.Length - p - q
+        For Each t In Trechos.ToArray()
+            If t.A >= p + saiu Then
+                t.A += entrou - saiu
+                t.B += entrou - saiu
+            ElseIf t.B > p Then
+                Trechos.Remove(t)
+            End If
+        Next
+        Dim linha = Conta(Documento, 0, p)
+        Dim delta = Conta(novo, p, entrou) - Conta(Documento, p, saiu)
+        Documento = novo
+        pLinhas.Clear()
+        pLinhas.AddRange(novo.Split(ChrW(10)))
+        If delta > 0 Then
+            pVisitas.InsertRange(linha + 1, Enumerable.Range(0, delta).Select(Function(i) New Line))
+        ElseIf delta < 0 Then
+            pVisitas.RemoveRange(linha + 1, -delta)
+            pBookmarks.Lista.RemoveAll(Function(b) b.LineIndex > linha AndAlso b.LineIndex <= linha - delta)
+        End If
+        If delta <> 0 Then
+            For Each b In pBookmarks.Lista
+                If b.LineIndex > linha Then b.LineIndex += delta
+            Next
+            Padding = New Padding(LarguraMargem(), 0, 0, 0)
+        End If
+        pSelection.Start = Posicao(cursor)
+        Invalidate()
+        OnTextChanged(EventArgs.Empty)
+    End Sub
+
+    Private Shared Function Conta(s As String, a As Integer, n As Integer) As Integer
+        Dim c = 0
+        For i = a To a + n - 1
+            If s(i) = ChrW(10) Then c += 1
+        Next
+        Return c
+    End Function
+
+    ' The user typed into Caixa.
+    Private Sub Caixa_TextChanged(sender As Object, e As EventArgs)
+        If Quieto > 0 Then Return
+        Dim novo = Caixa.Text.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf)
+        If novo = Documento Then Return
+        ' Characters typed in a row undo together.
+        If novo.Length <> Documento.Length + 1 OrElse (Date.Now - UltimaDigitacao).TotalSeconds > 2 Then
+            Desfazer.Push(Estado())
+        End If
+        Refazer.Clear()
+        UltimaDigitacao = If(novo.Length = Documento.Length + 1, Date.Now, Date.MinValue)
+        Atualiza(novo, Caixa.SelectionStart)
+        If Menu IsNot Nothing Then Menu.Mostra()
+    End Sub
+
+    Private Sub Caixa_KeyDown(sender As Object, e As KeyEventArgs)
+        If Menu IsNot Nothing AndAlso Menu.Tecla(e.KeyCode) Then
+            e.Handled = True
+            e.SuppressKeyPress = True
+            Return
+        End If
+        OnKeyDown(e)
+        If e.Handled Then Return
+        If e.KeyCode = Keys.Enter AndAlso e.Modifiers = Keys.None Then
+            ' Enter is inserted here so that it is one edit, carrying the line's indentation when AutoIndent is on.
+            Dim s = pLinhas(Selection.Inicio.iLine)
+            InsertText(vbLf & If(AutoIndent, s.Substring(0, s.Length - s.TrimStart().Length), ""))
+            Caixa.ScrollToCaret()
+            e.SuppressKeyPress = True
+        End If
+    End Sub
+
+    ' ---- caret ----
+
+    ' Pushes Selection to Caixa.
+    Friend Sub SelecaoParaCaixa()
+        Dim a = Indice(Selection.Inicio), b = Indice(Selection.Fim)
+        Quieto += 1
+        Caixa.Select(a, b - a)
+        Quieto -= 1
+        SelecaoMudou()
+    End Sub
+
+    Private Sub Caixa_SelectionChanged(sender As Object, e As EventArgs)
+        If Quieto > 0 Then Return
+        Dim a = Posicao(Caixa.SelectionStart), b = Posicao(Caixa.SelectionStart + Caixa.SelectionLength)
+        If a.Equals(Selection.Inicio) AndAlso b.Equals(Selection.Fim) Then Return
+        pSelection.Define(a, b)
+        SelecaoMudou()
+    End Sub
+
+    Private Sub SelecaoMudou()
+        If Relogio Is Nothing Then
+            Relogio = New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler Relogio.Tick, Sub(s, e)
+                                         Relogio.Stop()
+                                         If Not IsDisposed Then RaiseEvent SelectionChangedDelayed(Me, EventArgs.Empty)
+                                     End Sub
+        End If
+        Relogio.Stop()
+        Relogio.Start()
+        Invalidate()
+    End Sub
+
+    Protected Overrides Sub OnGotFocus(e As EventArgs)
+        MyBase.OnGotFocus(e)
+        Caixa.Focus()
+    End Sub
+
+    Protected Overrides Sub Dispose(disposing As Boolean)
+        If disposing AndAlso Relogio IsNot Nothing Then Relogio.Dispose()
+        MyBase.Dispose(disposing)
+    End Sub
+
+    ' ---- styles ----
+
+    Friend Sub AplicaEstilo(estilo As Style, a As Integer, b As Integer)
+        If estilo Is Nothing OrElse b <= a Then Return
+        Trechos.Add(New Trecho With {.Estilo = estilo, .A = a, .B = b})
+        Pinta(estilo, a, b)
+    End Sub
+
+    Friend Sub LimpaEstilos(estilos() As Style, a As Integer, b As Integer)
+        For Each t In Trechos.ToArray()
+            If t.B > a AndAlso t.A < b AndAlso estilos IsNot Nothing AndAlso estilos.Contains(t.Estilo) Then
+                Trechos.Remove(t)
+                ReaplicaEstilos(t.A, t.B)
+            End If
+        Next
+    End Sub
+
+    ' Paints a..b plain, then the styles still set on it.
+    Private Sub ReaplicaEstilos(a As Integer, b As Integer)
+        Pinta(Nothing, a, b)
+        For Each t In Trechos
+            If t.B > a AndAlso t.A < b Then Pinta(t.Estilo, Math.Max(a, t.A), Math.Min(b, t.B))
+        Next
+    End Sub
+
+    ' Mono colours more than the caret's spot when a colour is set on an empty selection, hence b > a.
+    Private Sub Pinta(estilo As Style, a As Integer, b As Integer)
+        If Not Caixa.IsHandleCreated OrElse b > Documento.Length OrElse b <= a Then Return
+        Quieto += 1
+        Dim s = Caixa.SelectionStart, n = Caixa.SelectionLength
+        Caixa.Select(a, b - a)
+        If estilo Is Nothing Then
+            Caixa.SelectionColor = Caixa.ForeColor
+            Caixa.SelectionBackColor = Caixa.BackColor
+            Caixa.SelectionFont = Caixa.Font
+        Else
+            estilo.Aplica(Caixa)
+        End If
+        Caixa.Select(s, n)
+        Quieto -= 1
+    End Sub
+
+    ' ---- gutter ----
+
+    Private Function LarguraMargem() As Integer
+        Return 20 + TextRenderer.MeasureText(CStr(pLinhas.Count), Caixa.Font).Width
+    End Function
+
+    ''' <summary>Draws the gutter: line numbers, a dot on bookmarked lines, the caret line in CurrentLineColor.</summary>
+    Protected Overrides Sub OnPaint(e As PaintEventArgs)
+        MyBase.OnPaint(e)
+        Dim g = e.Graphics
+        Dim largura = Padding.Left
+        g.FillRectangle(Brushes.WhiteSmoke, 0, 0, largura, Height)
+        g.DrawLine(Pens.Silver, largura - 1, 0, largura - 1, Height)
+        If pLinhas.Count = 0 OrElse Not Caixa.IsHandleCreated Then Return
+        Dim altura = Caixa.Font.Height
+        Dim primeira = Posicao(Caixa.GetCharIndexFromPosition(New Point(1, 1))).iLine
+        Dim inicio = Indice(New Place(0, primeira))
+        For i = primeira To pLinhas.Count - 1
+            Dim y = Caixa.GetPositionFromCharIndex(inicio).Y + Caixa.Top
+            If y > Height Then Exit For
+            If i = Selection.Start.iLine AndAlso pCurrentLineColor <> Color.Transparent Then
+                Using pincel As New SolidBrush(pCurrentLineColor)
+                    g.FillRectangle(pincel, 0, y, largura - 1, altura)
+                End Using
+            End If
+            If pBookmarks.Lista.Exists(Function(m) m.LineIndex = i) Then
+                g.FillEllipse(Brushes.Firebrick, 2, y + (altura - 10) \ 2, 10, 10)
+            End If
+            TextRenderer.DrawText(g, CStr(i + 1), Caixa.Font, New Rectangle(0, y, largura - 3, altura), Color.Teal, TextFormatFlags.Right)
+            inicio += pLinhas(i).Length + 1
+        Next
+    End Sub
+End Class
