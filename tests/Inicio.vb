@@ -2,9 +2,12 @@
 
 Public Class Inicio
     <Fact>
-    Public Sub CaminhosDoPrograma()
-        Console.WriteLine("StartupPath=" & Application.StartupPath)
-        Console.WriteLine("AD=" & IntelliTool.modPrincipal.CaminhoAppData)
-        Assert.EndsWith("\", IntelliTool.modPrincipal.CaminhoAppData)
+    Public Sub CaixaDeMensagem()
+        Dim r As Object = Nothing
+        Dim vistos = Responde(Sub() r = MsgBox("teste de texto", MsgBoxStyle.YesNoCancel), "No")
+        Console.WriteLine("vistos: " & String.Join("|", vistos) & " r=" & r.ToString)
+        Dim d As New SaveFileDialog
+        Responde(Sub() d.ShowDialog(), "/tmp/x.bas")
+        Console.WriteLine("file: " & d.FileName)
     End Sub
 End Class

@@ -36,11 +36,12 @@ Public Class AutocompleteMenu
     Private ReadOnly tb As FastColoredTextBox
     Private ReadOnly pItems As AutocompleteListView
     Private ReadOnly pFragment As Range
-    Private ReadOnly Lista As New ListBox
+    Friend ReadOnly Lista As New ListBox
     Private ReadOnly Dica As New ToolTip
 
     Public Sub New(tb As FastColoredTextBox)
         Me.tb = tb
+        If tb.Menu IsNot Nothing Then tb.Controls.Remove(tb.Menu.Lista)   ' a new menu replaces the editor's old one
         pItems = New AutocompleteListView(Me)
         pFragment = New Range(tb, Place.Empty, Place.Empty)
         tb.Menu = Me
@@ -56,6 +57,9 @@ Public Class AutocompleteMenu
         AddHandler tb.Caixa.MouseDown, Sub(s, e) Esconde()
         AddHandler tb.Caixa.Leave, Sub(s, e) If Not Lista.Focused Then Esconde()
     End Sub
+
+    ''' <summary>Whether Tab, like Enter, takes the selected item.</summary>
+    Public Property AllowTabKey As Boolean = True
 
     Public ReadOnly Property Fragment As Range
         Get
@@ -112,7 +116,10 @@ Public Class AutocompleteMenu
                 Lista.SelectedIndex = Math.Min(Lista.SelectedIndex + 1, Lista.Items.Count - 1)
             Case Keys.Up
                 Lista.SelectedIndex = Math.Max(Lista.SelectedIndex - 1, 0)
-            Case Keys.Enter, Keys.Tab
+            Case Keys.Enter
+                Escolhe()
+            Case Keys.Tab
+                If Not AllowTabKey Then Esconde() : Return False
                 Escolhe()
             Case Keys.Escape
                 Esconde()

@@ -11,7 +11,7 @@ Public Class FastColoredTextBox
     Private ReadOnly pVisitas As New List(Of Line) From {New Line}
     Private ReadOnly pSelection As Range
     Private ReadOnly pBookmarks As Bookmarks
-    Friend ReadOnly Caixa As New RichTextBox
+    Friend ReadOnly Caixa As New CaixaTexto
     Friend Documento As String = ""                ' pLinhas joined with vbLf, as in Caixa
     Private Quieto As Integer                      ' > 0 while this code drives Caixa itself
     Private ReadOnly Desfazer As New Stack(Of KeyValuePair(Of String, Integer))
@@ -37,6 +37,7 @@ Public Class FastColoredTextBox
         pSelection = New Range(Me, Place.Empty, Place.Empty)
         pBookmarks = New Bookmarks(Me)
         With Caixa
+            .Dono = Me
             .Dock = DockStyle.Fill
             .BorderStyle = BorderStyle.None
             .WordWrap = False
@@ -56,7 +57,6 @@ Public Class FastColoredTextBox
         AddHandler Caixa.MouseDown, Sub(s, e) OnMouseDown(New MouseEventArgs(e.Button, e.Clicks, e.X + Caixa.Left, e.Y + Caixa.Top, e.Delta))
         AddHandler Caixa.MouseEnter, Sub(s, e) OnMouseEnter(e)
         AddHandler Caixa.MouseLeave, Sub(s, e) OnMouseLeave(e)
-        AddHandler Caixa.MouseHover, Sub(s, e) OnMouseHover(e)
         AddHandler Caixa.MouseMove, Sub(s, e) OnMouseMove(New MouseEventArgs(e.Button, e.Clicks, e.X + Caixa.Left, e.Y + Caixa.Top, e.Delta))
         AddHandler Caixa.MouseWheel, Sub(s, e) Invalidate()
         AddHandler Caixa.VScroll, Sub(s, e) Invalidate()
@@ -65,13 +65,14 @@ Public Class FastColoredTextBox
 
     ' ---- document ----
 
-    ''' <summary>The whole document, lines joined with CRLF. Setting it replaces everything.</summary>
+    ''' <summary>The whole document, lines joined with CRLF. Setting it replaces everything, as a new document.</summary>
     Public Overrides Property Text As String
         Get
             Return String.Join(vbCrLf, pLinhas)
         End Get
         Set(value As String)
             Edita(0, Documento.Length, If(value, ""))
+            Desfazer.Clear()
             Selection.Start = Place.Empty
         End Set
     End Property
@@ -143,6 +144,7 @@ Public Class FastColoredTextBox
         Set(value As Color)
             pCurrentLineColor = value
             Invalidate()
+            Caixa.Invalidate()
         End Set
     End Property
 
@@ -375,6 +377,19 @@ Public Class FastColoredTextBox
         Relogio.Stop()
         Relogio.Start()
         Invalidate()
+        If pCurrentLineColor.A > 0 Then Caixa.Invalidate()
+    End Sub
+
+    ' The inner box does not take the editor's colours by itself.
+    Protected Overrides Sub OnBackColorChanged(e As EventArgs)
+        MyBase.OnBackColorChanged(e)
+        Caixa.BackColor = BackColor
+    End Sub
+
+    Protected Overrides Sub OnForeColorChanged(e As EventArgs)
+        MyBase.OnForeColorChanged(e)
+        Caixa.ForeColor = ForeColor
+        ReaplicaEstilos(0, Documento.Length)
     End Sub
 
     Protected Overrides Sub OnGotFocus(e As EventArgs)
@@ -393,15 +408,22 @@ Public Class FastColoredTextBox
         If estilo Is Nothing OrElse b <= a Then Return
         Trechos.Add(New Trecho With {.Estilo = estilo, .A = a, .B = b})
         Pinta(estilo, a, b)
+        If estilo.Fundo.A > 0 Then Caixa.Invalidate()
     End Sub
 
     Friend Sub LimpaEstilos(estilos() As Style, a As Integer, b As Integer)
-        For Each t In Trechos.ToArray()
-            If t.B > a AndAlso t.A < b AndAlso estilos IsNot Nothing AndAlso estilos.Contains(t.Estilo) Then
-                Trechos.Remove(t)
-                ReaplicaEstilos(t.A, t.B)
-            End If
-        Next
+        If estilos Is Nothing Then Return
+        ' One repaint over everything removed: this runs on every keystroke.
+        Dim de = Integer.MaxValue, ate = -1
+        Trechos.RemoveAll(Function(t)
+                              If t.B <= a OrElse t.A >= b OrElse Not estilos.Contains(t.Estilo) Then Return False
+                              de = Math.Min(de, t.A)
+                              ate = Math.Max(ate, t.B)
+                              Return True
+                          End Function)
+        If ate < 0 Then Return
+        ReaplicaEstilos(de, ate)
+        Caixa.Invalidate()
     End Sub
 
     ' Paints a..b plain, then the styles still set on it.
@@ -420,13 +442,41 @@ Public Class FastColoredTextBox
         Caixa.Select(a, b - a)
         If estilo Is Nothing Then
             Caixa.SelectionColor = Caixa.ForeColor
-            Caixa.SelectionBackColor = Caixa.BackColor
             Caixa.SelectionFont = Caixa.Font
         Else
             estilo.Aplica(Caixa)
         End If
         Caixa.Select(s, n)
         Quieto -= 1
+    End Sub
+
+    ' ---- back colours, drawn over Caixa (see CaixaTexto) ----
+
+    Friend Sub PintaFundos(g As Graphics)
+        If Not Caixa.IsHandleCreated Then Return
+        Dim altura = Caixa.Font.Height
+        If pCurrentLineColor.A > 0 Then
+            Using pincel As New SolidBrush(Color.FromArgb(50, pCurrentLineColor))
+                g.FillRectangle(pincel, 0, Caixa.GetPositionFromCharIndex(Indice(New Place(0, Selection.Start.iLine))).Y, Caixa.Width, altura)
+            End Using
+        End If
+        Dim primeiro = Caixa.GetCharIndexFromPosition(New Point(0, 0))
+        Dim ultima = Posicao(Caixa.GetCharIndexFromPosition(New Point(0, Caixa.ClientSize.Height))).iLine
+        Dim ultimo = Indice(New Place(pLinhas(ultima).Length, ultima))
+        For Each t In Trechos
+            If t.Estilo.Fundo.A = 0 OrElse t.B <= primeiro OrElse t.A > ultimo Then Continue For
+            Using pincel As New SolidBrush(Color.FromArgb(110, t.Estilo.Fundo))
+                Dim a = t.A
+                While a < t.B    ' one rectangle per line of the span
+                    Dim p = Posicao(a)
+                    Dim b = Math.Min(t.B, a + pLinhas(p.iLine).Length - p.iChar)
+                    Dim x = Caixa.GetPositionFromCharIndex(a)
+                    Dim largura = TextRenderer.MeasureText(g, Documento.Substring(a, b - a), Caixa.Font, New Size(Integer.MaxValue, altura), TextFormatFlags.NoPadding).Width
+                    g.FillRectangle(pincel, x.X, x.Y, largura, altura)
+                    a = b + 1
+                End While
+            End Using
+        Next
     End Sub
 
     ' ---- gutter ----
@@ -449,7 +499,7 @@ Public Class FastColoredTextBox
         For i = primeira To pLinhas.Count - 1
             Dim y = Caixa.GetPositionFromCharIndex(inicio).Y + Caixa.Top
             If y > Height Then Exit For
-            If i = Selection.Start.iLine AndAlso pCurrentLineColor <> Color.Transparent Then
+            If i = Selection.Start.iLine AndAlso pCurrentLineColor.A > 0 Then
                 Using pincel As New SolidBrush(pCurrentLineColor)
                     g.FillRectangle(pincel, 0, y, largura - 1, altura)
                 End Using
@@ -460,5 +510,21 @@ Public Class FastColoredTextBox
             TextRenderer.DrawText(g, CStr(i + 1), Caixa.Font, New Rectangle(0, y, largura - 3, altura), Color.Teal, TextFormatFlags.Right)
             inicio += pLinhas(i).Length + 1
         Next
+    End Sub
+End Class
+
+' The inner box. Mono's RichTextBox neither draws a back colour nor keeps one to the selection, so back
+' colours (styles, CurrentLineColor) are drawn over it after each paint.
+Friend Class CaixaTexto
+    Inherits RichTextBox
+    Friend Dono As FastColoredTextBox
+
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        MyBase.WndProc(m)
+        If m.Msg = &HF AndAlso Dono IsNot Nothing Then
+            Using g = CreateGraphics()
+                Dono.PintaFundos(g)
+            End Using
+        End If
     End Sub
 End Class

@@ -200,6 +200,7 @@ End Class
 ''' <summary>Base of the styles given to Range.SetStyle.</summary>
 Public MustInherit Class Style
     Friend MustOverride Sub Aplica(caixa As RichTextBox)
+    Friend MustOverride Function Fundo() As Color
 End Class
 
 ''' <summary>Colours the text it is set on: fore and back brush (Nothing keeps the colour) and font style.</summary>
@@ -217,7 +218,11 @@ Public Class TextStyle
 
     Friend Overrides Sub Aplica(caixa As RichTextBox)
         If TypeOf ForeBrush Is SolidBrush Then caixa.SelectionColor = DirectCast(ForeBrush, SolidBrush).Color
-        If TypeOf BackBrush Is SolidBrush Then caixa.SelectionBackColor = DirectCast(BackBrush, SolidBrush).Color
         If FontStyle <> FontStyle.Regular Then caixa.SelectionFont = New Font(caixa.Font, FontStyle)
     End Sub
+
+    ' The back colour is drawn by the editor itself.
+    Friend Overrides Function Fundo() As Color
+        Return If(TypeOf BackBrush Is SolidBrush, DirectCast(BackBrush, SolidBrush).Color, Color.Empty)
+    End Function
 End Class
