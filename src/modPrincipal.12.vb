@@ -98,7 +98,7 @@ Partial Module modPrincipal
                 MensagemBusca(retorno_Txt(0))
                 FileDlgSaveImage1.Title = retorno_Txt(0)
 
-                retorno_Txt(0) = CStr(502)
+                retorno_Txt(0) = CStr(505)
                 ' bmp 
                 MensagemBusca(retorno_Txt(0))
                 retorno_Txt(1) = CStr(518)

@@ -19,13 +19,25 @@ Public Class FastColoredTextBox
     Private UltimaDigitacao As Date
     Private Agrupando As Boolean                   ' edits between InicioGrupo and FimGrupo undo together
     Private Relogio As System.Windows.Forms.Timer
-    Private ReadOnly Trechos As New List(Of Trecho)   ' styled spans, kept to clear them and follow edits
+    Private ReadOnly Trechos As New List(Of Trecho)   ' styled spans, in the order set; they follow edits
+    Private ReadOnly Pintados As New List(Of Trecho)  ' the spans Caixa shows now
+    Private ReadOnly Sujos As New List(Of Trecho)     ' parts of Caixa to repaint plain
+    Private Agendado As Boolean
     Friend Menu As AutocompleteMenu
     Private pCurrentLineColor As Color = Color.Transparent
 
     Private Class Trecho
         Public Estilo As Style
         Public A, B As Integer
+
+        Public Overrides Function Equals(obj As Object) As Boolean
+            Dim t = TryCast(obj, Trecho)
+            Return t IsNot Nothing AndAlso t.Estilo Is Estilo AndAlso t.A = A AndAlso t.B = B
+        End Function
+
+        Public Overrides Function GetHashCode() As Integer
+            Return A * 31 + B
+        End Function
     End Class
 
     Public Event SelectionChangedDelayed As EventHandler
@@ -60,7 +72,7 @@ Public Class FastColoredTextBox
         AddHandler Caixa.MouseMove, Sub(s, e) OnMouseMove(New MouseEventArgs(e.Button, e.Clicks, e.X + Caixa.Left, e.Y + Caixa.Top, e.Delta))
         AddHandler Caixa.MouseWheel, Sub(s, e) Invalidate()
         AddHandler Caixa.VScroll, Sub(s, e) Invalidate()
-        AddHandler Caixa.HandleCreated, Sub(s, e) ReaplicaEstilos(0, Documento.Length)
+        AddHandler Caixa.HandleCreated, Sub(s, e) Agenda()
     End Sub
 
     ' ---- document ----
@@ -235,11 +247,11 @@ Public Class FastColoredTextBox
     End Function
 
     ' Replaces length chars at a with text, in Caixa and in the document.
-    Private Sub Edita(a As Integer, length As Integer, text As String)
+    Private Sub Edita(a As Integer, length As Integer, text As String, Optional desfaz As Boolean = True)
         text = text.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf)
         If length = 0 AndAlso text = "" Then Return
-        If Not Agrupando Then Desfazer.Push(Estado())
-        Refazer.Clear()
+        If desfaz AndAlso Not Agrupando Then Desfazer.Push(Estado())
+        If desfaz Then Refazer.Clear()
         UltimaDigitacao = Date.MinValue
         Quieto += 1
         Caixa.Select(a, length)
@@ -258,32 +270,47 @@ Public Class FastColoredTextBox
         Agrupando = False
     End Sub
 
+    ' Goes back to a kept state by replacing only the part that differs.
     Private Sub Restaura(estado As KeyValuePair(Of String, Integer))
-        Quieto += 1
-        Caixa.Text = estado.Key
-        Quieto -= 1
-        Atualiza(estado.Key, estado.Value)
-        ReaplicaEstilos(0, Documento.Length)
+        Dim p, q As Integer
+        Compara(Documento, estado.Key, p, q)
+        Edita(p, Documento.Length - p - q, estado.Key.Substring(p, estado.Key.Length - p - q), False)
+        Selection.Start = Posicao(estado.Value)
+    End Sub
+
+    ' p and q: how many chars the two texts share at the start and at the end.
+    Private Shared Sub Compara(velho As String, novo As String, ByRef p As Integer, ByRef q As Integer)
+        Dim menor = Math.Min(velho.Length, novo.Length)
+        p = 0
+        q = 0
+        While p < menor AndAlso velho(p) = novo(p)
+            p += 1
+        End While
+        While q < menor - p AndAlso velho(velho.Length - 1 - q) = novo(novo.Length - 1 - q)
+            q += 1
+        End While
     End Sub
 
     ' Takes the new document: moves styled spans, bookmarks and line data past the changed part, then the caret.
     Private Sub Atualiza(novo As String, cursor As Integer)
-        Dim p = 0, q = 0
-        Dim menor = Math.Min(Documento.Length, novo.Length)
-        While p < menor AndAlso Documento(p) = novo(p)
-            p += 1
-        End While
-        While q < menor - p AndAlso Documento(Documento.Length - 1 - q) = novo(novo.Length - 1 - q)
-            q += 1
-        End While
+        Dim p, q As Integer
+        Compara(Documento, novo, p, q)
         Dim saiu = Documento.Length - p - q, entrou = novo.Length - p - q
-        For Each t In Trechos.ToArray()
-            If t.A >= p + saiu Then
-                t.A += entrou - saiu
-                t.B += entrou - saiu
-            ElseIf t.B > p Then
-                Trechos.Remove(t)
-            End If
+        ' Caixa gives inserted text the look of the text before it.
+        If Pintados.Exists(Function(t) t.A < p AndAlso t.B >= p) Then Sujo(p, p + entrou)
+        For Each lista In {Trechos, Pintados}
+            For Each t In lista.ToArray()
+                If t.A >= p + saiu Then
+                    t.A += entrou - saiu
+                    t.B += entrou - saiu
+                ElseIf t.B > p Then
+                    lista.Remove(t)
+                    If lista Is Pintados Then Sujo(Math.Min(t.A, p), Math.Max(t.B + entrou - saiu, p + entrou))
+                End If
+            Next
+        Next
+        For Each t In Sujos
+            If t.A >= p + saiu Then t.A += entrou - saiu : t.B += entrou - saiu
         Next
         Dim linha = Conta(Documento, 0, p)
         Dim delta = Conta(novo, p, entrou) - Conta(Documento, p, saiu)
@@ -304,6 +331,7 @@ Public Class FastColoredTextBox
         End If
         pSelection.Start = Posicao(cursor)
         Invalidate()
+        Agenda()
         OnTextChanged(EventArgs.Empty)
     End Sub
 
@@ -389,7 +417,8 @@ Public Class FastColoredTextBox
     Protected Overrides Sub OnForeColorChanged(e As EventArgs)
         MyBase.OnForeColorChanged(e)
         Caixa.ForeColor = ForeColor
-        ReaplicaEstilos(0, Documento.Length)
+        Sujo(0, Documento.Length)
+        Agenda()
     End Sub
 
     Protected Overrides Sub OnGotFocus(e As EventArgs)
@@ -403,42 +432,74 @@ Public Class FastColoredTextBox
     End Sub
 
     ' ---- styles ----
+    ' Set and cleared styles are only noted; Descarrega later repaints just what differs from what Caixa shows,
+    ' because every Select costs Mono a walk through the document.
 
     Friend Sub AplicaEstilo(estilo As Style, a As Integer, b As Integer)
         If estilo Is Nothing OrElse b <= a Then Return
         Trechos.Add(New Trecho With {.Estilo = estilo, .A = a, .B = b})
-        Pinta(estilo, a, b)
         If estilo.Fundo.A > 0 Then Caixa.Invalidate()
+        Agenda()
     End Sub
 
     Friend Sub LimpaEstilos(estilos() As Style, a As Integer, b As Integer)
         If estilos Is Nothing Then Return
-        ' One repaint over everything removed: this runs on every keystroke.
-        Dim de = Integer.MaxValue, ate = -1
-        Trechos.RemoveAll(Function(t)
-                              If t.B <= a OrElse t.A >= b OrElse Not estilos.Contains(t.Estilo) Then Return False
-                              de = Math.Min(de, t.A)
-                              ate = Math.Max(ate, t.B)
-                              Return True
-                          End Function)
-        If ate < 0 Then Return
-        ReaplicaEstilos(de, ate)
-        Caixa.Invalidate()
+        If Trechos.RemoveAll(Function(t) t.B > a AndAlso t.A < b AndAlso estilos.Contains(t.Estilo)) > 0 Then
+            Caixa.Invalidate()
+            Agenda()
+        End If
     End Sub
 
-    ' Paints a..b plain, then the styles still set on it.
-    Private Sub ReaplicaEstilos(a As Integer, b As Integer)
-        Pinta(Nothing, a, b)
-        For Each t In Trechos
-            If t.B > a AndAlso t.A < b Then Pinta(t.Estilo, Math.Max(a, t.A), Math.Min(b, t.B))
+    Private Sub Sujo(a As Integer, b As Integer)
+        If b > a AndAlso Caixa.IsHandleCreated Then Sujos.Add(New Trecho With {.A = a, .B = b})
+    End Sub
+
+    Private Sub Agenda()
+        If Agendado OrElse Not Caixa.IsHandleCreated Then Return
+        Agendado = True
+        Caixa.BeginInvoke(New MethodInvoker(AddressOf Descarrega))
+    End Sub
+
+    Private Sub Descarrega()
+        Agendado = False
+        ' Styles that only set a back colour leave Caixa alone (PintaFundos draws them).
+        Dim queria = Trechos.Where(Function(t) t.Estilo.MudaTexto).ToList()
+        Dim fica As New HashSet(Of Trecho)(queria), tinha As New HashSet(Of Trecho)(Pintados)
+        Sujos.AddRange(Pintados.Where(Function(t) Not fica.Contains(t)))
+        Dim novos = queria.Where(Function(t) Not tinha.Contains(t)).ToList()
+        Pintados.Clear()
+        Pintados.AddRange(queria.Select(Function(t) New Trecho With {.Estilo = t.Estilo, .A = t.A, .B = t.B}))
+        If Sujos.Count = 0 AndAlso novos.Count = 0 Then Return
+        Quieto += 1
+        Dim s = Caixa.SelectionStart, n = Caixa.SelectionLength
+        ' A new span is painted at once, unless it overlaps another: then it is repainted with its neighbours.
+        For Each t In novos
+            If queria.Exists(Function(o) o IsNot t AndAlso o.B > t.A AndAlso o.A < t.B) Then Sujos.Add(t) Else Pinta(t.Estilo, t.A, t.B)
         Next
+        ' Parts to repaint plain, overlapping ones as one.
+        Dim partes = Sujos.OrderBy(Function(t) t.A).ToList()
+        Sujos.Clear()
+        Dim i = 0
+        While i < partes.Count
+            Dim a = partes(i).A, b = partes(i).B
+            While i + 1 < partes.Count AndAlso partes(i + 1).A <= b
+                i += 1
+                b = Math.Max(b, partes(i).B)
+            End While
+            b = Math.Min(b, Documento.Length)
+            Pinta(Nothing, a, b)
+            For Each t In Trechos
+                If t.B > a AndAlso t.A < b AndAlso t.Estilo.MudaTexto Then Pinta(t.Estilo, Math.Max(a, t.A), Math.Min(b, t.B))
+            Next
+            i += 1
+        End While
+        Caixa.Select(s, n)
+        Quieto -= 1
     End Sub
 
     ' Mono colours more than the caret's spot when a colour is set on an empty selection, hence b > a.
     Private Sub Pinta(estilo As Style, a As Integer, b As Integer)
-        If Not Caixa.IsHandleCreated OrElse b > Documento.Length OrElse b <= a Then Return
-        Quieto += 1
-        Dim s = Caixa.SelectionStart, n = Caixa.SelectionLength
+        If b <= a Then Return
         Caixa.Select(a, b - a)
         If estilo Is Nothing Then
             Caixa.SelectionColor = Caixa.ForeColor
@@ -446,8 +507,6 @@ Public Class FastColoredTextBox
         Else
             estilo.Aplica(Caixa)
         End If
-        Caixa.Select(s, n)
-        Quieto -= 1
     End Sub
 
     ' ---- back colours, drawn over Caixa (see CaixaTexto) ----
@@ -527,4 +586,11 @@ Friend Class CaixaTexto
             End Using
         End If
     End Sub
+
+    ' Ctrl+Z and Ctrl+Y use the editor's undo: the box's own misbehaves under Mono.
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+        If keyData = (Keys.Control Or Keys.Z) Then Dono.Undo() : Return True
+        If keyData = (Keys.Control Or Keys.Y) Then Dono.Redo() : Return True
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
 End Class

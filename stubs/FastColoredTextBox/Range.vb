@@ -201,6 +201,7 @@ End Class
 Public MustInherit Class Style
     Friend MustOverride Sub Aplica(caixa As RichTextBox)
     Friend MustOverride Function Fundo() As Color
+    Friend MustOverride Function MudaTexto() As Boolean
 End Class
 
 ''' <summary>Colours the text it is set on: fore and back brush (Nothing keeps the colour) and font style.</summary>
@@ -209,6 +210,7 @@ Public Class TextStyle
     Public ForeBrush As Brush
     Public BackBrush As Brush
     Public FontStyle As FontStyle
+    Private Fonte As Font
 
     Public Sub New(foreBrush As Brush, backBrush As Brush, fontStyle As FontStyle)
         Me.ForeBrush = foreBrush
@@ -218,8 +220,14 @@ Public Class TextStyle
 
     Friend Overrides Sub Aplica(caixa As RichTextBox)
         If TypeOf ForeBrush Is SolidBrush Then caixa.SelectionColor = DirectCast(ForeBrush, SolidBrush).Color
-        If FontStyle <> FontStyle.Regular Then caixa.SelectionFont = New Font(caixa.Font, FontStyle)
+        If FontStyle = FontStyle.Regular Then Return
+        If Fonte Is Nothing OrElse Not Fonte.FontFamily.Equals(caixa.Font.FontFamily) OrElse Fonte.Size <> caixa.Font.Size Then Fonte = New Font(caixa.Font, FontStyle)
+        caixa.SelectionFont = Fonte
     End Sub
+
+    Friend Overrides Function MudaTexto() As Boolean
+        Return ForeBrush IsNot Nothing OrElse FontStyle <> FontStyle.Regular
+    End Function
 
     ' The back colour is drawn by the editor itself.
     Friend Overrides Function Fundo() As Color
