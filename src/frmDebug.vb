@@ -63,7 +63,7 @@ Public Class frmDebug
         ' Splits the command line at " -d ". For "a -d b", InStr gives 2, so the first part is "a
         ' " and the second is " -d b". Without " -d ", the first part is empty and the whole
         ' string goes second.
-        Executor.Execute(Strings.Left(Parms, InStr(Parms, " -d ")), Strings.Right(Parms, Len(Parms) - InStr(Parms, " -d ") + 1))
+        Executor.Execute(Replace(Trim(Strings.Left(Parms, InStr(Parms, " -d "))), "\", "/"), Replace(Strings.Right(Parms, Len(Parms) - InStr(Parms, " -d ") + 1), "\", "/"))
 
     End Sub
 
@@ -132,7 +132,7 @@ Public Class frmDebug
             Dim Inicio As Integer = InStr(output, "'")
             Dim Fim As Integer = InStr(Inicio + 1, output, "'")
             Dim Arquivo As String = Mid(output, Inicio + 1, Fim - Inicio - 1)
-            System.Diagnostics.Process.Start(Application.StartupPath + "\" + Arquivo)
+            System.Diagnostics.Process.Start("xdg-open", Chr(34) & Application.StartupPath + "/" + Arquivo & Chr(34))
         End If
 
     End Sub

@@ -13,7 +13,7 @@ Partial Public Class frmPrincipal
         On Error GoTo menOpcoesAjudaConstants_Click_Error
         ' The file opens with its associated program. A missing file or a missing program jumps to
         ' the handler, which shows message 547 together with the path.
-        Process.Start(CaminhoLib & "\docs_constants-bas.txt")
+        Process.Start("xdg-open", Chr(34) & Replace(CaminhoLib, "\", "/") & "/docs_constants-bas.txt" & Chr(34))
         Exit Sub
 menOpcoesAjudaConstants_Click_Error:
         Dim MensagemTemp As Object = "547"
@@ -26,7 +26,7 @@ menOpcoesAjudaConstants_Click_Error:
 
     Private Sub menOpcoesAjudaInToolBR_Click(sender As Object, e As EventArgs) Handles menOpcoesAjudaInToolBR.Click
         On Error GoTo menOpcoesAjudaInToolBR_Click_Error
-        Process.Start(CaminhoLib & "\docs_IntelliTool - Help BR.pdf")
+        Process.Start("xdg-open", Chr(34) & Replace(CaminhoLib, "\", "/") & "/docs_IntelliTool - Help BR.pdf" & Chr(34))
         Exit Sub
 menOpcoesAjudaInToolBR_Click_Error:
         Dim MensagemTemp As Object = "547"
@@ -39,7 +39,7 @@ menOpcoesAjudaInToolBR_Click_Error:
 
     Private Sub menOpcoesAjudaInToolEN_Click(sender As Object, e As EventArgs) Handles menOpcoesAjudaInToolEN.Click
         On Error GoTo menOpcoesAjudaInToolEN_Click_Error
-        Process.Start(CaminhoLib & "\docs_IntelliTool - Help EN.pdf")
+        Process.Start("xdg-open", Chr(34) & Replace(CaminhoLib, "\", "/") & "/docs_IntelliTool - Help EN.pdf" & Chr(34))
         Exit Sub
 menOpcoesAjudaInToolEN_Click_Error:
         Dim MensagemTemp As Object = "547"

@@ -215,7 +215,7 @@ Erro_btnBin2RomAbrir:
         ' it as long as the name. For abc2xyz.exe, that is "ABC2XYZ" with seven dashes.
         strCamposMsg(1) = UCase(Strings.Left(strCamposMsg(1), InStr(strCamposMsg(1), ".") - 1) & vbCrLf & New String("─"c, InStrRev(strCamposMsg(1), ".") - 1))
 
-        objJanela = New ProcessStartInfo(strExecutavel, strCamposMsg(0))
+        objJanela = New ProcessStartInfo(Replace(strExecutavel, "\", "/"), Replace(strCamposMsg(0), "\", "/"))
         objJanela.WindowStyle = ProcessWindowStyle.Minimized
         ' Output and error can only be redirected when shell execute is off.
         objJanela.UseShellExecute = False
@@ -276,6 +276,8 @@ Erro_btnBin2RomSalvar:
             .FileName = ""
             .ShowDialog()
             If Trim(.FileName) = "" Then Exit Sub
+            ' Mono's dialogs answer with "/"; the program keeps paths in the Windows form.
+            .FileName = Replace(.FileName, "/", "\")
 
             ' The text after the last backslash becomes the tab title.
             strArquivo = Strings.Right(.FileName, Len(.FileName) - InStrRev(.FileName, "\"))

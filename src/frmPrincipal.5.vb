@@ -186,7 +186,7 @@ Partial Public Class frmPrincipal
 
         If btnJzIntvDebug.Tag = "" Then
             ' Shell waits up to 5000 ms, then returns even if the emulator is still running.
-            Shell(parms(0), AppWinStyle.MinimizedFocus, True, 5000)
+            Shell(Replace(parms(0), "\", "/"), AppWinStyle.MinimizedFocus, True, 5000)
         Else
             ' The current window state is stored on the debug form's cancel menu so it can be
             ' restored. The command line itself is passed through frmDebug.Tag.
@@ -440,7 +440,7 @@ Partial Public Class frmPrincipal
         ' bitmap, output .bas, then the library folder.
         parmsIntyColor = " /c > " & Chr(34) & shells(1) & Chr(34) & " " & Chr(34) & shells(0) & Chr(34) & parmsIntyColor & " " & Chr(34) & shells(2) & Chr(34) & " " & Chr(34) & shells(3) & Chr(34) & " " & CaminhoLib & " 2>&1"
 
-        outputWin = New ProcessStartInfo("cmd.exe", parmsIntyColor)
+        outputWin = New ProcessStartInfo("cmd.exe", Replace(parmsIntyColor, "\", "/"))
         outputWin.WindowStyle = ProcessWindowStyle.Minimized
 
         Dim proc As Process = Process.Start(outputWin)

@@ -493,7 +493,7 @@ Partial Public Class frmPrincipal
         ' If the file can't be opened, the user sees the message together with the full path that
         ' was tried.
         On Error GoTo TrataErro
-        System.Diagnostics.Process.Start(CaminhoLib & "\docs_IntyBASIC-EN.txt")
+        System.Diagnostics.Process.Start("xdg-open", Chr(34) & Replace(CaminhoLib, "\", "/") & "/docs_IntyBASIC-EN.txt" & Chr(34))
         Exit Sub
 TrataErro:
         Dim mensagem As Object = "547"

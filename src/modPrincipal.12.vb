@@ -144,7 +144,7 @@ Partial Module modPrincipal
                 Arqs(4) = CaminhoAppData & "Temp_IntelliTool-ICreport.bmp"
                 Arqs(5) = CaminhoAppData & "Temp_IntelliTool-ICclue.txt"
 
-                bmp.Save(Arqs(2), System.Drawing.Imaging.ImageFormat.Bmp)
+                bmp.Save(Replace(Arqs(2), "\", "/"), System.Drawing.Imaging.ImageFormat.Bmp)
 
                 With frmPrincipal
 
@@ -162,7 +162,7 @@ Partial Module modPrincipal
                     ' cmd.exe accepts the redirection before the command.
                     StartPar = " /c > " & Chr(34) & Arqs(1) & Chr(34) & " " & Chr(34) & Arqs(0) & Chr(34) & StartPar & " " & Chr(34) & Arqs(2) & Chr(34) & " " & Chr(34) & Arqs(3) & Chr(34) & " " & CaminhoLib & " 2>&1"
 
-                    h_procStart = New ProcessStartInfo("cmd.exe", StartPar)
+                    h_procStart = New ProcessStartInfo("cmd.exe", Replace(StartPar, "\", "/"))
                     h_procStart.WindowStyle = ProcessWindowStyle.Minimized
                     h_proc = Process.Start(h_procStart)
                     ' This blocks until the converter ends, because its output file is read

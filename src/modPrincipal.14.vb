@@ -27,6 +27,7 @@ Partial Module modPrincipal
                 .FileName = ""
                 .ShowDialog()
                 If Trim(.FileName) = "" Then Exit Sub
+                .FileName = Replace(.FileName, "/", "\")
                 NomeArq = .FileName
             End With
         End If
@@ -136,7 +137,7 @@ Partial Module modPrincipal
         ' file is read once the process has exited.
         Comando(0) = " /c > " & Chr(34) & BT_Arquivos(1) & Chr(34) & " " & Chr(34) & FileExec & Chr(34) & " -e " & Chr(34) & ArquivoOrigem & Chr(34) & " " & Chr(34) & BT_Arquivos(0) & Chr(34) & " 2>&1"
         Comando(1) = "BT_EDIT" & vbCrLf & StrDup(7, "─")
-        Dim startInfo As Object = New ProcessStartInfo("cmd.exe", Comando(0))
+        Dim startInfo As Object = New ProcessStartInfo("cmd.exe", Replace(Comando(0), "\", "/"))
         startInfo.WindowStyle = ProcessWindowStyle.Minimized
 
         Dim processo As Process = Process.Start(startInfo)
@@ -214,6 +215,7 @@ Partial Module modPrincipal
 
                 ' A cancelled dialog returns -1 through the ByRef argument.
                 If .ShowDialog() = DialogResult.Cancel Then SalvarModo = -1 : Exit Sub
+                .FileName = Replace(.FileName, "/", "\")
                 frmPrincipal.txtTelaBurgerArquivo.Tag = .FileName
                 frmPrincipal.txtTelaBurgerArquivo.Text = Right(.FileName, Len(.FileName) - InStrRev(.FileName, "\"))
             End With

@@ -232,7 +232,7 @@ Partial Module modPrincipal
         Str(0) = " /c > " & Parms(1) & " """ & BtnEditMap & Chr(34) & " -w """ & BtnEditInt & Chr(34) & " """ & Parms(0) & Chr(34) & " """ & Parms(2) & Chr(34) & " 2>&1"    'MontaString chamada arquivo
         Str(1) = "BT_EDIT" & vbCrLf & New String("─"c, 7)
 
-        si = New ProcessStartInfo("cmd.exe", Str(0))
+        si = New ProcessStartInfo("cmd.exe", Replace(Str(0), "\", "/"))
         si.WindowStyle = ProcessWindowStyle.Minimized
 
         'Executa comando Dos
@@ -309,7 +309,7 @@ Partial Module modPrincipal
 
             Str(0) = Str(0) & Str(1) & Str(2) & Str(3) & Str(4) & Str(5) & Str(6) & Str(7) & Str(8)  'monta linha de  chamda
             ' Shell does not wait, so the emulator runs on its own.
-            Shell(Str(0), AppWinStyle.NormalFocus)
+            Shell(Replace(Str(0), "\", "/"), AppWinStyle.NormalFocus)
         End If
 
         Exit Sub

@@ -411,7 +411,8 @@ Partial Module modPrincipal
 
     Private Sub TxtCores_TextChanged(sender As Object, e As EventArgs)
         Dim Tipo As Integer = Val(Left(sender.Tag, 1))
-        Dim Tudo As Range = sender.VisibleRange
+        ' The whole text, so lines scrolled into view later are coloured too.
+        Dim Tudo As New Range(sender, Place.Empty, New Place(Len(sender.Lines(sender.LinesCount - 1)), sender.LinesCount - 1))
         Tudo.ClearStyle(EstiloTxt)
         For i = 0 To 3
             For Each Trecho As Range In Tudo.GetRanges(PadraoTxt(Tipo, i))
@@ -427,7 +428,7 @@ Partial Module modPrincipal
     Public Sub CriaAutoComplete(ByVal Caixa As FastColoredTextBox)
         Dim Itens As New List(Of AutocompleteItem)
         ACpopupMenu = New AutocompleteMenu(Caixa)
-        'TEMP ACpopupMenu.AllowTabKey = (Split(frmPrincipal.lstParms.Items(1), ";")(4) = "1")
+        ACpopupMenu.AllowTabKey = (Split(frmPrincipal.lstParms.Items(1), ";")(4) = "1")
         For Each Item As String In ACsnippets
             Itens.Add(New SnippetAutocompleteItem(Item))
         Next

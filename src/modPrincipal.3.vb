@@ -29,6 +29,7 @@ Partial Module modPrincipal
                 If Trim(.FileName) = "" Then
                     Exit Sub
                 Else
+                    .FileName = Replace(.FileName, "/", "\")
                     NomeCompletoArq = .FileName
                     NomeArqComExt = Trim(Right(NomeCompletoArq, Len(NomeCompletoArq) - InStrRev(NomeCompletoArq, "\")))
                 End If

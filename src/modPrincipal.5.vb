@@ -190,6 +190,7 @@ Partial Module modPrincipal
                 Else
                     ' Keeps only the text after the last "\". For example, "C:\x\prog.bas" gives
                     ' "prog.bas".
+                    .FileName = Replace(.FileName, "/", "\")
                     Arquivo = Right(.FileName, Len(.FileName) - InStrRev(.FileName, "\", , CompareMethod.Binary))
                     Caminho = .FileName
                 End If
@@ -262,6 +263,7 @@ Erro:
                     Parm = -1
                     Exit Sub
                 Else
+                    .FileName = Replace(.FileName, "/", "\")
                     Caminho = .FileName
                 End If
             End With

@@ -68,7 +68,7 @@ Partial Module modPrincipal
                     strArqTemp(2) = ""
                 End If
                 If Trim(strConfParms(2)) <> "" And .btnCodigoParmBasicParms.Checked = True Then
-                    strArqTemp(3) = " " & strConfParms(2)
+                    strArqTemp(3) = " " & strConfParms(2) & " "
                 Else
                     strArqTemp(3) = " "
                 End If
@@ -109,7 +109,7 @@ Partial Module modPrincipal
             'Exibe a versão do AS1600 (uma vez por seção do programa)
             If .txtCodigoLogAS1600.Tag = "" Then
                 strArqTemp(0) = " /c > " & arrArqGerados(1) & " " & strCmdAS1600 & " -v  2>&1"
-                psi = New System.Diagnostics.ProcessStartInfo("cmd.exe", strArqTemp(0)) : psi.WindowStyle = ProcessWindowStyle.Minimized
+                psi = New System.Diagnostics.ProcessStartInfo("cmd.exe", Replace(strArqTemp(0), "\", "/")) : psi.WindowStyle = ProcessWindowStyle.Minimized
                 sPrc = Process.Start(psi) : sPrc.WaitForExit()
                 strArqTemp(2) = System.IO.File.ReadAllText(arrArqGerados(1))
                 .txtCodigoLogAS1600.Tag = strArqTemp(2)
@@ -123,7 +123,7 @@ Partial Module modPrincipal
                 'Modo debug ligado, compilação com arquivos de mapeamento de código Rmon+ (.smap) e de símbolos do emulador (.sym)
                 strArqTemp(0) = " /c > " & arrArqGerados(1) & " " & strCmdAS1600 & " -j " & Chr(34) & arrScript(1) & Chr(34) & "  -s " & Chr(34) & arrScript(2) & Chr(34) & "  -o " & Chr(34) & NomeArqBin & Chr(34) & "  -l " & Chr(34) & arrScript(0) & Chr(34) & " " & Chr(34) & arrArqGerados(2) & Chr(34) & " 2>&1"
             End If
-            psi = New System.Diagnostics.ProcessStartInfo("cmd.exe", strArqTemp(0)) : psi.WindowStyle = ProcessWindowStyle.Minimized
+            psi = New System.Diagnostics.ProcessStartInfo("cmd.exe", Replace(strArqTemp(0), "\", "/")) : psi.WindowStyle = ProcessWindowStyle.Minimized
             sPrc = Process.Start(psi) : sPrc.WaitForExit()
             strArqTemp(10) = strArqTemp(10) & strArqTemp(0) & vbNewLine & vbNewLine
 
@@ -169,7 +169,7 @@ Partial Module modPrincipal
                     'GERA O ARQUIVO SMAP (PARA O RMON+) COM INTYSMAP
                     strArqTemp(0) = " /c > " & arrArqGerados(1) & " " & strCaminhoSmap & " " & Chr(34) & Left(arrArqGerados(0), Len(arrArqGerados(0)) - 3) & "smap" & Chr(34) & " 2>&1"
                     strArqTemp(1) = "INTYSMAP" & vbNewLine & New String("─"c, 8)
-                    psi = New System.Diagnostics.ProcessStartInfo("cmd.exe", strArqTemp(0)) : psi.WindowStyle = ProcessWindowStyle.Minimized
+                    psi = New System.Diagnostics.ProcessStartInfo("cmd.exe", Replace(strArqTemp(0), "\", "/")) : psi.WindowStyle = ProcessWindowStyle.Minimized
                     sPrc = Process.Start(psi) : sPrc.WaitForExit()
                     strArqTemp(2) = System.IO.File.ReadAllText(arrArqGerados(1))
                     With frmPrincipal
@@ -194,7 +194,7 @@ Partial Module modPrincipal
             If TipoTeste = 0 Then
                 strArqTemp(0) = strCaminhoJZ & " " : strArqTemp(2) = ""
             Else
-                strArqTemp(0) = strCaminhoJZ & " -d " : strArqTemp(2) = "--src-map=" & Left(arrArqGerados(0), Len(arrArqGerados(0)) - 3) & "smap --sym-file=" & Left(arrArqGerados(0), Len(arrArqGerados(0)) - 3) & "sym "
+                strArqTemp(0) = strCaminhoJZ & " -d " : strArqTemp(2) = " --src-map=" & Left(arrArqGerados(0), Len(arrArqGerados(0)) - 3) & "smap --sym-file=" & Left(arrArqGerados(0), Len(arrArqGerados(0)) - 3) & "sym "
             End If
             strArqTemp(1) = Chr(34) & arrArqGerados(3) & Chr(34)
             If strConfParms(6) = "0" Then strArqTemp(3) = " -a0" Else strArqTemp(3) = ""
@@ -225,7 +225,7 @@ Partial Module modPrincipal
 
             If TipoTeste = 0 Then
                 'EXECUTA O JZINTV
-                Shell(strArqTemp(0), AppWinStyle.NormalFocus, True)
+                Shell(Replace(strArqTemp(0), "\", "/"), AppWinStyle.NormalFocus, True)
             Else
                 'EXECUTA O MODO DEBUG
                 With frmDebug
@@ -249,7 +249,7 @@ Mensagens:
 
     Private Function ExecutaComLog(Programa As String, Argumentos As String, ArqLog As String) As Process
         Dim saida As New System.Text.StringBuilder
-        Dim info As New ProcessStartInfo(Programa, Argumentos)
+        Dim info As New ProcessStartInfo(Replace(Programa, "\", "/"), Replace(Argumentos, "\", "/"))
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
         info.RedirectStandardError = True

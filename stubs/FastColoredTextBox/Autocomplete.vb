@@ -55,7 +55,6 @@ Public Class AutocompleteMenu
         AddHandler Lista.MouseClick, Sub(s, e) Escolhe()
         AddHandler Lista.SelectedIndexChanged, Sub(s, e) If Lista.SelectedItem IsNot Nothing Then Dica.SetToolTip(Lista, Lista.SelectedItem.ToolTipTitle)
         AddHandler tb.Caixa.MouseDown, Sub(s, e) Esconde()
-        AddHandler tb.Caixa.Leave, Sub(s, e) If Not Lista.Focused Then Esconde()
     End Sub
 
     ''' <summary>Whether Tab, like Enter, takes the selected item.</summary>

@@ -555,6 +555,7 @@ Public Class FastColoredTextBox
         Dim altura = Caixa.Font.Height
         Dim primeira = Posicao(Caixa.GetCharIndexFromPosition(New Point(1, 1))).iLine
         Dim inicio = Indice(New Place(0, primeira))
+        Dim marcadas As New HashSet(Of Integer)(pBookmarks.Lista.Select(Function(m) m.LineIndex))
         For i = primeira To pLinhas.Count - 1
             Dim y = Caixa.GetPositionFromCharIndex(inicio).Y + Caixa.Top
             If y > Height Then Exit For
@@ -563,7 +564,7 @@ Public Class FastColoredTextBox
                     g.FillRectangle(pincel, 0, y, largura - 1, altura)
                 End Using
             End If
-            If pBookmarks.Lista.Exists(Function(m) m.LineIndex = i) Then
+            If marcadas.Contains(i) Then
                 g.FillEllipse(Brushes.Firebrick, 2, y + (altura - 10) \ 2, 10, 10)
             End If
             TextRenderer.DrawText(g, CStr(i + 1), Caixa.Font, New Rectangle(0, y, largura - 3, altura), Color.Teal, TextFormatFlags.Right)
