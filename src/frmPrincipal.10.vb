@@ -226,7 +226,7 @@ menOpcoesAjudaInToolEN_Click_Error:
         TelaPosicaoMouse(e.X, e.Y)
     End Sub
 
-    Private Sub picTelaBit14_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub picTelaBit14_MouseDown(sender As Object, e As MouseEventArgs) Handles picTelaBit14.MouseDown
         Dim TelaEditar As Integer
         If btnTelaEdicaoBit14Marcar.Checked = True Then
             TelaEditar = 1

@@ -298,4 +298,126 @@ Partial Public Class frmPrincipal
         btnSpriteFlipV.DropDown.Show()
     End Sub
 
+    Private Sub btnSpriteFlipV2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpriteFlipV2.Click
+        Dim sprite1 As String, sub1 As Integer, linha As Integer
+        Dim pic As Object
+
+        EncontraPicIconeAtual(pic)
+        sub1 = Val(Strings.Right(pic.Tag, Len(pic.Tag) - InStrRev(pic.Tag, ";")))
+        If picSprite.Tag = "" Then picSprite.Tag = lstSpriteCaptura.Items(sub1)
+        sprite1 = lstSpriteCaptura.Items(sub1)
+
+        ' Row r (9 to 16) goes to row 25 - r, for example row 9 (offset 64) to offset 120. Rows 1
+        ' to 8 keep their values.
+        For linha = 64 To 120 Step 8
+            Mid(sprite1, 185 - linha, 8) = Mid$(lstSpriteCaptura.Items(sub1), linha + 1, 8)
+        Next
+        lstSpriteCaptura.Items(sub1) = sprite1
+
+        SpriteDesenha(sub1, 0)
+        btnSpriteFlipV.DropDown.Show()
+    End Sub
+
+    Private Sub btnSpriteFlipV3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpriteFlipV3.Click
+        Dim sprite1 As String, sub1 As Integer, linha As Integer
+        Dim pic As Object
+
+        EncontraPicIconeAtual(pic)
+        sub1 = Val(Strings.Right(pic.Tag, Len(pic.Tag) - InStrRev(pic.Tag, ";")))
+        If picSprite.Tag = "" Then picSprite.Tag = lstSpriteCaptura.Items(sub1)
+        sprite1 = lstSpriteCaptura.Items(sub1)
+
+        ' All 16 rows: row r goes to row 17 - r.
+        For linha = 0 To 120 Step 8
+            Mid(sprite1, 121 - linha, 8) = Mid$(lstSpriteCaptura.Items(sub1), linha + 1, 8)
+        Next
+        lstSpriteCaptura.Items(sub1) = sprite1
+
+        SpriteDesenha(sub1, 0)
+        btnSpriteFlipV.DropDown.Show()
+    End Sub
+
+    Private Sub btnSpriteGirar1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpriteGirar1.Click
+        SpriteGira(0)
+    End Sub
+
+    Private Sub btnSpriteGirar2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpriteGirar2.Click
+        SpriteGira(64)
+    End Sub
+
+    Private Sub btnSpriteGirar3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpriteGirar3.Click
+        SpriteGira(0, 64)
+    End Sub
+
+    ''' <summary>
+    ''' Rotates 90 degrees clockwise each 8x8 block that starts at one of the offsets given (0 = rows
+    ''' 1 to 8, 64 = rows 9 to 16), with the same backup and redraw as the other tools.
+    ''' </summary>
+    Private Sub SpriteGira(ParamArray Blocos() As Integer)
+        Dim sprite1 As String, sub1 As Integer, linha As Integer, coluna As Integer
+        Dim pic As Object
+
+        EncontraPicIconeAtual(pic)
+        sub1 = Val(Strings.Right(pic.Tag, Len(pic.Tag) - InStrRev(pic.Tag, ";")))
+        If picSprite.Tag = "" Then picSprite.Tag = lstSpriteCaptura.Items(sub1)
+        sprite1 = lstSpriteCaptura.Items(sub1)
+
+        For Each Bloco As Integer In Blocos
+            ' The new row r, column c takes the old row 7 - c, column r.
+            For linha = 0 To 7
+                For coluna = 0 To 7
+                    Mid(sprite1, Bloco + linha * 8 + coluna + 1, 1) = Mid$(lstSpriteCaptura.Items(sub1), Bloco + (7 - coluna) * 8 + linha + 1, 1)
+                Next
+            Next
+        Next
+        lstSpriteCaptura.Items(sub1) = sprite1
+
+        SpriteDesenha(sub1, 0)
+        btnSpriteGirar.DropDown.Show()
+    End Sub
+
+    Private Sub btnSpriteInverterCor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpriteInverterCor.Click
+        Dim sub1 As Integer, tamanho As Integer
+        Dim pic As Object
+
+        EncontraPicIconeAtual(pic)
+        sub1 = Val(Strings.Right(pic.Tag, Len(pic.Tag) - InStrRev(pic.Tag, ";")))
+        ' An 8x8 sprite inverts only rows 1 to 8, so it stays 8x8.
+        If Replace(Mid(lstSpriteCaptura.Items(sub1), 65, 64), "0", "") = "" Then tamanho = 64 Else tamanho = 128
+        If btnSpriteAlteraOk.Enabled Then
+            If picSprite.Tag = "" Then picSprite.Tag = lstSpriteCaptura.Items(sub1)
+        End If
+        Mid(lstSpriteCaptura.Items(sub1), 1, tamanho) = Replace(Replace(Replace(Strings.Left(lstSpriteCaptura.Items(sub1), tamanho), "1", "x"), "0", "1"), "x", "0")
+
+        ' While editing the grid shows the change and OK stores it; otherwise the icons do.
+        If btnSpriteAlteraOk.Enabled Then
+            SpriteDesenha(sub1, 0)
+        Else
+            SpriteIconeDesenha()
+            AtualizaStatusProjeto()
+            SpriteAlterado = True
+        End If
+    End Sub
+
+    Private Sub btnSpriteInclui_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpriteInclui.Click
+        Dim temp As String = "", pique As Integer, pulousprt As Boolean
+
+        ' With no tab given, VerificaLimiteSprites checks the current tab and returns its name.
+        VerificaLimiteSprites(temp, 1, pulousprt)
+        If pulousprt = False Then Exit Sub
+
+        SpriteIconeInsereNovo(pique)
+        SpriteIconeConstante(1)
+        ' A blank 8x8 sprite in the colour chosen on the left button, with the next constant.
+        lstSpriteCaptura.Items(pique - 1) = StrDup(128, "0") & ";" & Format(Val(picSpriteCor2a.Tag), "00") & ";" & lstSpriteCaptura.Tag & ";0;" & temp
+
+        SpriteIconeAtualizaNumSprite()
+        SpriteIconeOrdena()
+        SpriteIconeDesenha()
+        DesHabBotoes(2)
+        TelaAtualizaConstante()
+        AtualizaStatusProjeto()
+        SpriteAlterado = True
+    End Sub
+
 End Class

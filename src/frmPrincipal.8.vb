@@ -392,4 +392,72 @@ Partial Public Class frmPrincipal
         TelaInserir(1)
     End Sub
 
+    Private Sub btnSpriteLibLibsNova_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSpriteLibLibsNova.Click
+        ' frmNomeArquivo creates the empty .tls and rebuilds the library list.
+        frmNomeArquivo.ShowDialog()
+    End Sub
+
+    Private Sub btnSpriteLibExcluir_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSpriteLibExcluir.Click
+        If Trim(picSpriteLibIcone.Tag) = "" Then Exit Sub
+        Dim Vetor() As String = Split(picSpriteLibIcone.Tag, ";")
+        ' Icons marked "§§" are hidden; Ok drops them from the file and Cancelar brings them back.
+        For p = Val(Vetor(2)) To Val(Vetor(5))
+            lstSpriteLibTemp.Items(p) = "§§" & lstSpriteLibTemp.Items(p)
+        Next
+        picSpriteLibIcone.Tag = ""
+        SpriteLibDesenha()
+        DesHabBotoes(8)
+    End Sub
+
+    Private Sub btnSpriteLibCancelar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSpriteLibCancelar.Click
+        For p = 0 To lstSpriteLibTemp.Items.Count - 1
+            If Strings.Left(lstSpriteLibTemp.Items(p), 2) = "§§" Then lstSpriteLibTemp.Items(p) = Mid(lstSpriteLibTemp.Items(p), 3)
+        Next
+        ' A cancelled rename shows the old name again.
+        If txtSpriteLibIcone.ReadOnly = False Then txtSpriteLibIcone.Text = txtSpriteLibIcone.Tag
+        DesHabBotoes(6)
+        SpriteLibDesenha()
+    End Sub
+
+    Private Sub btnSpriteLibExportar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSpriteLibExportar.Click
+        Dim temp As String = "", pique As Integer, pulousprt As Boolean, Icone As String
+        If Trim(picSpriteLibIcone.Tag) = "" Then Exit Sub
+        Dim Vetor() As String = Split(picSpriteLibIcone.Tag, ";")
+
+        VerificaLimiteSprites(temp, Val(Vetor(5)) - Val(Vetor(2)) + 1, pulousprt)
+        If pulousprt = False Then Exit Sub
+
+        For p = Val(Vetor(2)) To Val(Vetor(5))
+            SpriteIconeInsereNovo(pique)
+            SpriteIconeConstante(1)
+            ' The library bits (after the first ";") become a sprite of the current tab.
+            Icone = lstSpriteLibTemp.Items(p)
+            Icone = Strings.Left(Mid(Icone, InStr(Icone, ";") + 1) & StrDup(128, "0"), 128)
+            lstSpriteCaptura.Items(pique - 1) = Icone & ";" & Format(Val(picSpriteCor2a.Tag), "00") & ";" & lstSpriteCaptura.Tag & ";0;" & temp
+        Next
+
+        SpriteIconeAtualizaNumSprite()
+        SpriteIconeOrdena()
+        SpriteIconeDesenha()
+        TelaAtualizaConstante()
+        AtualizaStatusProjeto()
+        SpriteAlterado = True
+    End Sub
+
+    Private Sub btnSpriteLibImportar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSpriteLibImportar.Click
+        Dim Icone As Object
+        Dim Registro() As String
+        EncontraPicIconeAtual(Icone)
+        If Icone Is Nothing OrElse Icone.Tag = "" Then Exit Sub
+        Dim Vetor() As String = Split(Icone.Tag, ";")
+
+        For p = Val(Vetor(2)) To Val(Vetor(5))
+            Registro = Split(lstSpriteCaptura.Items(p), ";")
+            ' Named after the sprite's tab and constant, e.g. "Nave002".
+            lstSpriteLibTemp.Items.Add(Registro(4) & Registro(2) & ";" & Registro(0))
+        Next
+        ' Ok rewrites the checked library from the list.
+        btnSpriteLibOk_Click(sender, e)
+    End Sub
+
 End Class

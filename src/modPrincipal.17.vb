@@ -461,12 +461,14 @@ Partial Module modPrincipal
                     Grupo = {.btnSpriteAlteraOk, .btnSpriteAlteraCancel, .btnSprite8x8, .btnSprite8x16, .btnSpriteLimpar, .btnSpriteFlipH, .btnSpriteFlipV, .btnSpriteGirar,
                              .btnSpriteEsquerda, .btnSpriteDireita, .btnSpriteCima, .btnSpriteBaixo, .btnSpriteMultiplo, .txtSpriteMultiplo, .txtSpriteConst, .chkSpriteCorTodos}
                     If Estado = 4 Then SpriteDesenha(0, 2)
-                Case 6, 7 ' sprite library: browse (6) or rename (7)
+                Case 6, 7, 8 ' sprite library: browse (6), or rename (7) / delete (8) until Ok or Cancelar
+                    Liga = (Estado > 6)
                     Grupo = {.btnSpriteLibOk, .btnSpriteLibCancelar}
-                    .txtSpriteLibIcone.ReadOnly = Not Liga
+                    .txtSpriteLibIcone.ReadOnly = (Estado <> 7)
                     .btnSpriteLibLibs.Enabled = Not Liga
                     .btnSpriteLibRenomear.Enabled = False : .btnSpriteLibExcluir.Enabled = False : .btnSpriteLibExportar.Enabled = False
-                    If Liga Then .btnSpriteLibImportar.Enabled = False : .txtSpriteLibIcone.Focus()
+                    If Liga Then .btnSpriteLibImportar.Enabled = False
+                    If Estado = 7 Then .txtSpriteLibIcone.Focus()
                 Case 9, 10 ' code tabs (9 = a tab exists)
                     Liga = (Estado = 9)
                     Grupo = {.btnCodigoSalvar, .btnCodigoSalvarComo, .btnCodigoTestar, .btnCodigoDebug, .btnCodigoExportar, .btnCodigoBreak, .btnCodigoBreakInclui,
