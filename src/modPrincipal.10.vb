@@ -162,7 +162,7 @@ Partial Module modPrincipal
             Next
 
             For Each x In Directory.GetFiles(CaminhoAppData)
-                x = Replace(Replace(x, "/", "\"), CaminhoAppData, "")
+                x = Path.GetFileName(x)
                 If InStr(x, ".tls") > 0 Then
                     itmCount += 1
                     itmNovo = .Add(x)

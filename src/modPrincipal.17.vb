@@ -42,16 +42,14 @@ Partial Module modPrincipal
             For Item = 0 To 7
                 .lstTelaBurger.Items.Add(StrDup(360, "0"))
             Next
-            .cmbTelaNome.Tag = "0"
-            .picSpriteCor.Tag = "0" : .picSpriteCor2a.Tag = "7" : .picSpriteCor2b.Tag = "0"
-            DefineCor(7, "", Nothing, .picSpriteCor2a.BackColor)
-            DefineCor(0, "", Nothing, .picSpriteCor2b.BackColor)
             .picSpriteCor.Image = PaletaDesenha()
 
             AtualizaMenuRecentes(0, "", "")
             SpriteLibLista()
             BurgerTelaSpriteCarrega()
             BurgerTelaAtalhoCria()
+            ' Set here: its handler draws the map, which needs the whole form built.
+            .cmbTelaBurgerNome.SelectedIndex = 0
             AtualizaRotulos(frmPrincipal, 1)
 
             For Each Estado As Integer In {0, 2, 4, 6, 10, 13, 14}

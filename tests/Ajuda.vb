@@ -12,7 +12,7 @@ Public Module Ajuda
     Public Function Principal() As frmPrincipal
         If Not Iniciado Then
             Iniciado = True
-            Dim Origem As String = Path.GetDirectoryName(GetType(frmPrincipal).Assembly.Location)
+            Dim Origem As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
             Pasta = Path.Combine(Path.GetTempPath(), "IntelliTool-" & Guid.NewGuid().ToString("N"))
             For Each Arq In Directory.GetFiles(Origem, "*", SearchOption.AllDirectories).Where(Function(a) Not a.EndsWith(".dll") And Not a.EndsWith(".pdb"))
                 Dim Destino = Path.Combine(Pasta, Arq.Substring(Origem.Length + 1))
