@@ -73,8 +73,13 @@ Partial Class frmPrincipal
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        ' No art ships for the toolbar buttons: they share one blank 16x16 placeholder.
+        ' No art ships for the toolbar buttons: they share one blank 16x16 placeholder, framed so
+        ' that the buttons can be seen.
         Dim imgVazio As System.Drawing.Image = New System.Drawing.Bitmap(16, 16)
+        Using g = System.Drawing.Graphics.FromImage(imgVazio)
+            g.Clear(System.Drawing.Color.White)
+            g.DrawRectangle(System.Drawing.Pens.Gray, 0, 0, 15, 15)
+        End Using
         Me.lblCapsLock = New System.Windows.Forms.Label()
         Me.tabGeral = New System.Windows.Forms.TabControl()
         Me.tabGeralCodigo = New System.Windows.Forms.TabPage()
