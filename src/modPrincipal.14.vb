@@ -305,7 +305,7 @@ Fim01:
             ' index 5 → x 54, y 54. Only sprites 1–9 get a frame.
             NumSprite = NumSprite - 1
             PosSprite(0) = IIf(NumSprite < 4, NumSprite * 54, IIf(NumSprite < 8, (NumSprite - 4) * 54, (NumSprite - 8) * 54))
-            PosSprite(1) = NumSprite \ 4 * 54
+            PosSprite(1) = (NumSprite \ 4) * 54
             If NumSprite < 9 Then .picTelaBurgerIcones.CreateGraphics().DrawRectangle(Borda, PosSprite(0), PosSprite(1), 53, 53)
         End With
     End Sub

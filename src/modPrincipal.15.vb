@@ -347,7 +347,7 @@ Erro:
                             ' Porta1 is the same column in row 8 and Porta2 in row 9. A wall at
                             ' char 41 (row 1, column 2) checks chars 293, 295, 297 and 329, 331,
                             ' 333.
-                            Porta1 = 288 + (x - x \ 36 * 36) + (i * 2) : Porta2 = Porta1 + 36
+                            Porta1 = 288 + (x - (x \ 36) * 36) + (i * 2) : Porta2 = Porta1 + 36
                             If (Val(Mid(LstBurger.Items(y), Porta1, 2)) >= 1 And Val(Mid(LstBurger.Items(y), Porta1, 2)) <= 2) Or (Val(Mid(LstBurger.Items(y), Porta2, 2)) >= 1 And Val(Mid(LstBurger.Items(y), Porta2, 2)) <= 2) Then    'verifica se porta tem algo em cima dela
                                 Msg = "550" : MensagemBusca(Msg)
                                 MsgBox(Msg, MsgBoxStyle.Critical, "")   'Msg de erro caso alguma parede intercepta a porta1 mais de uma vez (é possivel apos recuar o parm para um valor abaixo)

@@ -194,7 +194,7 @@ Partial Module modPrincipal
                         ' The palette has 8 swatches of 20 px per row. For example, colour 11
                         ' gives x=60, y=20.
                         tmp0(0) = IIf(SpriteCor1 < 8, SpriteCor1 * 20, (SpriteCor1 - 8) * 20)
-                        tmp0(1) = SpriteCor1 \ 8 * 20
+                        tmp0(1) = (SpriteCor1 \ 8) * 20
                         tmp1 = .CreateGraphics
                         tmp1.DrawRectangle(Pens.Purple, tmp0(0), tmp0(1), 19, 19)
                     End With

@@ -8,7 +8,8 @@ Public Class Inicio
         Dim F As frmPrincipal = Nothing
         Responde(Sub() F = Principal())
         Assert.Equal("IntelliTool", F.Text)
-        Assert.Equal(6, F.menArqProjeto.DropDownItems.Count)
+        ' Recent projects come after the 6 fixed items.
+        Assert.Equal(5, F.menArqProjeto.DropDownItems.IndexOf(F.menArqProjetoSeparador0))
         Assert.Contains(F.lstHelp.Items.Cast(Of String), Function(l) l.StartsWith("PRINT|"))
         Assert.True(F.lstSpriteLibTemp.Items.Count > 0)
         Assert.True(F.lstTelaBurgerSpriteLibTemp.Items.Count >= 9)

@@ -256,6 +256,8 @@ Public Class FastColoredTextBox
         Quieto += 1
         Caixa.Select(a, length)
         Caixa.SelectedText = text
+        ' The inner box drops the colours of the text it replaced.
+        Sujo(a, a + text.Length)
         Quieto -= 1
         Atualiza(Documento.Substring(0, a) & text & Documento.Substring(a + length), a + text.Length)
     End Sub
