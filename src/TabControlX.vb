@@ -124,9 +124,13 @@ Partial Public Class TabControlX
     ''' </remarks>
     Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
         MyBase.OnMouseMove(e)
-        Dim hittestinfo As TCHITTESTINFO = New TCHITTESTINFO(e.X, e.Y)
-        ' A result of -1 hides the hover close button.
-        HotTabIndex = SendMessage(Handle, TCM_HITTEST, IntPtr.Zero, hittestinfo)
+        ' The tab under the cursor, from the tab rectangles (Mono only stubs TCM_HITTEST); -1 hides
+        ' the hover close button.
+        Dim Indice As Integer = -1
+        For i As Integer = 0 To TabCount - 1
+            If GetTabRect(i).Contains(e.Location) Then Indice = i
+        Next
+        HotTabIndex = Indice
     End Sub
 
     ''' <summary>
@@ -231,7 +235,7 @@ Partial Public Class TabControlX
                         Select Case MsgBox(msg, MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question Or MsgBoxStyle.OkCancel, msg)
                             Case MsgBoxResult.Yes
                                 If Trim(t.Tag) = "" Then resposta = 1 Else resposta = 0
-                                SalvaCodigo(resposta, -1)
+                                SalvaCodigo(resposta, sai + 1)
                             Case MsgBoxResult.Cancel
                                 resposta = -1
                         End Select
@@ -247,6 +251,8 @@ Partial Public Class TabControlX
                         HotTabIndex = sai
                     End If
                 End If
+                ' The focus leaves the page first: Mono fails when a focused last page is removed.
+                Focus()
                 ' Removes the tab whose close button was clicked, which need not be the selected
                 ' tab.
                 TabPages.RemoveAt(HotTabIndex)

@@ -68,9 +68,9 @@ Partial Public Class frmPrincipal
             Else
                 'Usuário está definindo todos os breakpoints
                 saToken = Split(lstParms.Items(1), ";")
-                ' Procedures are bookmarked only when field 8 of the ';'-separated second
-                ' parameter entry equals 1.
-                If Val(saToken(8)) = 1 Then
+                ' Procedures are bookmarked only when field 9 (automatic bookmarks) of the
+                ' ';'-separated second parameter entry equals 1.
+                If Val(saToken(9)) = 1 Then
                     For i = 0 To caixa.Lines.Count - 1
                         ' A line counts as a procedure only if it holds "PROCEDURE", in any case,
                         ' and a colon.
@@ -376,6 +376,8 @@ Partial Public Class frmPrincipal
         SpriteEscolhaDesenha()
 
         frmSpriteEscolha.ShowDialog()
+        ' Mono leaves the window disabled when a dialog ends by Dispose.
+        Enabled = True
     End Sub
 
     Private Sub btnCodigoSpriteLista_DropDownOpening(sender As Object, e As EventArgs) Handles btnCodigoSpriteLista.DropDownOpening

@@ -225,6 +225,8 @@ Partial Public Class frmPrincipal
     '> Botão Config
     Private Sub btnMenuConfig_Click(sender As Object, e As EventArgs) Handles btnMenuConfig.Click
         frmConfig.ShowDialog()
+        ' Mono leaves the window disabled when a dialog ends by Dispose.
+        Enabled = True
     End Sub
 
     '> Botão Ajuda: InTool BR
@@ -250,6 +252,7 @@ Partial Public Class frmPrincipal
     '> Botão Sobre
     Private Sub btnMenuSobre_Click(sender As Object, e As EventArgs) Handles btnMenuSobre.Click
         frmSobre.ShowDialog()
+        Enabled = True
     End Sub
 
     'SPRITE

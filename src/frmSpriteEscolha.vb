@@ -118,8 +118,8 @@ Public Class frmSpriteEscolha
         Dim AuxX As Integer
         Dim AuxY As Integer
         Dim AuxIcone As Integer
-        AuxX = (e.X \ 20 * 20) \ 20
-        AuxY = (e.Y \ 20 * 20 \ 20 * 8)
+        AuxX = e.X \ 20
+        AuxY = (e.Y \ 20) * 8
         AuxIcone = Val(Strings.Right(picSpriteEscolhaIcones.Tag, Len(picSpriteEscolhaIcones.Tag) - InStrRev(picSpriteEscolhaIcones.Tag, ";")))
         picSpriteEscolhaCor.Tag = AuxX + AuxY
         With lstSpriteCaptura

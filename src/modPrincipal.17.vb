@@ -196,6 +196,8 @@ Partial Module modPrincipal
         Dim Msg As String
         Dim Resposta As Integer
         With frmPrincipal
+            ' The focus leaves the pages first: Mono fails when a focused last page is removed.
+            .tabCodigo.Focus()
             If Parm Then
                 If .tabCodigo.SelectedIndex = -1 Then Exit Sub
                 If InStr(.tabCodigo.SelectedTab.Text, "*") > 0 Then

@@ -401,7 +401,7 @@ Partial Module modPrincipal
 
             'Desenha a cor
             tmp6(0) = IIf(SpriteCodigo < 8, SpriteCodigo * 20, (SpriteCodigo - 8) * 20)
-            tmp6(1) = SpriteCodigo \ 8 * 20
+            tmp6(1) = (SpriteCodigo \ 8) * 20
             Dim tmr1 As Graphics
 
             tmr1 = .picSpriteEscolhaCor.CreateGraphics
