@@ -186,12 +186,12 @@ Partial Public Class TabControlX
             DrawTabContent(e.Graphics, i)
             With frmPrincipal
                 Dim t
-                ' Each paint also syncs the BASIC/assembly toolbar buttons and AbaAtiva with the
-                ' active editor tab.
+                ' Each paint also syncs the BASIC/assembly toolbar buttons and the tab's options
+                ' (AtualizaParmsProjeto sets AbaAtiva) with the active editor tab.
                 If .tabGeral.SelectedIndex = 0 Then
                     If frmPrincipal.tabCodigo.SelectedIndex > -1 Then
                         EncontraCaixaTxtAtual(t)
-                        AbaAtiva = frmPrincipal.tabCodigo.SelectedIndex
+                        If AbaAtiva <> frmPrincipal.tabCodigo.SelectedIndex Then AtualizaParmsProjeto(2)
                         ' An editor tag beginning with "1" checks the assembly button; any other
                         ' tag checks the BASIC button.
                         If Strings.Left(t.Tag, 1) = "1" Then .btnCodigoBas.Checked = False : .btnCodigoAsm.Checked = True Else .btnCodigoBas.Checked = True : .btnCodigoAsm.Checked = False
