@@ -124,9 +124,13 @@ Partial Public Class TabControlX
     ''' </remarks>
     Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
         MyBase.OnMouseMove(e)
-        Dim hittestinfo As TCHITTESTINFO = New TCHITTESTINFO(e.X, e.Y)
-        ' A result of -1 hides the hover close button.
-        HotTabIndex = SendMessage(Handle, TCM_HITTEST, IntPtr.Zero, hittestinfo)
+        ' The tab under the cursor, from the tab rectangles (Mono only stubs TCM_HITTEST); -1 hides
+        ' the hover close button.
+        Dim Indice As Integer = -1
+        For i As Integer = 0 To TabCount - 1
+            If GetTabRect(i).Contains(e.Location) Then Indice = i
+        Next
+        HotTabIndex = Indice
     End Sub
 
     ''' <summary>
@@ -182,12 +186,12 @@ Partial Public Class TabControlX
             DrawTabContent(e.Graphics, i)
             With frmPrincipal
                 Dim t
-                ' Each paint also syncs the BASIC/assembly toolbar buttons and AbaAtiva with the
-                ' active editor tab.
+                ' Each paint also syncs the BASIC/assembly toolbar buttons and the tab's options
+                ' (AtualizaParmsProjeto sets AbaAtiva) with the active editor tab.
                 If .tabGeral.SelectedIndex = 0 Then
                     If frmPrincipal.tabCodigo.SelectedIndex > -1 Then
                         EncontraCaixaTxtAtual(t)
-                        AbaAtiva = frmPrincipal.tabCodigo.SelectedIndex
+                        If AbaAtiva <> frmPrincipal.tabCodigo.SelectedIndex Then AtualizaParmsProjeto(2)
                         ' An editor tag beginning with "1" checks the assembly button; any other
                         ' tag checks the BASIC button.
                         If Strings.Left(t.Tag, 1) = "1" Then .btnCodigoBas.Checked = False : .btnCodigoAsm.Checked = True Else .btnCodigoBas.Checked = True : .btnCodigoAsm.Checked = False
@@ -231,7 +235,7 @@ Partial Public Class TabControlX
                         Select Case MsgBox(msg, MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question Or MsgBoxStyle.OkCancel, msg)
                             Case MsgBoxResult.Yes
                                 If Trim(t.Tag) = "" Then resposta = 1 Else resposta = 0
-                                SalvaCodigo(resposta, -1)
+                                SalvaCodigo(resposta, sai + 1)
                             Case MsgBoxResult.Cancel
                                 resposta = -1
                         End Select
@@ -247,6 +251,8 @@ Partial Public Class TabControlX
                         HotTabIndex = sai
                     End If
                 End If
+                ' The focus leaves the page first: Mono fails when a focused last page is removed.
+                Focus()
                 ' Removes the tab whose close button was clicked, which need not be the selected
                 ' tab.
                 TabPages.RemoveAt(HotTabIndex)
