@@ -340,8 +340,9 @@ menOpcoesAjudaInToolEN_Click_Error:
 
     Private Sub rdbSpriteAnima_Click(sender As Object, e As EventArgs) Handles rdbSpriteAnima.Click
         If tabSpriteIcones.TabCount = 0 Then Exit Sub 'Se não existir nenhuma icone, sai da subrotina
-        ' Checked is flipped by hand, so each click alternates between play and stop.
-        rdbSpriteAnima.Checked = Not rdbSpriteAnima.Checked
+        ' Checked follows the timer, so each click alternates between play and stop (Mono checks
+        ' the button on a click even without AutoCheck).
+        rdbSpriteAnima.Checked = Not tmrAnima.Enabled
         If rdbSpriteAnima.Checked = True Then
             rdbSpriteAnima.Text = "■"
         Else

@@ -12,6 +12,8 @@ Partial Public Class frmPrincipal
         tabSpriteIcones.TabPages.Clear()
         lstSpriteCaptura.Items.Clear()
         lstTela.Items.Clear()
+        lstTelaBit14.Items.Clear()
+        cmbTelaNome.Items.Clear() : cmbTelaNome.Text = "" : picTela.Image = Nothing
         DesHabBotoes(0)
         DesHabBotoes(11)
         DesHabBotoes(13)

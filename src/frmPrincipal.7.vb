@@ -338,39 +338,42 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub btnSpriteGirar1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpriteGirar1.Click
-        SpriteGira(0)
+        SpriteGira(1)
     End Sub
 
     Private Sub btnSpriteGirar2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpriteGirar2.Click
-        SpriteGira(64)
+        SpriteGira(2)
     End Sub
 
     Private Sub btnSpriteGirar3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpriteGirar3.Click
-        SpriteGira(0, 64)
+        SpriteGira(3)
     End Sub
 
     ''' <summary>
-    ''' Rotates 90 degrees clockwise each 8x8 block that starts at one of the offsets given (0 = rows
-    ''' 1 to 8, 64 = rows 9 to 16), with the same backup and redraw as the other tools.
+    ''' Rotates the sprite 90 degrees clockwise Vezes times (the 90, 180 and 270 degree items), each
+    ''' 8x8 block on its own (rows 1 to 8 and rows 9 to 16), with the same backup and redraw as
+    ''' the other tools.
     ''' </summary>
-    Private Sub SpriteGira(ParamArray Blocos() As Integer)
+    Private Sub SpriteGira(ByVal Vezes As Integer)
         Dim sprite1 As String, sub1 As Integer, linha As Integer, coluna As Integer
         Dim pic As Object
 
         EncontraPicIconeAtual(pic)
         sub1 = Val(Strings.Right(pic.Tag, Len(pic.Tag) - InStrRev(pic.Tag, ";")))
         If picSprite.Tag = "" Then picSprite.Tag = lstSpriteCaptura.Items(sub1)
-        sprite1 = lstSpriteCaptura.Items(sub1)
 
-        For Each Bloco As Integer In Blocos
-            ' The new row r, column c takes the old row 7 - c, column r.
-            For linha = 0 To 7
-                For coluna = 0 To 7
-                    Mid(sprite1, Bloco + linha * 8 + coluna + 1, 1) = Mid$(lstSpriteCaptura.Items(sub1), Bloco + (7 - coluna) * 8 + linha + 1, 1)
+        For Vez As Integer = 1 To Vezes
+            sprite1 = lstSpriteCaptura.Items(sub1)
+            For Each Bloco As Integer In {0, 64}
+                ' The new row r, column c takes the old row 7 - c, column r.
+                For linha = 0 To 7
+                    For coluna = 0 To 7
+                        Mid(sprite1, Bloco + linha * 8 + coluna + 1, 1) = Mid$(lstSpriteCaptura.Items(sub1), Bloco + (7 - coluna) * 8 + linha + 1, 1)
+                    Next
                 Next
             Next
+            lstSpriteCaptura.Items(sub1) = sprite1
         Next
-        lstSpriteCaptura.Items(sub1) = sprite1
 
         SpriteDesenha(sub1, 0)
         btnSpriteGirar.DropDown.Show()

@@ -364,6 +364,8 @@ Partial Public Class frmPrincipal
 
     Private Sub btnTelaEdicaoTrocarCor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTelaEdicaoTrocarCor.Click
         frmCor.ShowDialog()
+        ' Mono leaves the main window disabled when a dialog disposes itself.
+        Enabled = True
     End Sub
 
     Private Sub btnTelaHScroll1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTelaHScroll1.Click
@@ -395,6 +397,8 @@ Partial Public Class frmPrincipal
     Private Sub btnSpriteLibLibsNova_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSpriteLibLibsNova.Click
         ' frmNomeArquivo creates the empty .tls and rebuilds the library list.
         frmNomeArquivo.ShowDialog()
+        ' Mono leaves the main window disabled when a dialog disposes itself.
+        Enabled = True
     End Sub
 
     Private Sub btnSpriteLibExcluir_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSpriteLibExcluir.Click

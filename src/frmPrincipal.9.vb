@@ -89,7 +89,7 @@ Partial Public Class frmPrincipal
             novastringBN = novastringBN & novastrBit14(m)
         Next m
         ' The name is carried over unchanged from the old entry. Only H and V change.
-        novastring = novastring & nmTileH & ";" & nmTileV & ";" & NumTela(3)
+        novastring = novastring & ";" & nmTileH & ";" & nmTileV & ";" & NumTela(3)
         lstTela.Items(cmbTelaNome.SelectedIndex) = novastring
         lstTelaBit14.Items(cmbTelaNome.SelectedIndex) = novastringBN
 
@@ -102,9 +102,11 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub btnTelaNomeDuplicar_Click(sender As Object, e As EventArgs) Handles btnTelaNomeDuplicar.Click
-        ' The copy takes the source entry and the source name with "2" appended. Selecting the
-        ' copy raises SelectedIndexChanged, which draws it.
-        lstTela.Items.Add(lstTela.Items(cmbTelaNome.SelectedIndex))
+        ' The copy takes the source entry and the source name with "2" appended, in the list and
+        ' in the entry's name field. Selecting the copy raises SelectedIndexChanged, which draws it.
+        Dim Registro As String = lstTela.Items(cmbTelaNome.SelectedIndex)
+        lstTela.Items.Add(Microsoft.VisualBasic.Left(Registro, InStrRev(Registro, ";")) & cmbTelaNome.Items(cmbTelaNome.SelectedIndex) & "2")
+        lstTelaBit14.Items.Add(lstTelaBit14.Items(cmbTelaNome.SelectedIndex))
         cmbTelaNome.Items.Add(cmbTelaNome.Items(cmbTelaNome.SelectedIndex) & "2")
         cmbTelaNome.SelectedIndex = cmbTelaNome.Items.Count - 1
     End Sub
@@ -121,6 +123,7 @@ Partial Public Class frmPrincipal
         Dim indice As Integer = cmbTelaNome.SelectedIndex
         With cmbTelaNome
             lstTela.Items.RemoveAt(indice)
+            lstTelaBit14.Items.RemoveAt(indice)
             .Items.RemoveAt(indice)
             ' After a delete, the first remaining map is selected. When none remain, editing and
             ' insertion are disabled.
@@ -147,7 +150,6 @@ Partial Public Class frmPrincipal
         MensagemBusca(mensagem)
         Apaga = MsgBox(mensagem, vbQuestion + vbYesNo, "")
         If Apaga = vbNo Then Exit Sub
-        'não apaga bits 14/15...
         With cmbTelaNome
             .Items.Clear()
             .SelectedIndex = -1
@@ -155,6 +157,7 @@ Partial Public Class frmPrincipal
             .Enabled = False
         End With
         lstTela.Items.Clear()
+        lstTelaBit14.Items.Clear()
         picTela.Image = Nothing
         picTelaGrade.Tag = ""
         btnCodigoTelaInserir.Enabled = False
@@ -396,10 +399,10 @@ Partial Public Class frmPrincipal
 
     Private Sub cmbTelaNome_Leave(sender As Object, e As EventArgs) Handles cmbTelaNome.Leave
         With cmbTelaNome
-            ' Tag holds the index of the item being edited. Because Text is free while editing, a
-            ' rename is only applied when focus leaves.
+            ' The item being edited stays selected while its text is typed. Because Text is free
+            ' while editing, a rename is only applied when focus leaves.
             If .Text <> .SelectedItem Then          'alterado o nome!
-                Dim indice As Object = CInt(.Tag)
+                Dim indice As Object = .SelectedIndex
                 For n As Integer = 0 To .Items.Count - 1
                     If .Items(n).ToString = .Text Then
                         Dim mensagem As String = "522"
@@ -412,6 +415,8 @@ Partial Public Class frmPrincipal
                     End If
                 Next
                 .Items.Item(indice) = .Text
+                ' The map entry keeps its name in the field after the last ";".
+                lstTela.Items(indice) = Microsoft.VisualBasic.Left(lstTela.Items(indice), InStrRev(lstTela.Items(indice), ";")) & .Text
                 ' Selecting the index again raises SelectedIndexChanged so the map is redrawn.
                 .SelectedIndex = indice              'deve acionar o botão
             End If
@@ -425,6 +430,8 @@ Partial Public Class frmPrincipal
 
     Private Sub cmbTelaNome_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbTelaNome.SelectedIndexChanged
         'atua no valor de picTelaVScroll e picTelaHScroll baseado em quantidade de tiles total
+        ' Mono also raises this when the selected screen is removed from the list (index -1).
+        If cmbTelaNome.SelectedIndex = -1 Then Exit Sub
         Dim listanum As String() = Split(lstTela.Items(cmbTelaNome.SelectedIndex), ";")
         ' Both Maximum values come from the map's H and V in the entry suffix. Both scroll values
         ' go back to 0 before the redraw.

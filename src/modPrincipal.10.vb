@@ -199,9 +199,9 @@ Partial Module modPrincipal
                 lista = Hex(lista)
                 If Len(lista) = 1 Then lista = "0" & lista
                 For b = 0 To .cmbTelaNome.Items.Count - 1
-                    ' A screen holds 9 * 80 characters, four per cell (180 cells); the last two
-                    ' characters of a cell are the sprite number in hex.
-                    For c = 1 To 9 * 80 Step 4
+                    ' The cells run up to the first ";" of the screen, four characters each; the
+                    ' last two characters of a cell are the sprite number in hex.
+                    For c = 1 To InStr(.lstTela.Items(b), ";") - 1 Step 4
                         If Right(Mid(.lstTela.Items(b), c, 4), 2) = lista Then
                             ' Adding &H64 marks a cell as already renumbered, so a later old
                             ' number cannot match it again; the second pass below removes the
@@ -215,7 +215,7 @@ Partial Module modPrincipal
             Next
 
             For b = 0 To .cmbTelaNome.Items.Count - 1
-                For c = 1 To 9 * 80 Step 4
+                For c = 1 To InStr(.lstTela.Items(b), ";") - 1 Step 4
                     lista1 = Val("&H" & Mid(.lstTela.Items(b), c + 2, 2))
                     If lista1 >= &H64 Then lista1 -= &H64
                     listaNew = Hex(lista1)

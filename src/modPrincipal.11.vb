@@ -75,10 +75,10 @@ Partial Module modPrincipal
                         ' Only tiles whose sprite code equals the clicked tile's code are
                         ' considered.
                         If Mid$(linhas(0), z + 2, 2) = Mid$(sprite, 3, 2) Then
-                            If (Not .chkTelaEdicaoBit14Cor1.Checked And Not .chkTelaEdicaoBit14Cor1.Checked) Or
-                               (.chkTelaEdicaoBit14Cor1.Checked And .chkTelaEdicaoBit14Cor1.Checked And Mid$(linhas(0), z, 2) = Mid$(sprite, 1, 2)) Or
-                               (.chkTelaEdicaoBit14Cor1.Checked And Not .chkTelaEdicaoBit14Cor1.Checked And Mid$(linhas(0), z, 1) = Mid$(sprite, 1, 1)) Or
-                               (Not .chkTelaEdicaoBit14Cor1.Checked And .chkTelaEdicaoBit14Cor1.Checked And Mid$(linhas(0), z + 1, 1) = Mid$(sprite, 2, 1)) Then
+                            If (Not .chkTelaEdicaoBit14Cor1.Checked And Not .chkTelaEdicaoBit14Cor2.Checked) Or
+                               (.chkTelaEdicaoBit14Cor1.Checked And .chkTelaEdicaoBit14Cor2.Checked And Mid$(linhas(0), z, 2) = Mid$(sprite, 1, 2)) Or
+                               (.chkTelaEdicaoBit14Cor1.Checked And Not .chkTelaEdicaoBit14Cor2.Checked And Mid$(linhas(0), z, 1) = Mid$(sprite, 1, 1)) Or
+                               (Not .chkTelaEdicaoBit14Cor1.Checked And .chkTelaEdicaoBit14Cor2.Checked And Mid$(linhas(0), z + 1, 1) = Mid$(sprite, 2, 1)) Then
                                 ' The tile's attribute digit encodes both bits at once: 0 means
                                 ' none, 1 means bit14, 3 means bit15 and 4 means both. Adding 1 or
                                 ' 3 keeps these four values distinct. The guards make a repeated

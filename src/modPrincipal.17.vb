@@ -450,15 +450,16 @@ Partial Module modPrincipal
         With frmPrincipal
             Select Case Estado
                 Case 0, 1 ' sprite tabs
-                    Grupo = {.btnSpriteAbaExcluir, .btnSpriteAbaExcluirTudo, .btnSpriteInclui, .btnSpriteExcluiTudo, .btnTelaNomeIncluir, .rdbSpriteAnima, .btnSpriteSobreposicao}
+                    Grupo = {.btnSpriteAbaExcluir, .btnSpriteAbaExcluirTudo, .btnSpriteInclui, .btnSpriteExcluiTudo, .btnTelaNomeIncluir, .rdbSpriteAnima}
                     If Estado = 0 Then .btnSpriteLibImportar.Enabled = False : .btnSpriteLibExportar.Enabled = False
                 Case 2, 3 ' icon selected
                     Grupo = {.btnSpriteExclui, .btnSpriteDuplica, .btnSpriteSubir, .btnSpriteDescer, .btnSpriteMover, .btnSpriteLibImportar}
                     If Estado = 3 Then SpriteIconeAbaListaMover()
                 Case 4, 5 ' sprite edit (Ok/Cancel enabled means editing)
                     Grupo = {.btnSpriteAlteraOk, .btnSpriteAlteraCancel, .btnSprite8x8, .btnSprite8x16, .btnSpriteLimpar, .btnSpriteFlipH, .btnSpriteFlipV, .btnSpriteGirar,
-                             .btnSpriteEsquerda, .btnSpriteDireita, .btnSpriteCima, .btnSpriteBaixo, .btnSpriteMultiplo, .txtSpriteMultiplo, .txtSpriteConst, .chkSpriteCorTodos}
-                    If Estado = 4 Then SpriteDesenha(0, 2)
+                             .btnSpriteEsquerda, .btnSpriteDireita, .btnSpriteCima, .btnSpriteBaixo, .btnSpriteMultiplo, .txtSpriteMultiplo, .txtSpriteConst, .chkSpriteCorTodos, .btnSpriteSobreposicao}
+                    ' The overlay picks icons only while a sprite is open (unchecking it locks the icon tabs).
+                    If Estado = 4 Then SpriteDesenha(0, 2) : .btnSpriteSobreposicao.Checked = False
                 Case 6, 7, 8 ' sprite library: browse (6), or rename (7) / delete (8) until Ok or Cancelar
                     Liga = (Estado > 6)
                     Grupo = {.btnSpriteLibOk, .btnSpriteLibCancelar}
@@ -485,10 +486,10 @@ Partial Module modPrincipal
                     Grupo = {.btnSpriteLibRenomear, .btnSpriteLibExcluir, .btnSpriteLibExportar}
                 Case 16, 17 ' a tab rename or a sprite edit locks the rest (17)
                     Liga = (Estado = 16)
-                    Grupo = {.btnSpriteAbaIncluir, .btnSpriteCapturar, .menBotoesSpriteLib, .menBotoesTela, .btnMenuNovo, .btnMenuAbrir, .menArqProjeto}
+                    Grupo = {.btnSpriteAbaIncluir, .btnSpriteCapturar, .menBotoesSpriteLib, .menBotoesTela, .btnMenuNovo, .btnMenuAbrir, .menArqProjeto, .tabSpriteIcones}
                     If Liga Then
                         .btnSpriteCapturar.Enabled = .tabCodigo.TabCount > 0
-                        Grupo = {.btnSpriteAbaIncluir, .menBotoesSpriteLib, .menBotoesTela, .btnMenuNovo, .btnMenuAbrir, .menArqProjeto}
+                        Grupo = {.btnSpriteAbaIncluir, .menBotoesSpriteLib, .menBotoesTela, .btnMenuNovo, .btnMenuAbrir, .menArqProjeto, .tabSpriteIcones}
                     End If
                 Case Else
                     Exit Sub
