@@ -76,7 +76,7 @@ Partial Module modPrincipal
 
             Case 0, 2 ' EXPORTAR bmp arq  ou SALVAR TODOS BMP
                 If Trim(NomeArqBmp) <> "" Then
-                    bmp.Save(NomeArqBmp, System.Drawing.Imaging.ImageFormat.Bmp)
+                    bmp.Save(Replace(NomeArqBmp, "\", "/"), System.Drawing.Imaging.ImageFormat.Bmp)
                     If Modo = 0 Then
                         retorno_Txt(0) = CStr(542)
                         MensagemBusca(retorno_Txt(0))
@@ -192,8 +192,8 @@ Partial Module modPrincipal
 
                         .txtTilesLog1.SelectionLength = 0
                     End If
-                    .picTelaPreview.ImageLocation = Arqs(2)
-                    If .btnTelaParmIntycolorReport.Checked Then .picTelaReport.ImageLocation = Arqs(4)
+                    .picTelaPreview.ImageLocation = Replace(Arqs(2), "\", "/")
+                    If .btnTelaParmIntycolorReport.Checked Then .picTelaReport.ImageLocation = Replace(Arqs(4), "\", "/")
 
                     .txtTilesLog2.Tag = ""
                     Dim lines() As String, tot As Integer, arq_bit14 As Integer
@@ -205,9 +205,10 @@ Partial Module modPrincipal
                     ret_string = Replace(ret_string, "bitmaps_0", "bitmaps_" & Trim(.cmbTelaNome.Text))
                     .txtTilesLog2.Text = ret_string
 
-                    ' The tab colour set above serves as the success flag, so the bank shift
-                    ' runs only on a successful conversion.
-                    If .tabTilesLog1.BackColor = Color.Transparent And (.btnTelaParmBit14.Checked Or .btnTelaParmBit15.Checked) Then
+                    ' The tab colour set above serves as the success flag, so the line indexes
+                    ' that Update (TelaInserir 0) reads are found only on a successful conversion;
+                    ' the bank shift runs only with bit 14/15 on.
+                    If .tabTilesLog1.BackColor = Color.Transparent Then
 
                         .lstTemp.Items.Clear()
                         ' Unsorted, the list keeps the source lines in file order. It is set
@@ -242,6 +243,7 @@ Partial Module modPrincipal
                         End If
 
                         ' reconstituicao dos destaques
+                        If .btnTelaParmBit14.Checked Or .btnTelaParmBit15.Checked Then
                         For j = retorno To .lstTemp.Items.Count - 1
 
                             ret_string2 = ""
@@ -274,6 +276,7 @@ Partial Module modPrincipal
                                 .lstTemp.Items.Item(j) = vbTab & "DATA " & Left$(ret_string2, Len(ret_string2) - 1)
                             End If
                         Next
+                        End If
                         ret_string2 = ""
                         For tot = 0 To .lstTemp.Items.Count - 1
                             ' Splitting on LF left CRs behind, so each line is stripped and

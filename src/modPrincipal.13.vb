@@ -187,7 +187,7 @@ Partial Module modPrincipal
                             ' The bitmap block ends at the first line that is not DATA, a '
                             ' comment or REM, or at the last line. A blank line ends it here,
                             ' unlike the data block below.
-                            If (Trim(LCase(.Lines(index).ToString())) <> "bitmaps_" & Trim(LCase(frmPrincipal.cmbTelaNome.Text)) & ":") And ((Not Trim(UCase(.Lines(index).ToString())).StartsWith("DATA ") And Not Trim(UCase(.Lines(index).ToString())).StartsWith("'") And Not Trim(UCase(.Lines(index).ToString())).StartsWith("REM ")) Or index = .LinesCount - 1) Then
+                            If (Trim(LCase(.Lines(index).ToString())) <> "bitmaps_" & Trim(LCase(frmPrincipal.cmbTelaNome.Text)) & ":") And ((Not UCase(.Lines(index).ToString()).Trim().StartsWith("DATA ") And Not UCase(.Lines(index).ToString()).Trim().StartsWith("'") And Not UCase(.Lines(index).ToString()).Trim().StartsWith("REM ")) Or index = .LinesCount - 1) Then
                                 Linha_EDIT(1) = index
                                 .Selection.Start = New Place(0, Linha_EDIT(0))
                                 .Selection.End = New Place(0, Linha_EDIT(1))
@@ -211,11 +211,11 @@ Partial Module modPrincipal
                     If Linha_EDIT(2) <> -1 Then
                         ' Blank lines do not end the data block. Only a non-blank line that is not
                         ' DATA, a comment or REM does, or the last line.
-                        If (Trim(LCase(.Lines(index2).ToString())) <> Trim(LCase(frmPrincipal.cmbTelaNome.Text)) & ":") And ((Trim(.Lines(index2).ToString()) <> "" And Not Trim(UCase(.Lines(index2).ToString())).StartsWith("DATA ") And Not Trim(UCase(.Lines(index2).ToString())).StartsWith("'") And Not Trim(UCase(.Lines(index2).ToString())).StartsWith("REM ")) Or index2 = .LinesCount - 1) Then
+                        If (Trim(LCase(.Lines(index2).ToString())) <> Trim(LCase(frmPrincipal.cmbTelaNome.Text)) & ":") And ((Trim(.Lines(index2).ToString()) <> "" And Not UCase(.Lines(index2).ToString()).Trim().StartsWith("DATA ") And Not UCase(.Lines(index2).ToString()).Trim().StartsWith("'") And Not UCase(.Lines(index2).ToString()).Trim().StartsWith("REM ")) Or index2 = .LinesCount - 1) Then
                             Linha_EDIT(3) = index2
                             ' When the block runs to the last line, a line break is added so the
                             ' selection end, one line further, still covers that last DATA line.
-                            If index2 = .LinesCount - 1 And Trim(UCase(.Lines(index2).ToString())).StartsWith("DATA ") Then
+                            If index2 = .LinesCount - 1 And UCase(.Lines(index2).ToString()).Trim().StartsWith("DATA ") Then
                                 Linha_EDIT(3) += 1
                                 .GoEnd()
                                 .InsertText(vbCr)
