@@ -184,8 +184,9 @@ menOpcoesAjudaInToolEN_Click_Error:
         Dim Cursor As String() = Split(picSpriteLibIcone.Tag, ";")
         'Se usar Shift, marca como final
         If Control.ModifierKeys = Keys.Shift Then
-            ' "-" marks that no start exists, so Shift here begins a fresh single-icon selection.
-            If Cursor(0) = "-" Then
+            ' "-" or an empty Tag marks that no start exists, so Shift here begins a fresh
+            ' single-icon selection.
+            If Cursor(0) = "-" Or Cursor(0) = "" Then
                 picSpriteLibIcone.Tag = DimensionaX & ";" & DimensionaY & ";" & SpriteSelTempInd & ";" & DimensionaX & ";" & DimensionaY & ";" & SpriteSelTempInd
             Else
                 picSpriteLibIcone.Tag = Cursor(0) & ";" & Cursor(1) & ";" & Cursor(2) & ";" & DimensionaX & ";" & DimensionaY & ";" & SpriteSelTempInd

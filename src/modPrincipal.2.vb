@@ -71,9 +71,9 @@ Partial Module modPrincipal
 
         End With
 
-        ' An index equal to Count is one past the last entry. The stored selection is cleared and
-        ' the click ends here.
-        If intIndice = frmPrincipal.lstSpriteCaptura.Items.Count Then
+        ' The loop ran to the end when no icon of this tab is under the click (past the last one).
+        ' The stored selection is cleared and the click ends here.
+        If intLin = frmPrincipal.lstSpriteCaptura.Items.Count Then
 
             sprOldClick.Tag = "" '\\\\\\\\\\\\\\\\\\\\\\\\\\\\\ comando definitivo
 
@@ -104,7 +104,8 @@ Partial Module modPrincipal
         If Control.ModifierKeys = Keys.Shift Then
             ' modo Intercâmbio
             ' se está em modo intercâmbio: será que está com funções de "sobreposição" ligadas?
-            If lstSPR(0) = "-" Then ' caso não esteja a executar operações de sobreposição - caso contrário está no modo "Selecter"
+            ' An empty Tag (nothing selected yet) has no start either, like "-".
+            If lstSPR(0) = "-" Or lstSPR(0) = "" Then ' caso não esteja a executar operações de sobreposição - caso contrário está no modo "Selecter"
                 ' se não está ligado: delibera tomando o indice Icone de intercambio.
 
                 strAltStr = intPosX & ";" & intPosY & ";" & intIndice & ";" & intPosX & ";" & intPosY & ";" & intIndice
