@@ -124,8 +124,9 @@ menOpcoesAjudaInToolEN_Click_Error:
         Dim x As Integer = (((e.X \ 20) * 20) \ 20)
         Dim y As Integer = (((e.Y \ 20) * 20) \ 20) * 8
         Dim LinhaSprite As Integer = Val(Microsoft.VisualBasic.Right(picAtual.Tag, Len(picAtual.Tag) - InStrRev(picAtual.Tag, ";")))
-        ' The tag snapshot is taken only on the first sub-tab, and only once per edit.
-        If tabSpriteTela.SelectedIndex = 0 And picSprite.Tag = "" Then picSprite.Tag = lstSpriteCaptura.Items(LinhaSprite)
+        ' The tag snapshot is taken only while a sprite is open on the first sub-tab, and only once
+        ' per edit.
+        If tabSpriteTela.SelectedIndex = 0 And picSprite.Tag = "" And btnSpriteAlteraOk.Enabled Then picSprite.Tag = lstSpriteCaptura.Items(LinhaSprite)
         picSpriteCor.Tag = x + y
         DefineCor(picSpriteCor.Tag, "", PincelTemp, CorTemp)
         If Microsoft.VisualBasic.Left(e.Button.ToString, 1) = "L" Then

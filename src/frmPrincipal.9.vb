@@ -399,10 +399,10 @@ Partial Public Class frmPrincipal
 
     Private Sub cmbTelaNome_Leave(sender As Object, e As EventArgs) Handles cmbTelaNome.Leave
         With cmbTelaNome
-            ' The item being edited stays selected while its text is typed. Because Text is free
-            ' while editing, a rename is only applied when focus leaves.
+            ' Tag holds the index of the item being edited. Because Text is free while editing, a
+            ' rename is only applied when focus leaves.
             If .Text <> .SelectedItem Then          'alterado o nome!
-                Dim indice As Object = .SelectedIndex
+                Dim indice As Object = CInt(.Tag)
                 For n As Integer = 0 To .Items.Count - 1
                     If .Items(n).ToString = .Text Then
                         Dim mensagem As String = "522"
@@ -432,6 +432,8 @@ Partial Public Class frmPrincipal
         'atua no valor de picTelaVScroll e picTelaHScroll baseado em quantidade de tiles total
         ' Mono also raises this when the selected screen is removed from the list (index -1).
         If cmbTelaNome.SelectedIndex = -1 Then Exit Sub
+        ' The screen whose name may be edited next (cmbTelaNome_Leave).
+        cmbTelaNome.Tag = cmbTelaNome.SelectedIndex
         Dim listanum As String() = Split(lstTela.Items(cmbTelaNome.SelectedIndex), ";")
         ' Both Maximum values come from the map's H and V in the entry suffix. Both scroll values
         ' go back to 0 before the redraw.
