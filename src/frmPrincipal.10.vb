@@ -124,8 +124,9 @@ menOpcoesAjudaInToolEN_Click_Error:
         Dim x As Integer = (((e.X \ 20) * 20) \ 20)
         Dim y As Integer = (((e.Y \ 20) * 20) \ 20) * 8
         Dim LinhaSprite As Integer = Val(Microsoft.VisualBasic.Right(picAtual.Tag, Len(picAtual.Tag) - InStrRev(picAtual.Tag, ";")))
-        ' The tag snapshot is taken only on the first sub-tab, and only once per edit.
-        If tabSpriteTela.SelectedIndex = 0 And picSprite.Tag = "" Then picSprite.Tag = lstSpriteCaptura.Items(LinhaSprite)
+        ' The tag snapshot is taken only while a sprite is open on the first sub-tab, and only once
+        ' per edit.
+        If tabSpriteTela.SelectedIndex = 0 And picSprite.Tag = "" And btnSpriteAlteraOk.Enabled Then picSprite.Tag = lstSpriteCaptura.Items(LinhaSprite)
         picSpriteCor.Tag = x + y
         DefineCor(picSpriteCor.Tag, "", PincelTemp, CorTemp)
         If Microsoft.VisualBasic.Left(e.Button.ToString, 1) = "L" Then
@@ -184,8 +185,9 @@ menOpcoesAjudaInToolEN_Click_Error:
         Dim Cursor As String() = Split(picSpriteLibIcone.Tag, ";")
         'Se usar Shift, marca como final
         If Control.ModifierKeys = Keys.Shift Then
-            ' "-" marks that no start exists, so Shift here begins a fresh single-icon selection.
-            If Cursor(0) = "-" Then
+            ' "-" or an empty Tag marks that no start exists, so Shift here begins a fresh
+            ' single-icon selection.
+            If Cursor(0) = "-" Or Cursor(0) = "" Then
                 picSpriteLibIcone.Tag = DimensionaX & ";" & DimensionaY & ";" & SpriteSelTempInd & ";" & DimensionaX & ";" & DimensionaY & ";" & SpriteSelTempInd
             Else
                 picSpriteLibIcone.Tag = Cursor(0) & ";" & Cursor(1) & ";" & Cursor(2) & ";" & DimensionaX & ";" & DimensionaY & ";" & SpriteSelTempInd
@@ -340,8 +342,9 @@ menOpcoesAjudaInToolEN_Click_Error:
 
     Private Sub rdbSpriteAnima_Click(sender As Object, e As EventArgs) Handles rdbSpriteAnima.Click
         If tabSpriteIcones.TabCount = 0 Then Exit Sub 'Se não existir nenhuma icone, sai da subrotina
-        ' Checked is flipped by hand, so each click alternates between play and stop.
-        rdbSpriteAnima.Checked = Not rdbSpriteAnima.Checked
+        ' Checked follows the timer, so each click alternates between play and stop (Mono checks
+        ' the button on a click even without AutoCheck).
+        rdbSpriteAnima.Checked = Not tmrAnima.Enabled
         If rdbSpriteAnima.Checked = True Then
             rdbSpriteAnima.Text = "■"
         Else
