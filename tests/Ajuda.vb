@@ -46,13 +46,14 @@ Public Module Ajuda
         Dim Fila As New Queue(Of Object)(Respostas)
         Dim Vistos As New List(Of String)
         Dim Inesperado As String = Nothing
-        ' A dialog answered by an Action that leaves it open (e.g. a splash on its timer) is not answered again.
+        ' A dialog left open by its answer (e.g. a splash on its timer) waits once the answers run out.
         Dim Atendidos As New HashSet(Of Form)
         Dim Relogio As New Timer With {.Interval = 100}
         AddHandler Relogio.Tick,
             Sub()
                 Dim Dialogo = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal And f.Visible)
-                If Dialogo Is Nothing OrElse Not Atendidos.Add(Dialogo) Then Exit Sub
+                If Dialogo Is Nothing OrElse (Fila.Count = 0 AndAlso Atendidos.Contains(Dialogo)) Then Exit Sub
+                Atendidos.Add(Dialogo)
                 Relogio.Stop()
                 Dim Tipo As String = Dialogo.GetType().FullName
                 Dim Resposta As Object = If(Fila.Count > 0, Fila.Dequeue(), Nothing)
