@@ -298,8 +298,8 @@ Public Class FastColoredTextBox
         Dim p, q As Integer
         Compara(Documento, novo, p, q)
         Dim saiu = Documento.Length - p - q, entrou = novo.Length - p - q
-        ' Caixa gives inserted text the look of the text before it.
-        If Pintados.Exists(Function(t) t.A < p AndAlso t.B >= p) Then Sujo(p, p + entrou)
+        ' Caixa gives inserted text the look of the text before it, so it is repainted.
+        Sujo(p, p + entrou)
         For Each lista In {Trechos, Pintados}
             For Each t In lista.ToArray()
                 If t.A >= p + saiu Then
