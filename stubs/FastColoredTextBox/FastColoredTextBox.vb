@@ -256,10 +256,10 @@ Public Class FastColoredTextBox
         Quieto += 1
         Caixa.Select(a, length)
         Caixa.SelectedText = text
-        ' The inner box drops the colours of the text it replaced.
-        Sujo(a, a + text.Length)
         Quieto -= 1
         Atualiza(Documento.Substring(0, a) & text & Documento.Substring(a + length), a + text.Length)
+        ' The inner box drops the colours of the text it replaced (and of the char before it, see Atualiza).
+        Sujo(Math.Max(0, a - 1), a + text.Length)
     End Sub
 
     Friend Sub InicioGrupo()
@@ -298,8 +298,6 @@ Public Class FastColoredTextBox
         Dim p, q As Integer
         Compara(Documento, novo, p, q)
         Dim saiu = Documento.Length - p - q, entrou = novo.Length - p - q
-        ' Caixa gives inserted text the look of the text before it, so it is repainted.
-        Sujo(p, p + entrou)
         For Each lista In {Trechos, Pintados}
             For Each t In lista.ToArray()
                 If t.A >= p + saiu Then
@@ -314,6 +312,9 @@ Public Class FastColoredTextBox
         For Each t In Sujos
             If t.A >= p + saiu Then t.A += entrou - saiu : t.B += entrou - saiu
         Next
+        ' Caixa gives inserted text the look of the text before it; at a line's end, the look of the last char but
+        ' one, which that last char then takes too. Both are repainted (after the shift above).
+        Sujo(Math.Max(0, p - 1), p + entrou)
         Dim linha = Conta(Documento, 0, p)
         Dim delta = Conta(novo, p, entrou) - Conta(Documento, p, saiu)
         Documento = novo
