@@ -391,6 +391,12 @@ Public Class FastColoredTextBox
 
     Private Sub Caixa_SelectionChanged(sender As Object, e As EventArgs)
         If Quieto > 0 Then Return
+        ' A click or Up/Down past the end of a line whose last format run is empty leaves Mono's caret after the
+        ' line break: it draws and types at this line's end, yet reports the next line's start. It is put back
+        ' on MouseUp/KeyUp, when the document has caught up with the box.
+        Dim s = Caixa.SelectionStart
+        If (TypeOf e Is MouseEventArgs OrElse TypeOf e Is KeyEventArgs) AndAlso Caixa.SelectionLength = 0 AndAlso
+            Caixa.GetFirstCharIndexOfCurrentLine() < Indice(New Place(0, Posicao(s).iLine)) Then Caixa.Select(s - 1, 0)
         Dim a = Posicao(Caixa.SelectionStart), b = Posicao(Caixa.SelectionStart + Caixa.SelectionLength)
         If a.Equals(Selection.Inicio) AndAlso b.Equals(Selection.Fim) Then Return
         pSelection.Define(a, b)
