@@ -41,6 +41,9 @@ Public Class Inicio
             Assert.IsType(Of frmAbertura)(FormInicial())
         Finally
             F.lstParms.Items(0) = Original
+            ' The shared window was already open when the splash went modal, and Mono leaves it
+            ' disabled when a modal form ends by Dispose; at a real first start it opens after.
+            F.Enabled = True
         End Try
     End Sub
 
