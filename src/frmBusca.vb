@@ -16,6 +16,8 @@ Public Class frmBusca
     End Sub
     Private Sub menBotoesBuscaCancela_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menBotoesBuscaCancela.Click
         Me.Dispose()
+        ' Under Mono a dialog that ends by Dispose leaves the window below it disabled.
+        frmDebug.Enabled = True
     End Sub
     Private Sub menBotoesBuscaOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menBotoesBuscaOk.Click
         If Trim(txtBusca.Text) = "" Then Exit Sub
@@ -23,11 +25,11 @@ Public Class frmBusca
             ' Tag holds the search position between clicks; once it passes the last item, the
             ' search starts over.
             If CSng(txtBusca.Tag) >= .lstExecutar.Items.Count Then
-                txtBusca.Tag = vbNull
+                txtBusca.Tag = 0
             End If
             Dim I As Single
             Dim blnAchou As Boolean
-            For I = CSng(txtBusca.Tag) + 1 To .lstExecutar.Items.Count - 1
+            For I = CSng(txtBusca.Tag) To .lstExecutar.Items.Count - 1
                 ' The match is case-insensitive and may fall anywhere within the item text.
                 If InStr(LCase(.lstExecutar.Items(I)), LCase(txtBusca.Text)) > 0 Then
                     .lstExecutar.SelectedIndex = I
@@ -41,7 +43,7 @@ Public Class frmBusca
                 Mensagem = "559"
                 MensagemBusca(Mensagem)
                 MsgBox(Mensagem, MsgBoxStyle.Information, "")
-                txtBusca.Tag = vbNull
+                txtBusca.Tag = 0
             End If
         End With
     End Sub

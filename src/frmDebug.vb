@@ -69,6 +69,8 @@ Public Class frmDebug
 
     Private Sub Executor_OutputRead(ByVal output As String) Handles Executor.OutputRead
 
+        ' Nothing marks the end of the emulator's output; there is no line to show.
+        If output Is Nothing Then Exit Sub
         ' Invoke runs the handler on the form's thread and waits for it, so controls are updated
         ' there and lines are handled one at a time.
         Invoke(New Executor_OutputRead2_Delegate(AddressOf Executor_OutputRead2), New Object() {output})
@@ -421,7 +423,8 @@ Public Class frmDebug
 
     Private Sub lstExecutar_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles lstExecutar.KeyDown
 
-        If e.KeyValue = Keys.F And e.Control Then frmBusca.ShowDialog()
+        ' KeyCode, not KeyValue: under Mono KeyValue also carries the Control bit.
+        If e.KeyCode = Keys.F And e.Control Then frmBusca.ShowDialog()
 
     End Sub
 
@@ -494,6 +497,8 @@ Public Class frmDebug
         frmPrincipal.btnCodigoDebug.Checked = False
         frmPrincipal.WindowState = menDebugBotoesCancela.Tag
         Me.Dispose()
+        ' Under Mono a dialog that ends by Dispose leaves the window below it disabled.
+        frmPrincipal.Enabled = True
 
     End Sub
 
@@ -540,6 +545,8 @@ Public Class frmDebug
     Private Sub TestarProcesso(ByRef Resposta As Boolean)
 
         Try
+            ' Under Mono ProcessName keeps answering after the exit, so the exit is asked as well.
+            If Processo2.HasExited Then Resposta = False : Exit Sub
             Dim Rs As String = Processo2.ProcessName
         Catch
             Resposta = False
@@ -562,8 +569,8 @@ Public Class frmDebug
         For i = 0 To UBound(Botoes)
             Parms(0) = Trim(txtDebugParm1.Text)
             Parms(1) = Trim(txtDebugParm2.Text)
-            ' The first eight take #1 only.
-            If i < 8 Then Parms(1) = ""
+            ' The first seven take #1 only.
+            If i < 7 Then Parms(1) = ""
             If Opcoes(i) = "!" And Val(Parms(0)) = 0 Then Parms(0) = "40"
             If Opcoes(i) = "u" And Parms(1) = "" Then Parms(1) = "10"
             If (Opcoes(i) = "m" Or Opcoes(i) = "gt") And Parms(1) = "" Then Parms(1) = "64"

@@ -490,7 +490,7 @@ Partial Public Class frmPrincipal
         picIntycolorPreview.ImageLocation = shells(2)
 
         ' show report
-        If btnIntycolorParmsReport.Checked Then picIntycolorReport.ImageLocation = shells(4)
+        If btnIntycolorParmsReport.Checked Then picIntycolorReport.ImageLocation = Replace(shells(4), "\", "/")
 
         ' altera tela para tela selecionada.
         If Trim(cmbIntycolorTelaNome.Text) <> "" Then

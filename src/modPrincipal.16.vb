@@ -27,6 +27,8 @@ Partial Module modPrincipal
                 .StartInfo.RedirectStandardInput = True
                 .StartInfo.RedirectStandardOutput = True
                 .StartInfo.WindowStyle = ProcessWindowStyle.Minimized
+                ' The emulator writes its GRAM snapshots into its working folder; frmDebug opens them from StartupPath.
+                .StartInfo.WorkingDirectory = Application.StartupPath
                 .Start()
                 ' Asynchronous reading can start only after Start; each line then raises
                 ' OutputDataReceived.
@@ -51,7 +53,8 @@ Partial Module modPrincipal
                 If Disposing Then
                     ' Dispose other state (managed objects).
                     If Processo IsNot Nothing Then
-                        Processo.Kill()
+                        ' After "q" the emulator may have ended without its last output clearing Processo.
+                        If Not Processo.HasExited Then Processo.Kill()
                         Processo.Dispose()
                         Processo = Nothing
                     End If

@@ -212,6 +212,8 @@ Partial Module modPrincipal
                 End If
                 .tabCodigo.TabPages.Remove(.tabCodigo.SelectedTab)
             Else
+                ' Under Mono, clearing the pages while an editor has the focus fails unless none is selected.
+                .tabCodigo.SelectedIndex = -1
                 .tabCodigo.TabPages.Clear()
             End If
             If .tabCodigo.TabCount = 0 Then

@@ -74,8 +74,10 @@ Partial Module Principal
     Private Function Responde(Comando As String) As Boolean
         Dim Nome As String = Regex.Match(Comando, "^(b\?|@\?|w\?|bb|bi|gs|gt|ni|o[0-3]|[a-zA-Z!@%^$#</])").Value
         Dim Resto As String = Comando.Substring(Nome.Length).Trim()
-        Dim Parte() As String = Resto.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
-        Dim P1 As String = If(Parte.Length > 0, Parte(0), ""), P2 As String = If(Parte.Length > 1, Parte(1), "")
+        ' The first value follows the command directly and the second comes after a space
+        ' ("m5000 40"), so "gt 64" has no first value.
+        Dim Parte() As String = (Comando.Substring(Nome.Length) & " ").Split({" "c}, 2)
+        Dim P1 As String = Parte(0).Trim(), P2 As String = Parte(1).Trim()
         Dim Endereco As Integer = If(Numero(P1, True), Registros(7))
         Select Case Nome
             Case "" : If Comando <> "" Then Console.WriteLine("Unknown command '" & Comando & "'")
