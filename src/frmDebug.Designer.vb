@@ -853,7 +853,7 @@ Partial Class frmDebug
         Me.txtDebugParm1.Margin = New System.Windows.Forms.Padding(1, 0, 10, 0)
         Me.txtDebugParm1.Name = "txtDebugParm1"
         Me.txtDebugParm1.Size = New System.Drawing.Size(60, 29)
-        Me.txtDebugParm1.AutoSize = False
+        Me.txtDebugParm1.TextBox.MinimumSize = Me.txtDebugParm1.Size
         '
         'lblDebugParm2
         '
@@ -866,7 +866,7 @@ Partial Class frmDebug
         '
         Me.txtDebugParm2.Name = "txtDebugParm2"
         Me.txtDebugParm2.Size = New System.Drawing.Size(60, 29)
-        Me.txtDebugParm2.AutoSize = False
+        Me.txtDebugParm2.TextBox.MinimumSize = Me.txtDebugParm2.Size
         '
         'frmDebug
         '

@@ -986,7 +986,7 @@ Partial Class frmPrincipal
         Me.txtCodigoBreakLinha.MaxLength = 6
         Me.txtCodigoBreakLinha.Name = "txtCodigoBreakLinha"
         Me.txtCodigoBreakLinha.Size = New System.Drawing.Size(50, 25)
-        Me.txtCodigoBreakLinha.AutoSize = False
+        Me.txtCodigoBreakLinha.TextBox.MinimumSize = Me.txtCodigoBreakLinha.Size
         Me.txtCodigoBreakLinha.ToolTipText = "Ir para a linha"
         '
         'menSeparadorB3
@@ -1532,7 +1532,7 @@ Partial Class frmPrincipal
         Me.txtSpriteMultiplo.MaxLength = 2
         Me.txtSpriteMultiplo.Name = "txtSpriteMultiplo"
         Me.txtSpriteMultiplo.Size = New System.Drawing.Size(30, 25)
-        Me.txtSpriteMultiplo.AutoSize = False
+        Me.txtSpriteMultiplo.TextBox.MinimumSize = Me.txtSpriteMultiplo.Size
         Me.txtSpriteMultiplo.ToolTipText = "Múltiplo"
         '
         'btnSpriteSobreposicao
@@ -1693,7 +1693,7 @@ Partial Class frmPrincipal
         Me.txtSpriteLibIcone.Name = "txtSpriteLibIcone"
         Me.txtSpriteLibIcone.ReadOnly = True
         Me.txtSpriteLibIcone.Size = New System.Drawing.Size(120, 25)
-        Me.txtSpriteLibIcone.AutoSize = False
+        Me.txtSpriteLibIcone.TextBox.MinimumSize = Me.txtSpriteLibIcone.Size
         '
         'tabSpriteTela3
         '
@@ -2536,7 +2536,7 @@ Partial Class frmPrincipal
         Me.txtSpriteAbaNome.Enabled = False
         Me.txtSpriteAbaNome.Name = "txtSpriteAbaNome"
         Me.txtSpriteAbaNome.Size = New System.Drawing.Size(100, 25)
-        Me.txtSpriteAbaNome.AutoSize = False
+        Me.txtSpriteAbaNome.TextBox.MinimumSize = Me.txtSpriteAbaNome.Size
         '
         'btnSpriteAbaNomeOk
         '
@@ -2644,7 +2644,7 @@ Partial Class frmPrincipal
         Me.txtSpriteConst.MaxLength = 3
         Me.txtSpriteConst.Name = "txtSpriteConst"
         Me.txtSpriteConst.Size = New System.Drawing.Size(40, 25)
-        Me.txtSpriteConst.AutoSize = False
+        Me.txtSpriteConst.TextBox.MinimumSize = Me.txtSpriteConst.Size
         Me.txtSpriteConst.ToolTipText = "Constante do sprite"
         '
         'ToolStripButton1
@@ -3309,7 +3309,7 @@ Partial Class frmPrincipal
         Me.txtTelaBurgerArquivo.Name = "txtTelaBurgerArquivo"
         Me.txtTelaBurgerArquivo.ReadOnly = True
         Me.txtTelaBurgerArquivo.Size = New System.Drawing.Size(150, 25)
-        Me.txtTelaBurgerArquivo.AutoSize = False
+        Me.txtTelaBurgerArquivo.TextBox.MinimumSize = Me.txtTelaBurgerArquivo.Size
         Me.txtTelaBurgerArquivo.Tag = ""
         '
         'menSeparadorH2

@@ -181,6 +181,8 @@ Public Class Acessorios
         Depura(Sub() F.btnCodigoTestar.PerformClick(),
                 Sub(D As frmDebug)
                     Espera(Function() D.lstExecutar.Items.Count >= 3)
+                    ' The value boxes keep their width (Mono sizes a toolbar text box by its text).
+                    Assert.Equal(60, D.txtDebugParm1.Bounds.Width)
                     Assert.StartsWith("Debugger ready: 5 source lines", D.lstExecutar.Items(1))
                     Clica(D, D.btnDebugRunStep, "2")
                     Assert.EndsWith("PRINT AT 0, ""HELLO       22", Ultima(D))
