@@ -478,9 +478,9 @@ Partial Module modPrincipal
 
                     If Val(DadosOpc(7)) = 1 Then
 
-                        ' Option 9 picks the highlight color: 0 gives DeepSkyBlue, any other value
-                        ' White.
-                        If Val(DadosOpc(9)) = 0 Then
+                        ' The colour scheme (field 1 of the third entry) picks the highlight color:
+                        ' 0 (light) gives DeepSkyBlue, any other value White.
+                        If Val(Split(.lstParms.Items(2), ";")(1)) = 0 Then
                             item1.CurrentLineColor = Color.DeepSkyBlue
                         Else
                             item1.CurrentLineColor = Color.White

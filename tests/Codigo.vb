@@ -234,6 +234,9 @@ Public Class Codigo
         F.lstParms.Items(1) = "Geral;1;1;1;0;0;0;1;0;1"
         Try
             F.btnCodigoBreakIncluiTudo.PerformClick()
+            ' Automatic bookmarks on leave the light scheme's highlight visible.
+            modPrincipal.AtualizaOpcoes("")
+            Assert.Equal(Color.DeepSkyBlue, Ed.CurrentLineColor)
         Finally
             F.lstParms.Items(1) = Opcoes
         End Try
