@@ -70,9 +70,9 @@ Public Class frmNomeArquivo
 
                 End If
 
-                ' Opened only so the file exists before the list is reloaded; the stream is closed
-                ' at once.
-                IO.File.OpenWrite(NomeArq).Dispose()
+                ' Created empty (an existing library is overwritten) before the list is reloaded;
+                ' the stream is closed at once.
+                IO.File.Create(NomeArq).Dispose()
 
                 ' Recarrega lista de arquivos, pois um novo foi criado
                 Call ModPrincipal.SpriteLibLista()

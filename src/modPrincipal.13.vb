@@ -44,9 +44,9 @@ Partial Module modPrincipal
                             ' and starts at character 269.
                             TelaLinhaRecorte &= Mid$(TelaLinha, ((((imgInicial + indexC2 + (TelaLinhaMaximo * indexC1)) * 4) + 1)), 4)
                             If Val(opcoesSplit(0)) = 1 Then
-                                Mid$(TelaLinha, ((((imgInicial + indexC2 + (TelaLinhaMaximo * indexC1)) * 4) + 1)), 1) = .picSpriteCor2a.Tag
-                                Mid$(TelaLinha, ((((imgInicial + indexC2 + (TelaLinhaMaximo * indexC1)) * 4) + 2)), 1) = .picSpriteCor2b.Tag
-                                ' A cut cell gets the two colour tag characters followed by "00".
+                                Mid$(TelaLinha, ((((imgInicial + indexC2 + (TelaLinhaMaximo * indexC1)) * 4) + 1)), 1) = Hex(.picSpriteCor2a.Tag)
+                                Mid$(TelaLinha, ((((imgInicial + indexC2 + (TelaLinhaMaximo * indexC1)) * 4) + 2)), 1) = Hex(.picSpriteCor2b.Tag)
+                                ' A cut cell gets the two colours, a hex digit each, followed by "00".
                                 Mid$(TelaLinha, ((((imgInicial + indexC2 + (TelaLinhaMaximo * indexC1)) * 4) + 3)), 2) = "00"
                             End If
                         Next indexC2

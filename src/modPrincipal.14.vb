@@ -168,10 +168,10 @@ Partial Module modPrincipal
         If Resposta = vbNo Then Retorno = False : Exit Sub
         With frmPrincipal
             If Parm = 0 Then
-                .lstTelaBurger.Items(.cmbTelaBurgerNome.SelectedIndex) = StrDup(360, "O")
+                .lstTelaBurger.Items(.cmbTelaBurgerNome.SelectedIndex) = StrDup(360, "0")
             Else
                 For Some = 0 To 7
-                    .lstTelaBurger.Items(Some) = StrDup(360, "O")
+                    .lstTelaBurger.Items(Some) = StrDup(360, "0")
                 Next
                 .btnBurgerTelaAtalho1.Checked = False
                 .btnBurgerTelaAtalho2.Checked = False
@@ -244,8 +244,8 @@ Partial Module modPrincipal
                         ' is always "0".
                         If Atalhos(Count3) = "0" Then
                             ' Each two-digit code picks a character from Segmento, e.g. "01" → Val
-                            ' 1 → Mid(Segmento, 2, 1) = "|". Cleared cells hold "OO", and Val
-                            ' gives 0 for them, so they are written as spaces.
+                            ' 1 → Mid(Segmento, 2, 1) = "|". Empty cells hold "00", so they are
+                            ' written as spaces.
                             Mold = Mold & Mid(Segmento, Val(Mid(.lstTelaBurger.Items(Count3), Count1 + Count4, 2)) + 1, 1)
                         Else
                             Mold = Mold & Mid(Segmento, Val(Mid(.lstTelaBurgerSpriteLibTemp.Tag, Count1 + Count4, 2)) + 1, 1)

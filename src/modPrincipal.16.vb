@@ -38,10 +38,15 @@ Partial Module modPrincipal
 
         Private Sub Processo_OutputDataReceived(sender As Object, e As System.Diagnostics.DataReceivedEventArgs) Handles Processo.OutputDataReceived
             ' Releasing the process here is what allows the next Execute call on this instance.
-            If Processo.HasExited Then
-                Processo.Dispose()
-                Processo = Nothing
-            End If
+            ' Dispose runs on the window's thread: the process is read under its lock, and a line
+            ' that the reader delivers after Dispose finds no process and is dropped.
+            SyncLock Me
+                If Processo Is Nothing Then Exit Sub
+                If Processo.HasExited Then
+                    Processo.Dispose()
+                    Processo = Nothing
+                End If
+            End SyncLock
             ' On the final callback, when the output stream closes, e.Data is Nothing, so handlers
             ' receive Nothing as the end-of-output marker.
             RaiseEvent OutputRead(e.Data)
@@ -52,12 +57,16 @@ Partial Module modPrincipal
             If Not Me.DisposedValue Then
                 If Disposing Then
                     ' Dispose other state (managed objects).
-                    If Processo IsNot Nothing Then
-                        ' After "q" the emulator may have ended without its last output clearing Processo.
-                        If Not Processo.HasExited Then Processo.Kill()
-                        Processo.Dispose()
-                        Processo = Nothing
-                    End If
+                    SyncLock Me
+                        If Processo IsNot Nothing Then
+                            ' The reading stops first, so no line of the killed emulator arrives.
+                            Processo.CancelOutputRead()
+                            ' After "q" the emulator may have ended without its last output clearing Processo.
+                            If Not Processo.HasExited Then Processo.Kill()
+                            Processo.Dispose()
+                            Processo = Nothing
+                        End If
+                    End SyncLock
                 End If
             End If
             Me.DisposedValue = True

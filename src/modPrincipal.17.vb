@@ -80,13 +80,13 @@ Partial Module modPrincipal
     '= Cores do Intellivision
     '=================================================================================================================
     Public Sub DefineCor(ByVal Indice As Integer, ByRef Nome As String, ByRef Pincel As Brush, ByRef Cor As Color)
-        ' Index 16 (the BurgerTime background) is out of the palette and comes back black.
+        ' Index 16 (the BurgerTime bonus piece) is out of the palette; white shows on the black map.
         If Indice < 0 Or Indice > 15 Then Indice = 16
         If Indice < 16 Then
             Cor = Color.FromArgb(255, Color.FromArgb(CoresValores(Indice)))
             Nome = " + SPR_" & CoresNomes(Indice)
         Else
-            Cor = Color.Black
+            Cor = Color.White
             Nome = ""
         End If
         If CoresPinceis(Indice) Is Nothing Then CoresPinceis(Indice) = New SolidBrush(Cor)

@@ -79,6 +79,7 @@ Partial Module modPrincipal
 
             Call SpriteIconeCursor()
             frmPrincipal.btnSpriteInverterCor.Enabled = False
+            Call DesHabBotoes(2)
             Exit Sub
 
         End If
@@ -231,6 +232,7 @@ Partial Module modPrincipal
             FileClose(intArquivo)
 
             .txtSpriteLibIcone.Text = "" 'força apresentar ...
+            .picSpriteLibIcone.Tag = ""
             Call SpriteLibDesenha()
 
             Call DesHabBotoes(6)
@@ -492,8 +494,9 @@ Partial Module modPrincipal
     Sub SpriteListaRefresh_Click(ByVal sender As Object, ByVal e As EventArgs)
 
 
-        ' Shows the drop-down again after the check marks change.
-        frmPrincipal.btnCodigoSpriteLista.DropDown.Show()
+        ' Shows the drop-down again after the check marks change; Mono closes it after a clicked
+        ' item's handler has run, so it is shown once that is done.
+        frmPrincipal.BeginInvoke(New MethodInvoker(AddressOf frmPrincipal.btnCodigoSpriteLista.DropDown.Show))
 
 
     End Sub

@@ -159,7 +159,7 @@ Partial Module modPrincipal
                         .Filter = ArgsCmd(1) & "|*.bin;*.int|" & ArgsCmd(2) & "|*.*"
                         .FileName = strNomeArqBin
                         If .ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
-                        Dim strNomeArqCFG As String = Replace(.FileName, ".bin", ".cfg", 1, -1, vbTextCompare)
+                        Dim strNomeArqCFG As String = IO.Path.ChangeExtension(.FileName, ".cfg")
                         My.Computer.FileSystem.CopyFile(arrArqGerados(3), .FileName, True)
                         My.Computer.FileSystem.CopyFile(arrArqGerados(4), strNomeArqCFG, True)
                     End With

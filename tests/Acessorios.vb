@@ -171,6 +171,10 @@ Public Class Acessorios
         Responde(Sub() F.btnCodigoExportar.PerformClick(), Destino)
         Assert.Equal(File.ReadAllBytes(Arquivo("Temp_IntelliTool.bin")), File.ReadAllBytes(Destino))
         Assert.Contains("$0000 - $0007 = $5000", File.ReadAllText(Arquivo("exportado.cfg")))
+        ' A .int name: the ROM under it, the .cfg beside it.
+        Responde(Sub() F.btnCodigoExportar.PerformClick(), Arquivo("jogo.int"))
+        Assert.Equal(File.ReadAllBytes(Arquivo("Temp_IntelliTool.bin")), File.ReadAllBytes(Arquivo("jogo.int")))
+        Assert.Contains("$0000 - $0007 = $5000", File.ReadAllText(Arquivo("jogo.cfg")))
     End Sub
 
     <Fact>
@@ -330,19 +334,20 @@ Public Class Acessorios
         Responde(Sub() F.btnBurgerLimpar.PerformClick(), "No")
         Assert.Contains("1", F.lstTelaBurger.Items(1))
         Responde(Sub() F.btnBurgerLimpar.PerformClick(), "Yes")
-        Assert.Equal(StrDup(360, "O"), F.lstTelaBurger.Items(1))
+        Assert.Equal(StrDup(360, "0"), F.lstTelaBurger.Items(1))
+        ' A cleared screen has no piece: Test refuses (564) and builds no ROM.
+        File.Delete(Arquivo("Temp_BT_newlevels.bin"))
+        F.txtBurgerLog.Text = ""
+        Assert.Equal({"All 8 screens need at least one piece."}, Responde(Sub() F.btnBurgerTestar.PerformClick(), "OK"))
+        Assert.Equal("", F.txtBurgerLog.Text)
+        Assert.False(File.Exists(Arquivo("Temp_BT_newlevels.bin")))
         Dim Vistos = Responde(Sub() F.btnBurgerSalvar.PerformClick(), "OK")
         Assert.EndsWith("2.", Vistos(0))
         Assert.Equal(Texto, File.ReadAllLines(Salvo))
         ' New: every screen empty, the file name gone.
         Responde(Sub() F.btnBurgerNovo.PerformClick(), "Yes")
-        Assert.All(F.lstTelaBurger.Items.Cast(Of String), Sub(t) Assert.Equal(StrDup(360, "O"), t))
+        Assert.All(F.lstTelaBurger.Items.Cast(Of String), Sub(t) Assert.Equal(StrDup(360, "0"), t))
         Assert.Equal("", F.txtTelaBurgerArquivo.Text)
-        ' A screen without any piece cannot be tested.
-        F.lstTelaBurger.Items(4) = StrDup(360, "0")
-        F.txtBurgerLog.Text = ""
-        Responde(Sub() F.btnBurgerTestar.PerformClick(), "OK")
-        Assert.Equal("", F.txtBurgerLog.Text)
     End Sub
 
     <Fact>
@@ -403,6 +408,32 @@ Public Class Acessorios
         Assert.Equal(Arquivo("roda.bin"), F.lblJzIntvTestar.Text)
         Assert.True(F.btnJzIntvTestar.Enabled And F.btnJzIntvDebug.Enabled)
         Responde(Sub() F.btnJzIntvTestar.PerformClick())
+    End Sub
+
+    ' Cancel kills the emulator while its output is still read. A line that the reader delivers
+    ' after that, on its own thread, finds nothing to do, and the program goes on.
+    <Fact>
+    Public Sub DepuradorFechadoSemQuitVariasVezes()
+        Dim F = Principal()
+        Const Oculto = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        F.tabGeral.SelectedTab = F.tabAcessorios
+        F.tabAcessoriosProgs.SelectedIndex = 3
+        File.WriteAllBytes(Arquivo("fecha.bin"), {0, 1, 2, 3})
+        Responde(Sub() F.btnJzIntvAbrir.PerformClick(), Arquivo("fecha.bin"))
+        For Vez = 1 To 5
+            Dim Executor As Object = Nothing
+            Depura(Sub() F.btnJzIntvDebug.PerformClick(),
+                   Sub(D As frmDebug)
+                       Espera(Function() D.lstExecutar.Items.Count >= 2)
+                       Executor = GetType(frmDebug).GetField("_Executor", Oculto).GetValue(D)
+                   End Sub)
+            Dim Tardia = Activator.CreateInstance(GetType(Diagnostics.DataReceivedEventArgs), Oculto, Nothing, {"> "}, Nothing)
+            Executor.GetType().GetMethod("Processo_OutputDataReceived", Oculto).Invoke(Executor, {Nothing, Tardia})
+        Next
+        Dim Limite = Now.AddSeconds(1)
+        Espera(Function() Now > Limite)
+        Dim Caixa = NovoCodigo(Programa)
+        Assert.Equal(Programa, Caixa.Text)
     End Sub
 
     <Fact>

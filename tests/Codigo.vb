@@ -318,12 +318,16 @@ Public Class Codigo
         Abre(NovoArquivo("define.bas", Nave))
         F.btnSpriteCapturar.PerformClick()
         Dim Lista = F.btnCodigoSpriteLista
+        ' The drop-down is shown again once the messages of an opening or a click are handled, as
+        ' they are between a user's clicks.
         Lista.ShowDropDown()
         Lista.DropDownItems(2).PerformClick()
+        Application.DoEvents()
         Lista.DropDownItems(0).PerformClick()
         Lista.HideDropDown()
         Assert.Equal(Join(Nave, "|"), Texto(Editor()))
         Lista.ShowDropDown()
+        Application.DoEvents()
         Lista.DropDownItems(0).PerformClick()
         Lista.HideDropDown()
         Dim Linhas = Editor().Lines
@@ -331,6 +335,32 @@ Public Class Codigo
         Assert.Equal(1, Linhas.Where(Function(l) l.Trim() = "nave:").Count())
         Assert.Contains("BITMAP ""...#....""", Linhas)
         Assert.Equal(8, Linhas.Where(Function(l) l.StartsWith("BITMAP")).Count())
+    End Sub
+
+    ' C15 with a real click on a tab's item: the drop-down shows again with that tab left out, and
+    ' Insert writes only the checked tabs.
+    <Fact>
+    Public Sub InsereSoAsAbasMarcadas()
+        Recomeca()
+        Dim F = Principal()
+        Abre(NovoArquivo("abas.bas", "a:", Nave(3), "", "b:", Nave(4), "", "c:", Nave(5), ""))
+        F.btnSpriteCapturar.PerformClick()
+        Dim Lista = F.btnCodigoSpriteLista
+        Lista.ShowDropDown()
+        Dim Item = Lista.DropDownItems(5)
+        Dim Ponto As New MouseEventArgs(MouseButtons.Left, 1, Item.Bounds.X + 5, Item.Bounds.Y + 5, 0)
+        For Each Evento In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
+            Invoca(Lista.DropDown, Evento, Ponto)
+        Next
+        Espera(300)
+        Assert.True(Lista.DropDown.Visible)
+        Assert.Equal({True, False, True}, Lista.DropDownItems.Cast(Of ToolStripItem).Skip(4).Select(Function(i) CType(i, ToolStripMenuItem).Checked))
+        Lista.DropDownItems(0).PerformClick()
+        Lista.HideDropDown()
+        Dim Linhas = Editor().Lines
+        Assert.Equal({"DEFINE 0,1, a: WAIT", "DEFINE 1,1, c: WAIT"}, Linhas.Where(Function(l) l.StartsWith("DEFINE")))
+        ' The checked tabs' blocks take the place of their code; b's is left as it was.
+        Assert.Equal(16, Linhas.Where(Function(l) l.StartsWith("BITMAP")).Count())
     End Sub
 
     ' C16: the SPRITE statement from the icon, colour and options picked in frmSpriteEscolha; no

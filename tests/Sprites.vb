@@ -179,6 +179,8 @@ Public Class Sprites
             Clica(Coluna)
             Assert.Equal("", Icones().Tag)
             Assert.False(F.btnSpriteInverterCor.Enabled)
+            ' The buttons that act on the selection go off with it.
+            Assert.False(F.btnSpriteExclui.Enabled Or F.btnSpriteDuplica.Enabled Or F.btnSpriteSubir.Enabled Or F.btnSpriteDescer.Enabled Or F.btnSpriteMover.Enabled)
         Next
     End Sub
 
@@ -399,6 +401,8 @@ Public Class Sprites
         Try
             Assert.True(Biblioteca(F, "intellitool.tls").Checked)
             Assert.True(F.lstSpriteLibTemp.Items.Count > 0)
+            ' Icon 11 selected; the library chosen below has no icons.
+            Mouse(F.picSpriteLibIcone, MouseButtons.Left, 3 * 54 + 10, 54 + 10)
             Responde(Sub() F.btnSpriteLibLibsNova.PerformClick(), NomeArquivo("na:va"))
             Assert.True(File.Exists(Arquivo("nava.tls")))
             Assert.True(F.Enabled)
@@ -406,9 +410,17 @@ Public Class Sprites
             Responde(Sub() F.btnSpriteLibLibsNova.PerformClick(), NomeArquivo("nava.tls"), "No",
                      New Action(Of Form)(Sub(d) CType(d, frmNomeArquivo).btnSpriteSair.PerformClick()))
             Assert.True(F.Enabled)
+            ' Yes empties it.
+            File.WriteAllText(Arquivo("nava.tls"), "velho;1")
+            Responde(Sub() F.btnSpriteLibLibsNova.PerformClick(), NomeArquivo("nava"), "Yes")
+            Assert.Equal(0, New FileInfo(Arquivo("nava.tls")).Length)
             Responde(Sub() Biblioteca(F, "nava.tls").PerformClick())
             Assert.Equal(0, F.lstSpriteLibTemp.Items.Count)
             Assert.False(Biblioteca(F, "intellitool.tls").Checked)
+            ' Back on the page, the new library shows with no icon selected.
+            F.tabSpriteTela.SelectedIndex = 0
+            F.tabSpriteTela.SelectedIndex = 1
+            Assert.Equal("", F.picSpriteLibIcone.Tag)
         Finally
             Responde(Sub() Biblioteca(F, "intellitool.tls").PerformClick())
         End Try
@@ -579,11 +591,12 @@ Public Class Sprites
         Pinta(F, 1, 0)
         Pinta(F, 1, 2)
         Assert.Equal("00007103", Celula(F, 1, 0) & Celula(F, 1, 2))
-        ' A cut leaves the colours of the buttons and no card.
+        ' A cut leaves the colours of the buttons (here 7 on 12), a hex digit each, and no card.
+        Mouse(F.picSpriteCor, MouseButtons.Right, 4 * 20 + 5, 20 + 5)
         F.btnTelaEdicaoRecortar.PerformClick()
         Pinta(F, 1, 2)
         Pinta(F, 1, 2)
-        Assert.Equal("7100", Celula(F, 1, 2))
+        Assert.Equal("7C00", Celula(F, 1, 2))
         Assert.Equal("", F.btnTelaEdicaoOpcoes.Tag)
     End Sub
 

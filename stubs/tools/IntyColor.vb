@@ -2,14 +2,16 @@
 ' into 8x8 tiles, gives each tile the nearest Intellivision colours (background = its most used one,
 ' foreground = the next), one GRAM card per distinct pattern from card N (-oN), and writes out.bas
 ' with a "bitmaps_0" block (DATA, or BITMAP with -i; DECLE in assembler without -b) and a "cards"
-' block of Foreground/Background screen words. -fx/-fy flip the picture, -n adds a program that shows
-' it, -p prints the card map, -r writes the picture as converted. Output line 2 starts with "Used".
+' block of Foreground/Background screen words. -fx/-fy flip the picture, -n leaves out the program that
+' shows it, -p prints the card map, -r writes the picture as converted. Output line 1 is the heading,
+' on every path; line 2 starts with "Used" on success.
 Partial Module Principal
 
     Private ReadOnly CoresInty() As Integer = {&HC0005, &H2DFF, &HFF3D10, &HC9CFAB, &H386B3F, &HA756, &HFAEA50, &HFFFCFF, &HBDACC8, &H24B8FF, &HFFB41F, &H546E00, &HFF4E57, &HA496FF, &H75CC80, &HB51A58}
 
     Function IntyColorConverte(Args As List(Of String)) As Integer
         Dim Opcoes As New List(Of String), Relatorio As String = Nothing, Deslocamento As Integer, Arqs As New List(Of String)
+        Console.WriteLine("IntyColor stand-in: BMP to Intellivision cards")
         For i = 0 To Args.Count - 1
             If Args(i) = "-r" And i + 1 < Args.Count Then
                 i += 1 : Relatorio = Caminho(Args(i))
@@ -27,7 +29,6 @@ Partial Module Principal
         Dim Bytes() As Byte = File.ReadAllBytes(Arqs(0))
         If Bytes.Length < 2 OrElse Bytes(0) <> AscW("B") OrElse Bytes(1) <> AscW("M") Then Console.WriteLine("Error: '" & Arqs(0) & "' is not a BMP file") : Return 1
         Dim Imagem As New Bitmap(New MemoryStream(Bytes))
-        Console.WriteLine("IntyColor stand-in: '" & Path.GetFileName(Arqs(0)) & "', " & Imagem.Width & "x" & Imagem.Height & " pixels")
         If Imagem.Width Mod 8 <> 0 Or Imagem.Height Mod 8 <> 0 Then Console.WriteLine("Error: the size is not a multiple of 8 pixels") : Return 1
         If Opcoes.Contains("-fx") Then Imagem.RotateFlip(RotateFlipType.RotateNoneFlipX)
         If Opcoes.Contains("-fy") Then Imagem.RotateFlip(RotateFlipType.RotateNoneFlipY)
@@ -63,7 +64,7 @@ Partial Module Principal
 
         Dim Bas As Boolean = Opcoes.Contains("-b"), Dados As String = If(Bas, vbTab & "DATA ", vbTab & "DECLE ")
         Dim Saida As New List(Of String) From {If(Bas, "'", ";") & " Converted from " & Path.GetFileName(Arqs(0)) & " by the IntyColor stand-in"}
-        If Opcoes.Contains("-n") Then
+        If Not Opcoes.Contains("-n") Then
             Saida.AddRange({vbTab & "MODE 1", vbTab & "WAIT", vbTab & "DEFINE " & Deslocamento & "," & Padroes.Count & ",bitmaps_0", vbTab & "WAIT",
                             vbTab & "SCREEN cards,0,0," & Colunas & "," & Linhas & "," & Colunas, "stub_loop:", vbTab & "WAIT", vbTab & "GOTO stub_loop", ""})
         End If
