@@ -256,6 +256,8 @@ Partial Public Class TabControlX
                 ' Removes the tab whose close button was clicked, which need not be the selected
                 ' tab.
                 TabPages.RemoveAt(HotTabIndex)
+                ' The last tab is gone: no hover index past the end is kept for the next click.
+                If HotTabIndex >= TabCount Then HotTabIndex = -1
                 With frmPrincipal
                     If .tabCodigo.TabCount = 0 Then DesHabBotoes(10)
 

@@ -605,8 +605,8 @@ Public Class frmDebug
             End If
             ' Val gives 0 for empty or non-numeric text, so "!" then asks for 40.
             If Opcao = "!" And Val(Parms(0)) = 0 Then Parms(0) = "40"
-            ' The count for "m" is sent in hex and the box is overwritten with it: 64 becomes 40.
-            If Opcao = "m" Then Parms(1) = Hex(Val(Parms(1))) : txtDebugParm2.Text = Parms(1)
+            ' The count for "m" is sent in hex (64 becomes 40); the box keeps it in decimal, as it is read.
+            If Opcao = "m" Then txtDebugParm2.Text = Val(Parms(1)) : Parms(1) = Hex(Val(Parms(1)))
             ' Command and first value are joined with no space, e.g. "m1000 40".
             Processo2.StandardInput.WriteLine(Opcao & Parms(0) & " " & Parms(1))
         End If

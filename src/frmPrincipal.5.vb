@@ -458,13 +458,14 @@ Partial Public Class frmPrincipal
 
         ' BuscaInicio do output
         Dim start1 As Integer
-        ' Only the second output line is inspected. start1 is the first LF and fim2 the next, so
-        ' ret holds that line plus its LF. For "x\nUsed 3\n...", ret is "Used 3\n".
+        ' Only the second output line is inspected. start1 is the first LF and fim2 the next (an
+        ' LF is added at the end, so a one-line log gives an empty ret), so ret holds that line
+        ' plus its LF. For "x\nUsed 3\n...", ret is "Used 3\n".
         start1 = InStr(stdoutx, vbLf)
 
         ' Busca Final do output
         Dim fim2 As Integer
-        fim2 = InStr(start1 + 1, stdoutx, vbLf)
+        fim2 = InStr(start1 + 1, stdoutx & vbLf, vbLf)
 
         Dim ret As String
 
@@ -613,12 +614,6 @@ Partial Public Class frmPrincipal
             .SelectionStart = 0
             .SelectionLength = Len(.Text)
         End With
-    End Sub
-    '!!! Botão Inty Color: Parms Parms Texto: Key Press
-    Private Sub btnIntycolorParmsParmsTxt_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles btnIntycolorParmsParmsTxt.KeyPress
-        If Not Char.IsNumber(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar) Then
-            e.KeyChar = Chr(0)
-        End If
     End Sub
 
     '> Botão Inty Color: Parms Report

@@ -16,7 +16,7 @@ Partial Public Class frmPrincipal
         Else
             With lstSpriteLibTemp
                 p = 0
-                Do
+                Do While p < .Items.Count
                     ' Entries starting with "§§" are removed. After each removal p is set to -1,
                     ' so the next pass restarts at 0 instead of skipping the entry that shifted
                     ' into slot p.
@@ -25,7 +25,7 @@ Partial Public Class frmPrincipal
                         p = -1
                     End If
                     p = p + 1
-                Loop While p < .Items.Count
+                Loop
                 ' Any single "§" markers left are stripped from every entry before the list is
                 ' saved.
                 For p = 0 To .Items.Count - 1
@@ -84,7 +84,8 @@ Partial Public Class frmPrincipal
         Else
             tabSpriteIcones.Enabled = False
         End If
-        SpritePreviewPrepara(Val(Vet(2)))
+        ' With no icon selected (the tag is empty) only the overlay is drawn.
+        SpritePreviewPrepara(If(Icone.Tag = "", -1, Val(Vet(2))))
     End Sub
 
     Private Sub btnSpriteSubir_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSpriteSubir.Click

@@ -1,10 +1,5 @@
 Public Class frmSobre
 
-    Private Sub frmSobre_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is always cancelled, so only the Ok button's Dispose removes the form.
-        e.Cancel = True
-    End Sub
-
     Private Sub frmSobre_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         AtualizaRotulos(Me, 6)
     End Sub

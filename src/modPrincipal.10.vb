@@ -388,8 +388,9 @@ Partial Module modPrincipal
                 For c2 = 0 To fim2 - ini2
                     For c1 = 0 To fim1 - ini1
                         Mid(StringTela, ((inc1 + c1 + (tamX * c2)) * 4) + 3, 2) = iSprite
-                        Mid(StringTela, ((inc1 + c1 + (tamX * c2)) * 4) + 1, 2) = Hex(.picSpriteCor2a.Tag)
-                        Mid(StringTela, ((inc1 + c1 + (tamX * c2)) * 4) + 2, 2) = Hex(.picSpriteCor2b.Tag)
+                        ' The right button clears the colours too, as its single click does.
+                        Mid(StringTela, ((inc1 + c1 + (tamX * c2)) * 4) + 1, 2) = If(Botao = "R", "0", Hex(.picSpriteCor2a.Tag))
+                        Mid(StringTela, ((inc1 + c1 + (tamX * c2)) * 4) + 2, 2) = If(Botao = "R", "0", Hex(.picSpriteCor2b.Tag))
                     Next
                 Next
             End If

@@ -172,8 +172,9 @@ Partial Module modPrincipal
                     ret_string = File.ReadAllText(Arqs(1))
                     frmPrincipal.txtTilesLog1.Text = ret_string & vbCrLf
                     ret_f1 = InStr(ret_string, Chr(10))
-                    ret_f2 = InStr(ret_f1 + 1, ret_string, Chr(10))
-                    ' Takes the second line of the output, including its line feed. The run
+                    ret_f2 = InStr(ret_f1 + 1, ret_string & Chr(10), Chr(10))
+                    ' Takes the second line of the output, including its line feed (one is added
+                    ' at the end, so a one-line log gives an empty line). The run
                     ' counts as successful only if that line starts with "Used".
                     ret_string2 = Mid$(ret_string, ret_f1 + 1, ret_f2 - ret_f1)
 

@@ -64,8 +64,8 @@ Partial Module modPrincipal
                     TelaLinhaRecorteColar = Split(.btnTelaEdicaoRecortar.Tag, "|")
                     Dim indexC1 As Integer
                     Dim indexC2 As Single, indexC3 As Single
-                    ' Pasting starts from the other stored corner (a1Int, b1Int), not from the
-                    ' corner at imgInicial.
+                    ' Paste mode stores -1;-1 as the other corner, so the swap above leaves the
+                    ' clicked cell in (a1Int, b1Int): the paste starts there.
                     imgInicial = (b1Int * TelaLinhaMaximo) + a1Int
                     ' Split on the trailing "|" leaves an empty last element, so the loop stops
                     ' one short of UBound.

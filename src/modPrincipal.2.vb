@@ -75,6 +75,8 @@ Partial Module modPrincipal
         ' The stored selection is cleared and the click ends here.
         If intLin = frmPrincipal.lstSpriteCaptura.Items.Count Then
 
+            ' With the overlay on, the selection is the open sprite, which Ok and Cancelar write back.
+            If frmPrincipal.btnSpriteSobreposicao.Checked Then Exit Sub
             sprOldClick.Tag = "" '\\\\\\\\\\\\\\\\\\\\\\\\\\\\\ comando definitivo
 
             Call SpriteIconeCursor()

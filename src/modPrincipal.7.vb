@@ -188,9 +188,9 @@ Partial Module modPrincipal
         Dim Timer As Single
         Timer = DateAndTime.Timer
         With frmPrincipal
-            If .btnSpriteAbaNomeOk.Enabled = True And .tabGeral.TabIndex <> 1 Then
+            If .btnSpriteAbaNomeOk.Enabled = True And .tabGeral.SelectedIndex <> 1 Then
                 ' The tab change is refused while a confirm button is still enabled. Its buttons
-                ' flash red as a hint.
+                ' flash red as a hint. During Selecting, SelectedIndex is already the page asked for.
                 e.Cancel = True
                 .btnSpriteAbaNomeOk.BackColor = Color.Tomato
                 .btnSpriteAbaNomeCancel.BackColor = Color.Tomato

@@ -195,11 +195,14 @@ Public Class Acessorios
                     Assert.Equal("breakpoints: 1 set" & vbLf & ">> $5006 label_LOOP", Linhas(D.lstDebugBreakList))
                     Clica(D, D.btnDebugRunRun, "")
                     Assert.Equal("Hit breakpoint at $5006", Ultima(D, 1))
-                    ' Memory: 64 words (sent as 40 hex) in the Memory list, the box showing the hex.
+                    ' Memory: 64 words (sent as 40 hex) in the Memory list; the box keeps 64, so a
+                    ' second click asks for as many again (a blank row between the two).
                     Clica(D, D.btnDebugStateMemory, "5000")
-                    Assert.Equal("40", D.txtDebugParm2.Text)
+                    Assert.Equal("64", D.txtDebugParm2.Text)
                     Assert.Equal(8, D.lstDebugStateMemory.Items.Count)
                     Assert.StartsWith("5000:  004E 0065 0077 0000", D.lstDebugStateMemory.Items(0))
+                    Clica(D, D.btnDebugStateMemory)
+                    Assert.Equal(17, D.lstDebugStateMemory.Items.Count)
                     Clica(D, D.btnDebugStateUnassemble, "label_LOOP", "2")
                     Assert.Equal("$5007:  0341  GOTO loop", Ultima(D))
                     ' Quit ends the emulator; later commands are not sent, and the window closes.
@@ -241,6 +244,10 @@ Public Class Acessorios
         Responde(Sub() F.btnIntycolorIntycolor.PerformClick())
         Assert.Equal(Color.Transparent, F.tabIntycolorLog1.BackColor)
         Assert.StartsWith("Used 2 GRAM cards", F.txtIntycolorLog1.Lines(1))
+        ' The extra options box takes any key, "-" too.
+        Dim Tecla As New KeyPressEventArgs("-"c)
+        Evento(F.btnIntycolorParmsParmsTxt.TextBox, "OnKeyPress", Tecla)
+        Assert.Equal("-"c, Tecla.KeyChar)
         Dim Codigo = F.txtIntycolorLog2.Text
         Assert.Contains("bitmaps_fundo:" & vbLf & vbTab & "DATA $FFFF,$0000,$0000,$0000" & vbLf & vbTab & "DATA $0000,$0000,$0000,$0000", Codigo.Replace(vbCr, ""))
         Assert.Contains(vbLf & "fundo:" & vbLf & vbTab & "DATA $0807,$080F", Codigo.Replace(vbCr, ""))
@@ -276,6 +283,16 @@ Public Class Acessorios
         Assert.Equal(Color.Red, F.tabIntycolorLog1.BackColor)
         Assert.Contains("Error: the size is not a multiple of 8 pixels", F.txtIntycolorLog1.Text)
         Assert.Equal("anterior", F.txtIntycolorLog2.Text)
+        ' With no converter the log is one line, the command's error: red as well.
+        Dim Conversor = Path.Combine(Pasta, "prg", "intycolor.exe")
+        File.Move(Conversor, Conversor & ".x")
+        Try
+            Responde(Sub() F.btnIntycolorIntycolor.PerformClick())
+        Finally
+            File.Move(Conversor & ".x", Conversor)
+        End Try
+        Assert.Equal(Color.Red, F.tabIntycolorLog1.BackColor)
+        Assert.Contains("is not recognized", F.txtIntycolorLog1.Text)
         F.btnIntycolorLimpar.PerformClick()
     End Sub
 #End Region

@@ -143,6 +143,9 @@ Public Class Codigo
         Assert.Equal(1, F.tabCodigo.TabCount)
         Assert.Equal("um.bas", F.tabCodigo.TabPages(0).Text)
         Assert.Equal("' y" & vbCrLf & "WAIT", File.ReadAllText(Dois))
+        ' A second click there, with no mouse move, finds no tab to close.
+        Invoca(F.tabCodigo, "WndProc", Message.Create(F.tabCodigo.Handle, &H201, IntPtr.Zero, IntPtr.Zero))
+        Assert.Equal(1, F.tabCodigo.TabCount)
     End Sub
 
     ' C5: Asm marks the tab as assembly (no SPRITE insert), Bas as BASIC again.
@@ -514,10 +517,19 @@ Public Class Codigo
         End Try
     End Sub
 
-    ' G6: About, in the chosen language; Ok closes it and the window is usable again.
+    ' G6: About, in the chosen language; the close box or Ok closes it and the window is usable again.
     <Fact>
     Public Sub Sobre()
         Dim F = Principal()
+        Dim Recusado As Boolean
+        Responde(Sub() F.btnMenuSobre.PerformClick(), New Action(Of Form)(
+                 Sub(D)
+                     AddHandler D.FormClosing, Sub(s, e) Recusado = e.Cancel
+                     D.Close()
+                     If Recusado Then CType(D, frmSobre).btnSobre.PerformClick()
+                 End Sub))
+        Assert.False(Recusado)
+        Assert.True(F.Enabled)
         Dim Titulo As String = Nothing
         Responde(Sub() F.btnMenuSobre.PerformClick(), New Action(Of Form)(
                  Sub(D)

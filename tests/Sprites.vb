@@ -142,6 +142,12 @@ Public Class Sprites
         Mouse(F.tabSpriteIcones, MouseButtons.Left, 5, 5, "OnMouseDoubleClick")
         Assert.False(F.tabSpriteIcones.Enabled)
         Assert.False(F.btnSpriteAbaIncluir.Enabled)
+        ' It keeps the Sprites page, not its sub-page: the tab strip stays in view.
+        F.tabGeral.SelectedIndex = 0
+        F.tabSpriteTela.SelectedIndex = 1
+        Assert.Equal({1, 1}, {F.tabGeral.SelectedIndex, F.tabSpriteTela.SelectedIndex})
+        Assert.False(F.btnSpriteAbaExcluir.Enabled)
+        F.tabSpriteTela.SelectedIndex = 0
         F.txtSpriteAbaNome.Text = "new0"
         Responde(Sub() F.btnSpriteAbaNomeOk.PerformClick(), "OK")
         F.txtSpriteAbaNome.Text = "heroi"
@@ -339,7 +345,7 @@ Public Class Sprites
 
     <Fact>
     Public Sub SobreposicaoSoComSpriteAberto()
-        Dim F = Projeto("nave:", Linha("1"), "", Linha("11"), "")
+        Dim F = Projeto("nave:", Linha("1"), "", Linha("11"), "", "tiro:", Linha("111"), "")
         Clica(0)
         Assert.False(F.btnSpriteSobreposicao.Enabled)
         Abre(0)
@@ -347,11 +353,16 @@ Public Class Sprites
         Assert.True(F.tabSpriteIcones.Enabled)
         Clica(1)
         Assert.Equal("1;0;1;1;0;1", F.btnSpriteSobreposicao.Tag)
+        ' A click past the last icon leaves the open sprite selected.
+        Clica(5)
         Assert.Equal("0;0;0;0;0;0", Icones().Tag)
+        ' On the other tab no icon is selected: the overlay still turns off, locking the tabs.
+        F.tabSpriteIcones.SelectedIndex = 1
         F.btnSpriteSobreposicao.PerformClick()
         Assert.False(F.tabSpriteIcones.Enabled)
         ' Leaving the sprite turns the overlay off, so the next double-click opens a sprite again.
         F.btnSpriteSobreposicao.PerformClick()
+        F.tabSpriteIcones.SelectedIndex = 0
         F.btnSpriteAlteraCancel.PerformClick()
         Assert.False(F.btnSpriteSobreposicao.Checked Or F.btnSpriteSobreposicao.Enabled)
         Assert.True(F.tabSpriteIcones.Enabled)
@@ -562,6 +573,9 @@ Public Class Sprites
 
         Responde(Sub() F.btnTelaEdicaoLimpar.PerformClick(), "No")
         Assert.Equal("7103", Celula(F, 20, 0))
+        ' Shift with the right button clears the rectangle, colours too.
+        modPrincipal.TelaClick(0, 5, 5, "R", True)
+        Assert.Equal(StrDup(12, "0"), Mid(F.lstTela.Items(0), (60 + 20) * 4 + 1, 12))
         Responde(Sub() F.btnTelaEdicaoLimpar.PerformClick(), "Yes")
         Assert.Equal(StrDup(60 * 12 * 4, "0"), Split(F.lstTela.Items(0), ";")(0))
     End Sub
@@ -725,5 +739,14 @@ Public Class Sprites
         End Try
         Dim Dados = Split(Texto(F.txtTilesLog2), "Screen0:" & vbLf).Last
         Assert.StartsWith(vbTab & "DATA $4", Dados)
+        ' With no converter the log is one line, the command's error: red, and no error box.
+        Dim Conversor = Path.Combine(Pasta, "prg", "intycolor.exe")
+        File.Move(Conversor, Conversor & ".x")
+        Try
+            Responde(Sub() F.btnTelaIntycolor.PerformClick())
+        Finally
+            File.Move(Conversor & ".x", Conversor)
+        End Try
+        Assert.Equal(Color.Red, F.tabTilesLog1.BackColor)
     End Sub
 End Class
