@@ -284,13 +284,7 @@ Public Class Acessorios
         Assert.Contains("Error: the size is not a multiple of 8 pixels", F.txtIntycolorLog1.Text)
         Assert.Equal("anterior", F.txtIntycolorLog2.Text)
         ' With no converter the log is one line, the command's error: red as well.
-        Dim Conversor = Path.Combine(Pasta, "prg", "intycolor.exe")
-        File.Move(Conversor, Conversor & ".x")
-        Try
-            Responde(Sub() F.btnIntycolorIntycolor.PerformClick())
-        Finally
-            File.Move(Conversor & ".x", Conversor)
-        End Try
+        SemConversor(Sub() F.btnIntycolorIntycolor.PerformClick())
         Assert.Equal(Color.Red, F.tabIntycolorLog1.BackColor)
         Assert.Contains("is not recognized", F.txtIntycolorLog1.Text)
         F.btnIntycolorLimpar.PerformClick()

@@ -86,6 +86,19 @@ Public Module Ajuda
         Return Vistos
     End Function
 
+    ''' <summary>
+    ''' Runs Acao as Responde does, with the IntyColor converter (prg\intycolor.exe) taken away.
+    ''' </summary>
+    Public Sub SemConversor(Acao As Action)
+        Dim Conversor = Path.Combine(Arquivo("prg"), "intycolor.exe")
+        File.Move(Conversor, Conversor & ".x")
+        Try
+            Responde(Acao)
+        Finally
+            File.Move(Conversor & ".x", Conversor)
+        End Try
+    End Sub
+
     Private Function Controles(Pai As Control) As IEnumerable(Of Control)
         Return Pai.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Controles(c)))
     End Function

@@ -740,13 +740,7 @@ Public Class Sprites
         Dim Dados = Split(Texto(F.txtTilesLog2), "Screen0:" & vbLf).Last
         Assert.StartsWith(vbTab & "DATA $4", Dados)
         ' With no converter the log is one line, the command's error: red, and no error box.
-        Dim Conversor = Path.Combine(Pasta, "prg", "intycolor.exe")
-        File.Move(Conversor, Conversor & ".x")
-        Try
-            Responde(Sub() F.btnTelaIntycolor.PerformClick())
-        Finally
-            File.Move(Conversor & ".x", Conversor)
-        End Try
+        SemConversor(Sub() F.btnTelaIntycolor.PerformClick())
         Assert.Equal(Color.Red, F.tabTilesLog1.BackColor)
     End Sub
 End Class
