@@ -38,11 +38,13 @@ Public Class frmDebug
     Private Sub frmDebug_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' The close box never closes the form. It flashes the cancel button for 0.1 seconds, and
-        ' that button is the way out.
+        ' that button is the way out. The program's exit is not held up, and ends the emulator
+        ' as Cancel does. Timer goes back to 0 at midnight, which also ends the wait.
+        If e.CloseReason <> CloseReason.UserClosing Then Executor.Dispose() : Exit Sub
         e.Cancel = True
         Dim Inicio As Single = Microsoft.VisualBasic.DateAndTime.Timer()
         menDebugBotoesCancela.BackColor = Color.Tomato
-        Do While Microsoft.VisualBasic.DateAndTime.Timer < Inicio + 0.1
+        Do While Microsoft.VisualBasic.DateAndTime.Timer < Inicio + 0.1 And Microsoft.VisualBasic.DateAndTime.Timer >= Inicio
             Application.DoEvents()
         Loop
         menDebugBotoesCancela.BackColor = Color.Gainsboro
@@ -62,8 +64,9 @@ Public Class frmDebug
 
         ' Splits the command line at " -d ". For "a -d b", InStr gives 2, so the first part is "a
         ' " and the second is " -d b". Without " -d ", the first part is empty and the whole
-        ' string goes second.
-        Executor.Execute(Replace(Trim(Strings.Left(Parms, InStr(Parms, " -d "))), "\", "/"), Replace(Strings.Right(Parms, Len(Parms) - InStr(Parms, " -d ") + 1), "\", "/"))
+        ' string goes second. The program path is quoted on the command line; a file name takes
+        ' it without the quotes.
+        Executor.Execute(Replace(Replace(Trim(Strings.Left(Parms, InStr(Parms, " -d "))), "\", "/"), Chr(34), ""), Replace(Strings.Right(Parms, Len(Parms) - InStr(Parms, " -d ") + 1), "\", "/"))
 
     End Sub
 
@@ -133,8 +136,11 @@ Public Class frmDebug
             btnDebugSticGramShot.Tag = ""
             Dim Inicio As Integer = InStr(output, "'")
             Dim Fim As Integer = InStr(Inicio + 1, output, "'")
-            Dim Arquivo As String = Mid(output, Inicio + 1, Fim - Inicio - 1)
-            System.Diagnostics.Process.Start("xdg-open", Chr(34) & Application.StartupPath + "/" + Arquivo & Chr(34))
+            ' A line without the two quotes names no file.
+            If Fim > 0 Then
+                Dim Arquivo As String = Mid(output, Inicio + 1, Fim - Inicio - 1)
+                System.Diagnostics.Process.Start("xdg-open", Chr(34) & Application.StartupPath + "/" + Arquivo & Chr(34))
+            End If
         End If
 
     End Sub

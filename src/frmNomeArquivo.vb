@@ -2,9 +2,9 @@ Public Class frmNomeArquivo
 
     Private Sub frmNomeArquivo_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        ' Every close request is cancelled, so the form goes away only through the toolbar
-        ' buttons, which Dispose or Hide it.
-        e.Cancel = True
+        ' Every close request of the user is cancelled, so the form goes away only through the
+        ' toolbar buttons, which Dispose or Hide it; the program's exit is not held up.
+        e.Cancel = (e.CloseReason = CloseReason.UserClosing)
 
     End Sub
 
@@ -36,7 +36,8 @@ Public Class frmNomeArquivo
         Dim NomeArq As String
         Dim TextoMB(2) As String
 
-        Dim Proibidos As String = "\/:*?<>|"
+        ' The double quote too, which the KeyPress filter also blocks.
+        Dim Proibidos As String = "\/:*?<>|"""
 
 
         Select Case Me.Tag

@@ -288,12 +288,13 @@ menOpcoesAjudaInToolEN_Click_Error:
         'Verifica se o nome da aba foi definido; se, sim, o click serve para sair do modo de edição do nome
         If txtSpriteAbaNome.Enabled = True Then
             ' Timer counts seconds since midnight. The loop waits about 0.1 s and pumps messages
-            ' so the Tomato colour actually gets painted before it is reset.
+            ' so the Tomato colour actually gets painted before it is reset; past midnight Timer
+            ' starts again from 0, which also ends the wait.
             Dim Time As Single = Microsoft.VisualBasic.DateAndTime.Timer
             btnSpriteAbaNomeOk.BackColor = Color.Tomato
             btnSpriteAbaNomeCancel.BackColor = Color.Tomato
             'Atrasa o desligamento de modo edição do nome para que o usuário veja que foi acionado
-            Do While Microsoft.VisualBasic.DateAndTime.Timer < (Time + 0.1)
+            Do While Microsoft.VisualBasic.DateAndTime.Timer < (Time + 0.1) And Microsoft.VisualBasic.DateAndTime.Timer >= Time
                 Application.DoEvents()
             Loop
             btnSpriteAbaNomeOk.BackColor = Color.Gainsboro
@@ -354,9 +355,10 @@ menOpcoesAjudaInToolEN_Click_Error:
             Dim AnimaTempTexto As String()
             Dim AnimaTempNumero(1) As String
             EncontraPicIconeAtual(picSpriteAnimaTempPic)
-            ' An empty selection undoes the toggle above, so the timer is never started.
+            ' An empty selection undoes the toggle above, label too, so the timer is never started.
             If picSpriteAnimaTempPic.Tag = "" Then
                 rdbSpriteAnima.Checked = Not rdbSpriteAnima.Checked
+                rdbSpriteAnima.Text = "►"
                 Exit Sub 'Se a animação for vazia, sai da subrotina
             End If
             AnimaTempTexto = Split(picSpriteAnimaTempPic.Tag, ";")

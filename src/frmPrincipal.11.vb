@@ -70,9 +70,10 @@ Partial Public Class frmPrincipal
             Dim wTxt
             EncontraCaixaTxtAtual(wTxt)
             With wTxt
-                ' Numbers past the end are cut to the last line, and the box shows the number
-                ' actually used.
+                ' Numbers past the end are cut to the last line, and 0 goes to the first, and the
+                ' box shows the number actually used.
                 If Val(txtCodigoBreakLinha.Text) > .Lines.Count Then txtCodigoBreakLinha.Text = .Lines.Count
+                If Val(txtCodigoBreakLinha.Text) < 1 Then txtCodigoBreakLinha.Text = 1
                 ' The box is 1-based and Place lines are 0-based.
                 .Selection.Start = New Place(0, Val(txtCodigoBreakLinha.Text) - 1)
                 .DoSelectionVisible()

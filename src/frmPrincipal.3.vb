@@ -174,9 +174,9 @@ Partial Public Class frmPrincipal
 
         strCamposExt(1) = LCase(Trim(Strings.Right(cmbBin2RomSoft.Text, Len(cmbBin2RomSoft.Text) - InStrRev(cmbBin2RomSoft.Text, " "))))
         txtBin2RomEntrada.Text = strArquivo
-        ' The output path keeps the input path up to and including its first "." and adds the last
-        ' word of the combo. For example, C:\x\demo.bin with last word "rom" gives C:\x\demo.rom.
-        txtBin2RomSaida.Text = Strings.Left(strArquivo, InStr(strArquivo, ".")) & strCamposExt(1)
+        ' The output path is the input path with the last word of the combo as its extension.
+        ' For example, C:\x\demo.bin with last word "rom" gives C:\x\demo.rom.
+        txtBin2RomSaida.Text = IO.Path.ChangeExtension(strArquivo, strCamposExt(1))
 
         Exit Sub
 
@@ -373,7 +373,7 @@ Erro_btnBin2RomSalvar:
                     strNome = Trim(Strings.Left(strLinha, InStr(strLinha, ":") - 1))
                 Else
                     strNome = Trim(Strings.Left(Trim(strLinha), 15))
-                    If Len(strLinha) > 15 Then strNome = strNome & "..."
+                    If Len(Trim(strLinha)) > 15 Then strNome = strNome & "..."
                 End If
 
                 ' Bookmark indexes start at zero, so one is added to show editor line numbers.

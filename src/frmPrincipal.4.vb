@@ -52,13 +52,13 @@ Partial Public Class frmPrincipal
                 For iCont As Integer = 0 To caixa.Bookmarks.Count - 1
                     sLinha = caixa.Lines(caixa.Bookmarks.GetBookmark(iCont).LineIndex).ToString
                     ' A procedure line is labelled by its text before the colon. Any other line
-                    ' shows its first 15 trimmed characters, with "..." when the line is longer
-                    ' than 15.
+                    ' shows its first 15 trimmed characters, with "..." when the trimmed line is
+                    ' longer than 15.
                     If InStr(UCase(sLinha), "PROCEDURE") > 0 And InStr(UCase(sLinha), ":") > 0 Then
                         sProc = Trim(Strings.Left(sLinha, InStr(sLinha, ":") - 1))
                     Else
                         sProc = Trim(Strings.Left(Trim(sLinha), 15))
-                        If Len(sLinha) > 15 Then sProc = sProc & "..."
+                        If Len(Trim(sLinha)) > 15 Then sProc = sProc & "..."
                     End If
                     ' The line index is 0-based, so 1 is added to show the editor's line number,
                     ' zero-padded.
@@ -75,8 +75,8 @@ Partial Public Class frmPrincipal
                         ' A line counts as a procedure only if it holds "PROCEDURE", in any case,
                         ' and a colon.
                         If InStr(UCase(caixa.Lines(i).ToString), "PROCEDURE") > 0 And InStr(caixa.Lines(i).ToString, ":") > 0 Then
-                            sProc = Trim(Replace(Trim(Replace(Trim(caixa.Lines(i).ToString), "PROCEDURE", "")), ":", ""))
-                            lstTemp.Items.Add("[" & CStr(Format(i, New String("0", Len(.LinesCount + 1))) + 1) & "] " & sProc)
+                            sProc = Trim(Replace(Trim(Replace(Trim(caixa.Lines(i).ToString), "PROCEDURE", "", , , CompareMethod.Text)), ":", ""))
+                            lstTemp.Items.Add("[" & Format(i + 1, New String("0", Len(.LinesCount + 1))) & "] " & sProc)
                             caixa.Bookmarks.Add(i)
                         End If
                     Next
@@ -429,8 +429,11 @@ Partial Public Class frmPrincipal
         End With
 
         ' The format is read from the file content, not the extension, so a renamed non-bitmap is
-        ' rejected. An unreadable image raises error 7 here.
-        If System.Drawing.Image.FromFile(sArquivo).RawFormat.Guid = Bmp.Guid Then
+        ' rejected. An unreadable image raises error 7 here. The image is released at once, so
+        ' the file is not kept locked.
+        Dim Imagem As Image = System.Drawing.Image.FromFile(sArquivo)
+        Dim Formato As Guid = Imagem.RawFormat.Guid : Imagem.Dispose()
+        If Formato = Bmp.Guid Then
             picIntycolorBmp.ImageLocation = sArquivo
             ' Conversion tools are enabled only after a valid bitmap is loaded.
             btnIntycolorIntycolor.Enabled = True

@@ -142,7 +142,7 @@ Partial Public Class frmPrincipal
         Else
             ' caminho ends in "\jzintv.exe ", so Left up to InStrRev keeps the folder with its
             ' trailing backslash. For example, "C:\Lib\jzintv.exe " gives "C:\Lib\".
-            parms(7) = " --kbdhackfile=" & Microsoft.VisualBasic.Left(caminho, InStrRev(caminho, "\")) & "kbdhackfile"
+            parms(7) = " --kbdhackfile=" & Chr(34) & Microsoft.VisualBasic.Left(caminho, InStrRev(caminho, "\")) & "kbdhackfile" & Chr(34)
         End If
 
         '_   parms(8) - Modo
@@ -165,7 +165,7 @@ Partial Public Class frmPrincipal
         ElseIf cor = 2 Then
             ' CaminhoAppData is joined without a separator, so it must already end with a
             ' backslash.
-            parms(9) &= CaminhoAppData & "Grayscale.jzp"
+            parms(9) &= Chr(34) & CaminhoAppData & "Grayscale.jzp" & Chr(34)
         ElseIf cor = 3 Then
             parms(9) &= txtJzIntvPaleta3.Text
         End If
@@ -180,9 +180,10 @@ Partial Public Class frmPrincipal
         '****************************************************
         If btnJzIntvDebug.Tag <> "" Then debug = "-d "
 
-        ' caminho already ends with a space, so "-d " sits directly before the quoted ROM path.
+        ' The quoted program path is followed by a space, so "-d " sits directly before the quoted
+        ' ROM path.
         ' Unset parms entries are Nothing and concatenate as empty text.
-        parms(0) = caminho & debug & Chr(34) & lblJzIntvTestar.Text & Chr(34) & parms(1) & parms(2) & parms(3) & parms(4) & parms(5) & parms(6) & parms(7) & parms(8) & parms(9) & " -e " & Microsoft.VisualBasic.Left(caminho, InStrRev(caminho, "\")) & "exec.bin -g " & Microsoft.VisualBasic.Left(caminho, InStrRev(caminho, "\")) & "grom.bin -E " & Microsoft.VisualBasic.Left(caminho, InStrRev(caminho, "\")) & "ecs.bin " & parms(10)
+        parms(0) = Chr(34) & Trim(caminho) & Chr(34) & " " & debug & Chr(34) & lblJzIntvTestar.Text & Chr(34) & parms(1) & parms(2) & parms(3) & parms(4) & parms(5) & parms(6) & parms(7) & parms(8) & parms(9) & " -e " & Chr(34) & Microsoft.VisualBasic.Left(caminho, InStrRev(caminho, "\")) & "exec.bin" & Chr(34) & " -g " & Chr(34) & Microsoft.VisualBasic.Left(caminho, InStrRev(caminho, "\")) & "grom.bin" & Chr(34) & " -E " & Chr(34) & Microsoft.VisualBasic.Left(caminho, InStrRev(caminho, "\")) & "ecs.bin" & Chr(34) & " " & parms(10)
 
         If btnJzIntvDebug.Tag = "" Then
             ' Shell waits up to 5000 ms, then returns even if the emulator is still running.
@@ -441,7 +442,7 @@ Partial Public Class frmPrincipal
         ' cmd accepts the "> file" redirection before the command. The trailing 2>&1 sends stderr
         ' to the same file, so errors also reach the log. Argument order is exe, options, source
         ' bitmap, output .bas, then the library folder.
-        parmsIntyColor = " /c > " & Chr(34) & shells(1) & Chr(34) & " " & Chr(34) & shells(0) & Chr(34) & parmsIntyColor & " " & Chr(34) & shells(2) & Chr(34) & " " & Chr(34) & shells(3) & Chr(34) & " " & CaminhoLib & " 2>&1"
+        parmsIntyColor = " /c > " & Chr(34) & shells(1) & Chr(34) & " " & Chr(34) & shells(0) & Chr(34) & parmsIntyColor & " " & Chr(34) & shells(2) & Chr(34) & " " & Chr(34) & shells(3) & Chr(34) & " " & Chr(34) & CaminhoLib & Chr(34) & " 2>&1"
 
         outputWin = New ProcessStartInfo("cmd.exe", Replace(parmsIntyColor, "\", "/"))
         outputWin.WindowStyle = ProcessWindowStyle.Minimized

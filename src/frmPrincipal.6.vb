@@ -143,8 +143,9 @@ Partial Public Class frmPrincipal
             With lstSpriteCaptura
                 For i = 0 To .Items.Count - 1
                     ' The colour is written as two digits at positions 130 and 131, so 7 becomes
-                    ' "07". Only records whose text ends with the selected tab's name are changed.
-                    If .Items(i).EndsWith(tabSpriteIcones.TabPages(tabSpriteIcones.SelectedIndex).Text) Then Mid(lstSpriteCaptura.Items(i), 130, 2) = Format(picSpriteCor.Tag, "00")
+                    ' "07". Only records whose text ends with ";" and the selected tab's name are
+                    ' changed.
+                    If .Items(i).EndsWith(";" & tabSpriteIcones.TabPages(tabSpriteIcones.SelectedIndex).Text) Then Mid(lstSpriteCaptura.Items(i), 130, 2) = Format(picSpriteCor.Tag, "00")
                 Next
             End With
         End If

@@ -160,7 +160,7 @@ Partial Module modPrincipal
 
                     ' The redirection sends the converter's stdout and stderr into Arqs(1).
                     ' cmd.exe accepts the redirection before the command.
-                    StartPar = " /c > " & Chr(34) & Arqs(1) & Chr(34) & " " & Chr(34) & Arqs(0) & Chr(34) & StartPar & " " & Chr(34) & Arqs(2) & Chr(34) & " " & Chr(34) & Arqs(3) & Chr(34) & " " & CaminhoLib & " 2>&1"
+                    StartPar = " /c > " & Chr(34) & Arqs(1) & Chr(34) & " " & Chr(34) & Arqs(0) & Chr(34) & StartPar & " " & Chr(34) & Arqs(2) & Chr(34) & " " & Chr(34) & Arqs(3) & Chr(34) & " " & Chr(34) & CaminhoLib & Chr(34) & " 2>&1"
 
                     h_procStart = New ProcessStartInfo("cmd.exe", Replace(StartPar, "\", "/"))
                     h_procStart.WindowStyle = ProcessWindowStyle.Minimized

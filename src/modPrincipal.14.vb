@@ -40,7 +40,8 @@ Partial Module modPrincipal
 
             NumArq = FreeFile()
             FileOpen(NumArq, NomeArq, OpenMode.Input)
-            Linha(0) = LineInput(NumArq)
+            ' An empty file has no header line and is refused as any other.
+            If EOF(NumArq) Then Linha(0) = "" Else Linha(0) = LineInput(NumArq)
             ' Only files starting with one of these two header lines are accepted.
             If Trim(UCase(Linha(0))) <> ";BTLEVELEDIT" And Trim(UCase(Linha(0))) <> "; " & StrDup(52, "=") Then
                 FileClose(NumArq)
@@ -57,9 +58,9 @@ Partial Module modPrincipal
                             ' screen is not found again and is ignored.
                             Mid(Codigos(1), CodInserido, 1) = "X"
                             Linha(0) = RTrim(Right(Linha(0), Len(Linha(0)) - 2))
-                            ' A row must hold at most 18 cells after its two-character row number;
-                            ' shorter rows are padded with spaces to exactly 18.
-                            Linha(0) = Linha(0) & StrDup(18 - Len(Linha(0)), " ")
+                            ' A row holds 18 cells after its two-character row number; shorter
+                            ' rows are padded with spaces to exactly 18, and longer ones cut.
+                            Linha(0) = Left(Linha(0) & StrDup(18, " "), 18)
                             Linha(1) = Linha(0)
                             ' The digits are first swapped for letters because replacing them
                             ' straight with two-digit codes would let a later pass rewrite digits
@@ -265,6 +266,7 @@ Partial Module modPrincipal
 Fim01:
         CruzNome(0) = 553 : MensagemBusca(CruzNome(0))
         MsgBox(CruzNome(0) & Err.Number & vbCr & Err.Description, vbCritical, CruzNome(0)) : Err.Clear()
+        FileClose(NumArq)
     End Sub
     Public Sub BurgerTelaAtalhoCria()
         Dim Valor As String, Count As Integer

@@ -229,7 +229,7 @@ Partial Module modPrincipal
 
         ' cmd /c runs bt_edit with stdout and stderr sent to the .out file, which is read back as
         ' the log.
-        Str(0) = " /c > " & Parms(1) & " """ & BtnEditMap & Chr(34) & " -w """ & BtnEditInt & Chr(34) & " """ & Parms(0) & Chr(34) & " """ & Parms(2) & Chr(34) & " 2>&1"    'MontaString chamada arquivo
+        Str(0) = " /c > """ & Parms(1) & """ """ & BtnEditMap & Chr(34) & " -w """ & BtnEditInt & Chr(34) & " """ & Parms(0) & Chr(34) & " """ & Parms(2) & Chr(34) & " 2>&1"    'MontaString chamada arquivo
         Str(1) = "BT_EDIT" & vbCrLf & New String("─"c, 7)
 
         si = New ProcessStartInfo("cmd.exe", Replace(Str(0), "\", "/"))
@@ -285,21 +285,21 @@ Partial Module modPrincipal
                 ParmsCodigo = Split("0;0;;;0;0;1;0;;0;1;0;0;0;0;0;0;;", ";")
             End If
 
-            Str(0) = NomeArq & " "   'carrega String lincha JzInt
+            Str(0) = Chr(34) & NomeArq & Chr(34) & " "   'carrega String lincha JzInt
             Str(2) = ""
             ' This is the same path as Parms(2), the binary bt_edit just wrote.
             Str(1) = Chr(34) & Strings.Left(Parms(0), Len(Parms(0)) - 3) & "bin" & Chr(34)
 
             If ParmsCodigo(6) = "0" Then Str(3) = " -a0"                  'ntsc/pal, apenas para NES
 
-            Str(4) = " -z" & ParmsJzInt(1) & " -f" & ParmsJzInt(2) & " -v" & ParmsCodigo(4) & " -s" & ParmsCodigo(5) & " -e " & Strings.Left(NomeArq, InStrRev(NomeArq, "\")) & "exec.bin" 'cores do border, caminho do exec.bin
+            Str(4) = " -z" & ParmsJzInt(1) & " -f" & ParmsJzInt(2) & " -v" & ParmsCodigo(4) & " -s" & ParmsCodigo(5) & " -e " & Chr(34) & Strings.Left(NomeArq, InStrRev(NomeArq, "\")) & "exec.bin" & Chr(34) 'cores do border, caminho do exec.bin
 
-            Str(5) = " -g " & Strings.Left(NomeArq, InStrRev(NomeArq, "\")) & "grom.bin"
+            Str(5) = " -g " & Chr(34) & Strings.Left(NomeArq, InStrRev(NomeArq, "\")) & "grom.bin" & Chr(34)
 
-            Str(6) = " -E " & Strings.Left(NomeArq, InStrRev(NomeArq, "\")) & "ecs.bin"
+            Str(6) = " -E " & Chr(34) & Strings.Left(NomeArq, InStrRev(NomeArq, "\")) & "ecs.bin" & Chr(34)
 
             'carrega codigo de teclas especiais no mapa
-            If ParmsCodigo(7) = "0" Then Str(7) = "" Else Str(7) = " --kbdhackfile=" & Strings.Left(NomeArq, InStrRev(NomeArq, "\")) & "kbdhackfile"
+            If ParmsCodigo(7) = "0" Then Str(7) = "" Else Str(7) = " --kbdhackfile=" & Chr(34) & Strings.Left(NomeArq, InStrRev(NomeArq, "\")) & "kbdhackfile" & Chr(34)
 
             Str(8) = " -c" & ParmsJzInt(3)                  'teclas especiais
 

@@ -13,8 +13,8 @@ Partial Module modPrincipal
         Private WithEvents Processo As Process
 
         Public Sub Execute(filePath As String, arguments As String)
-            ' Only one process per instance; Processo is cleared only after an output line arrives
-            ' once the process has exited.
+            ' Only one process per instance; Processo is cleared when its output ends, or when an
+            ' output line arrives once the process has exited.
             If Processo IsNot Nothing Then Throw New Exception("Já está aguardando o processo")
             Processo = New Process
             Processo2 = Processo
@@ -38,11 +38,12 @@ Partial Module modPrincipal
 
         Private Sub Processo_OutputDataReceived(sender As Object, e As System.Diagnostics.DataReceivedEventArgs) Handles Processo.OutputDataReceived
             ' Releasing the process here is what allows the next Execute call on this instance.
+            ' The end of the output (e.Data Nothing) may come before HasExited turns True.
             ' Dispose runs on the window's thread: the process is read under its lock, and a line
             ' that the reader delivers after Dispose finds no process and is dropped.
             SyncLock Me
                 If Processo Is Nothing Then Exit Sub
-                If Processo.HasExited Then
+                If Processo.HasExited Or e.Data Is Nothing Then
                     Processo.Dispose()
                     Processo = Nothing
                 End If

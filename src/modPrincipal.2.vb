@@ -169,10 +169,11 @@ Partial Module modPrincipal
             End If
 
             If .btnSpriteSobreposicao.Checked Then
-                ' The picture's Tag must hold at least three fields, or indexing field 2 throws.
-                ' Val of a non-numeric field gives 0.
+                ' Field 2 of the picture's Tag is the open sprite; with an empty Tag (no icon
+                ' selected on this tab) only the overlay is drawn. Val of a non-numeric field
+                ' gives 0.
                 strArmaz = Split(sprOldClick.Tag, ";")
-                intIconesPorBanco = Val(strArmaz(2))
+                intIconesPorBanco = If(sprOldClick.Tag = "", -1, Val(strArmaz(2)))
 
                 Call SpritePreviewPrepara(intIconesPorBanco)
 
@@ -382,12 +383,14 @@ Partial Module modPrincipal
                             If Trim(UCase(.Lines(intLin1).ToString)) Like "DEFINE *" & UCase(strVAriaveis(intVar)) & "*" Then
                                 ' Takes the first argument of the existing DEFINE line (the text
                                 ' between DEFINE and the first comma) and swaps it into the first
-                                ' argument of the new DEFINE text. For example, an existing
+                                ' argument of this sprite's line of the new DEFINE text (intParam
+                                ' is where that line starts). For example, an existing
                                 ' "DEFINE 10,2, BOLA: WAIT" turns a new "DEFINE 0,3, BOLA: WAIT"
                                 ' into "DEFINE 10,3, BOLA: WAIT". A matched line with no comma
                                 ' makes Left get a negative length, which throws.
                                 strTemp = Trim(Replace(Left(UCase(.Lines(intLin1).ToString), InStr(UCase(.Lines(intLin1).ToString), ",") - 1), "DEFINE", ""))
-                                strTst = "DEFINE " & strTemp & Right(strTst, Len(strTst) - InStr(strTst, ",") + 1)
+                                intParam = InStrRev(strTst, "DEFINE ", InStr(strTst, ", " & strVAriaveis(intVar) & ": WAIT"))
+                                strTst = Left(strTst, intParam + 6) & strTemp & Mid(strTst, InStr(intParam, strTst, ","))
 
                                 If intDefStart(0) = -1 Then
                                     intDefStart(0) = intLin1
@@ -444,12 +447,19 @@ Partial Module modPrincipal
 
         With rtbSel
             If intDefCount > 0 Then
-                ' Deletes everything from the first matched DEFINE line through the last one,
-                ' including any lines between them. The caret is then left there, so the new
-                ' DEFINE lines take their place.
-                .Selection.Start = New Place(0, intDefStart(0))
-                .Selection.End = New Place(0, intDefEnd(0) + 1)
-                .SelectedText = ""
+                ' Deletes the matched DEFINE lines, from the last one up, and keeps any other
+                ' lines between them. The caret is then left at the first, so the new DEFINE
+                ' lines take its place.
+                For intLin1 = intDefEnd(0) To intDefStart(0) Step -1
+                    For intVar = 0 To UBound(strVAriaveis) - 1
+                        If Trim(UCase(.Lines(intLin1).ToString)) Like "DEFINE *" & UCase(strVAriaveis(intVar)) & "*" Then
+                            .Selection.Start = New Place(0, intLin1)
+                            .Selection.End = New Place(0, intLin1 + 1)
+                            .SelectedText = ""
+                            Exit For
+                        End If
+                    Next
+                Next
                 .Selection.Start = New Place(0, intDefStart(0))
             End If
 

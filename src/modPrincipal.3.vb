@@ -116,8 +116,9 @@ Partial Module modPrincipal
                             .lstTela.Items.Add(Pos(1))
                             Pos = Split(Pos(1), Sep)
                             ' AuxOrigin starts as ";" and gathers the fourth field of each screen
-                            ' once, giving for example ";A;B;".
-                            If InStr(AuxOrigin, Pos(3)) = 0 Then
+                            ' once, giving for example ";A;B;". The name is looked up between
+                            ' separators, so "A" is still added after "AB".
+                            If InStr(AuxOrigin, Sep & Pos(3) & Sep) = 0 Then
                                 AuxOrigin &= Pos(3) & Sep
                             End If
                         Case 5
@@ -174,7 +175,8 @@ Partial Module modPrincipal
 ErroRotina:
         Msg(0) = "553"
         MensagemBusca(Msg(0))
-        ' Any runtime error ends here and shows its number and description.
+        ' Any runtime error ends here and shows its number and description; the file is closed.
+        FileClose(ArqN)
         MsgBox(Msg(0) & Err().Number & vbCr & Err().Description, MsgBoxStyle.Critical, Msg(0))
         Err().Clear()
     End Sub

@@ -351,6 +351,7 @@ Erro:
         MensagemBusca(CampoTmp(0))
         MsgBox(CampoTmp(0) & Err.Number & Chr(13) & Err.Description, MsgBoxStyle.Critical, CampoTmp(0))
         Err.Clear()
+        FileClose(NumArq)
 
     End Sub
 

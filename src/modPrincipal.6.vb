@@ -78,7 +78,7 @@ Partial Module modPrincipal
                     strArqTemp(4) = " --title " & Chr(34) & Replace(Replace(TextBox.Parent.Text, ".bas", ""), "*", "") & Chr(34)
                 End If
                 strArqTemp(5) = strArqTemp(4) & _
-                        strArqTemp(1) & strArqTemp(2) & strArqTemp(3) & Chr(34) & arrArqGerados(0) & Chr(34) & " " & Chr(34) & arrArqGerados(2) & Chr(34) & " " & CaminhoLib
+                        strArqTemp(1) & strArqTemp(2) & strArqTemp(3) & Chr(34) & arrArqGerados(0) & Chr(34) & " " & Chr(34) & arrArqGerados(2) & Chr(34) & " " & Chr(34) & CaminhoLib & Chr(34)
                 strArqTemp(0) = strCmdBasic & strArqTemp(5)
                 sPrc = ExecutaComLog(strCmdBasic, strArqTemp(5), arrArqGerados(1))
                 sPrc.WaitForExit()  'Espera fechar o compilador BASIC
@@ -108,7 +108,7 @@ Partial Module modPrincipal
 
             'Exibe a versão do AS1600 (uma vez por seção do programa)
             If .txtCodigoLogAS1600.Tag = "" Then
-                strArqTemp(0) = " /c > " & arrArqGerados(1) & " " & strCmdAS1600 & " -v  2>&1"
+                strArqTemp(0) = " /c > " & Chr(34) & arrArqGerados(1) & Chr(34) & " " & Chr(34) & strCmdAS1600 & Chr(34) & " -v  2>&1"
                 psi = New System.Diagnostics.ProcessStartInfo("cmd.exe", Replace(strArqTemp(0), "\", "/")) : psi.WindowStyle = ProcessWindowStyle.Minimized
                 sPrc = Process.Start(psi) : sPrc.WaitForExit()
                 strArqTemp(2) = System.IO.File.ReadAllText(arrArqGerados(1))
@@ -118,10 +118,10 @@ Partial Module modPrincipal
             'AS1600 and JzIntv paths and arguments
             If (TipoTeste = 0 Or TipoTeste = 2) Then
                 'Modo debug desligado, compilação simples
-                strArqTemp(0) = " /c > " & arrArqGerados(1) & " " & strCmdAS1600 & " -o " & Chr(34) & NomeArqBin & Chr(34) & "  -l " & Chr(34) & arrScript(0) & Chr(34) & " " & Chr(34) & arrArqGerados(2) & Chr(34) & " 2>&1"
+                strArqTemp(0) = " /c > " & Chr(34) & arrArqGerados(1) & Chr(34) & " " & Chr(34) & strCmdAS1600 & Chr(34) & " -o " & Chr(34) & NomeArqBin & Chr(34) & "  -l " & Chr(34) & arrScript(0) & Chr(34) & " " & Chr(34) & arrArqGerados(2) & Chr(34) & " 2>&1"
             Else
                 'Modo debug ligado, compilação com arquivos de mapeamento de código Rmon+ (.smap) e de símbolos do emulador (.sym)
-                strArqTemp(0) = " /c > " & arrArqGerados(1) & " " & strCmdAS1600 & " -j " & Chr(34) & arrScript(1) & Chr(34) & "  -s " & Chr(34) & arrScript(2) & Chr(34) & "  -o " & Chr(34) & NomeArqBin & Chr(34) & "  -l " & Chr(34) & arrScript(0) & Chr(34) & " " & Chr(34) & arrArqGerados(2) & Chr(34) & " 2>&1"
+                strArqTemp(0) = " /c > " & Chr(34) & arrArqGerados(1) & Chr(34) & " " & Chr(34) & strCmdAS1600 & Chr(34) & " -j " & Chr(34) & arrScript(1) & Chr(34) & "  -s " & Chr(34) & arrScript(2) & Chr(34) & "  -o " & Chr(34) & NomeArqBin & Chr(34) & "  -l " & Chr(34) & arrScript(0) & Chr(34) & " " & Chr(34) & arrArqGerados(2) & Chr(34) & " 2>&1"
             End If
             psi = New System.Diagnostics.ProcessStartInfo("cmd.exe", Replace(strArqTemp(0), "\", "/")) : psi.WindowStyle = ProcessWindowStyle.Minimized
             sPrc = Process.Start(psi) : sPrc.WaitForExit()
@@ -167,7 +167,7 @@ Partial Module modPrincipal
                 End If
                 If TipoTeste = 1 Then
                     'GERA O ARQUIVO SMAP (PARA O RMON+) COM INTYSMAP
-                    strArqTemp(0) = " /c > " & arrArqGerados(1) & " " & strCaminhoSmap & " " & Chr(34) & Left(arrArqGerados(0), Len(arrArqGerados(0)) - 3) & "smap" & Chr(34) & " 2>&1"
+                    strArqTemp(0) = " /c > " & Chr(34) & arrArqGerados(1) & Chr(34) & " " & Chr(34) & strCaminhoSmap & Chr(34) & " " & Chr(34) & Left(arrArqGerados(0), Len(arrArqGerados(0)) - 3) & "smap" & Chr(34) & " 2>&1"
                     strArqTemp(1) = "INTYSMAP" & vbNewLine & New String("─"c, 8)
                     psi = New System.Diagnostics.ProcessStartInfo("cmd.exe", Replace(strArqTemp(0), "\", "/")) : psi.WindowStyle = ProcessWindowStyle.Minimized
                     sPrc = Process.Start(psi) : sPrc.WaitForExit()
@@ -192,20 +192,20 @@ Partial Module modPrincipal
                 strArqTemp(1) = System.IO.File.ReadAllText(arrArqGerados(5)) : .txtCodigoLogLST.Text = strArqTemp(1)
             End With
             If TipoTeste = 0 Then
-                strArqTemp(0) = strCaminhoJZ & " " : strArqTemp(2) = ""
+                strArqTemp(0) = Chr(34) & strCaminhoJZ & Chr(34) & " " : strArqTemp(2) = ""
             Else
-                strArqTemp(0) = strCaminhoJZ & " -d " : strArqTemp(2) = " --src-map=" & Left(arrArqGerados(0), Len(arrArqGerados(0)) - 3) & "smap --sym-file=" & Left(arrArqGerados(0), Len(arrArqGerados(0)) - 3) & "sym "
+                strArqTemp(0) = Chr(34) & strCaminhoJZ & Chr(34) & " -d " : strArqTemp(2) = " --src-map=" & Chr(34) & Left(arrArqGerados(0), Len(arrArqGerados(0)) - 3) & "smap" & Chr(34) & " --sym-file=" & Chr(34) & Left(arrArqGerados(0), Len(arrArqGerados(0)) - 3) & "sym" & Chr(34) & " "
             End If
             strArqTemp(1) = Chr(34) & arrArqGerados(3) & Chr(34)
             If strConfParms(6) = "0" Then strArqTemp(3) = " -a0" Else strArqTemp(3) = ""
-            strArqTemp(4) = " -z" & strMemParms(1) & " -f" & strMemParms(2) & " -v" & strConfParms(4) & " -s" & strConfParms(5) & " -e " & Left(strCaminhoJZ, InStrRev(strCaminhoJZ, "\")) & "exec.bin"
-            strArqTemp(5) = " -g " & Left(strCaminhoJZ, InStrRev(strCaminhoJZ, "\")) & "grom.bin"
-            If strConfParms(5) = "1" Then strArqTemp(6) = " -E " & Left(strCaminhoJZ, InStrRev(strCaminhoJZ, "\")) & "ecs.bin" Else strArqTemp(6) = ""
+            strArqTemp(4) = " -z" & strMemParms(1) & " -f" & strMemParms(2) & " -v" & strConfParms(4) & " -s" & strConfParms(5) & " -e " & Chr(34) & Left(strCaminhoJZ, InStrRev(strCaminhoJZ, "\")) & "exec.bin" & Chr(34)
+            strArqTemp(5) = " -g " & Chr(34) & Left(strCaminhoJZ, InStrRev(strCaminhoJZ, "\")) & "grom.bin" & Chr(34)
+            If strConfParms(5) = "1" Then strArqTemp(6) = " -E " & Chr(34) & Left(strCaminhoJZ, InStrRev(strCaminhoJZ, "\")) & "ecs.bin" & Chr(34) Else strArqTemp(6) = ""
             If Trim(strConfParms(7)) <> "" And .btnCodigoParmJzKeyhack.Checked = True Then
                 strCaminhoTemp = Left(TextBox.Tag, InStrRev(TextBox.Tag, "\"))      'Extrai o caminho do projeto
                 strCaminhoTemp = Right(strCaminhoTemp, Len(strCaminhoTemp) - 1)      'Compatibiliza o caminho do projeto com o arquivo de keyhack
                 If System.IO.File.Exists(strCaminhoTemp & strConfParms(7)) Then
-                    strArqTemp(7) = " --kbdhackfile=" & strCaminhoTemp & strConfParms(7)
+                    strArqTemp(7) = " --kbdhackfile=" & Chr(34) & strCaminhoTemp & strConfParms(7) & Chr(34)
                 Else
                     ArgsCmd(0) = "547" : MensagemBusca(ArgsCmd(0)) : MsgBox(ArgsCmd(0) & vbCr & strCaminhoTemp & strConfParms(7), MsgBoxStyle.Critical, "")
                 End If
@@ -218,7 +218,7 @@ Partial Module modPrincipal
             Select Case strMemParms(5)
                 Case 0 : strArqTemp(9) = strArqTemp(9) & "default_ntsc"
                 Case 1 : strArqTemp(9) = strArqTemp(9) & "default_pal"
-                Case 2 : strArqTemp(9) = strArqTemp(9) & CaminhoAppData & "Grayscale.jzp"
+                Case 2 : strArqTemp(9) = strArqTemp(9) & Chr(34) & CaminhoAppData & "Grayscale.jzp" & Chr(34)
                 Case 3 : strArqTemp(9) = strArqTemp(9) & strMemParms(6)
             End Select
             strArqTemp(0) = strArqTemp(0) & strArqTemp(1) & strArqTemp(2) & strArqTemp(3) & strArqTemp(4) & strArqTemp(5) & strArqTemp(6) & strArqTemp(7) & strArqTemp(8) & strArqTemp(9)
@@ -238,7 +238,7 @@ Partial Module modPrincipal
             strArqTemp(10) = strArqTemp(10) & strArqTemp(0) & vbNewLine & vbNewLine
         End With
 Finaliza:
-        strArqTemp(10) = Trim(Replace(Replace(strArqTemp(10), " /c > ", ""), " 2>&1", "")) : strArqTemp(10) = Trim(Replace(strArqTemp(10), arrArqGerados(1) & " ", "")) : frmPrincipal.txtCodigoLogPath.Text = strArqTemp(10)
+        strArqTemp(10) = Trim(Replace(Replace(strArqTemp(10), " /c > ", ""), " 2>&1", "")) : strArqTemp(10) = Trim(Replace(strArqTemp(10), Chr(34) & arrArqGerados(1) & Chr(34) & " ", "")) : frmPrincipal.txtCodigoLogPath.Text = strArqTemp(10)
         Exit Sub
 Mensagens:
         ArgsCmd(0) = "553"

@@ -98,9 +98,9 @@ Partial Module modPrincipal
                             ' file.
                             If UCase(aIncludeTxt(0)) = UCase(.tabCodigo.TabPages(a).Text) Or UCase(aIncludeTxt(0)) = UCase(aIncludeTxt(1)) Then
                                 ' Removes the include line; the tab's text is then inserted in its
-                                ' place.
+                                ' place. The last line has no next line, so its own text is selected.
                                 .txtCodigoTemp.Selection.Start = New Place(0, i)
-                                .txtCodigoTemp.Selection.End = New Place(0, i + 1)
+                                .txtCodigoTemp.Selection.End = If(i < .txtCodigoTemp.LinesCount - 1, New Place(0, i + 1), New Place(Len(.txtCodigoTemp.Lines(i).ToString), i))
                                 .txtCodigoTemp.SelectedText = ""
                                 If InStr(LCase(aIncludeTxt(0)), ".asm") > 0 Then
                                     Arquivo = ""
@@ -168,8 +168,8 @@ Partial Module modPrincipal
         Dim i As Integer
         With frmPrincipal.lstSpriteCaptura
             For i = 0 To .Items.Count - 1
-                ' A list item belongs to a tab when its text ends with the tab name.
-                If .Items(i).EndsWith(AbaDestino) = True Then vQtSprites = vQtSprites + 1
+                ' A list item belongs to a tab when its text ends with ";" and the tab name.
+                If .Items(i).EndsWith(";" & AbaDestino) = True Then vQtSprites = vQtSprites + 1
             Next
             vQtSprites = vQtSprites + QtInserir
             ' At most 16 sprites per tab, counting the ones about to be added.
@@ -189,34 +189,36 @@ Partial Module modPrincipal
         Timer = DateAndTime.Timer
         With frmPrincipal
             If .btnSpriteAbaNomeOk.Enabled = True And .tabGeral.SelectedIndex <> 1 Then
-                ' The tab change is refused while a confirm button is still enabled. Its buttons
-                ' flash red as a hint. During Selecting, SelectedIndex is already the page asked for.
+                ' The tab change is refused while a confirm button is still enabled, unless it
+                ' enters the page of that edit. Its buttons flash red as a hint. During Selecting,
+                ' SelectedIndex is already the page asked for.
                 e.Cancel = True
                 .btnSpriteAbaNomeOk.BackColor = Color.Tomato
                 .btnSpriteAbaNomeCancel.BackColor = Color.Tomato
                 ' All three blocks time from the same start, so once one flash has waited 0.1 s,
-                ' the later ones pass almost at once.
-                Do While Microsoft.VisualBasic.DateAndTime.Timer < Timer + 0.1
+                ' the later ones pass almost at once. Timer goes back to 0 at midnight, which
+                ' also ends the wait.
+                Do While Microsoft.VisualBasic.DateAndTime.Timer < Timer + 0.1 And Microsoft.VisualBasic.DateAndTime.Timer >= Timer
                     Application.DoEvents()
                 Loop
                 .btnSpriteAbaNomeOk.BackColor = Color.Gainsboro
                 .btnSpriteAbaNomeCancel.BackColor = Color.Gainsboro
             End If
-            If .btnSpriteAlteraOk.Enabled = True And .tabSpriteTela.TabIndex <> 0 Then
+            If .btnSpriteAlteraOk.Enabled = True And (.tabGeral.SelectedIndex <> 1 Or .tabSpriteTela.SelectedIndex <> 0) Then
                 e.Cancel = True
                 .btnSpriteAlteraOk.BackColor = Color.Tomato
                 .btnSpriteAlteraCancel.BackColor = Color.Tomato
-                Do While Microsoft.VisualBasic.DateAndTime.Timer < Timer + 0.1
+                Do While Microsoft.VisualBasic.DateAndTime.Timer < Timer + 0.1 And Microsoft.VisualBasic.DateAndTime.Timer >= Timer
                     Application.DoEvents()
                 Loop
                 .btnSpriteAlteraOk.BackColor = Color.Gainsboro
                 .btnSpriteAlteraCancel.BackColor = Color.Gainsboro
             End If
-            If .btnSpriteLibOk.Enabled = True And .tabSpriteTela.TabIndex <> 1 Then
+            If .btnSpriteLibOk.Enabled = True And (.tabGeral.SelectedIndex <> 1 Or .tabSpriteTela.SelectedIndex <> 1) Then
                 e.Cancel = True
                 .btnSpriteLibOk.BackColor = Color.Tomato
                 .btnSpriteLibCancelar.BackColor = Color.Tomato
-                Do While Microsoft.VisualBasic.DateAndTime.Timer < Timer + 0.1
+                Do While Microsoft.VisualBasic.DateAndTime.Timer < Timer + 0.1 And Microsoft.VisualBasic.DateAndTime.Timer >= Timer
                     Application.DoEvents()
                 Loop
                 .btnSpriteLibOk.BackColor = Color.Gainsboro

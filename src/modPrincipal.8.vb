@@ -120,11 +120,12 @@ Partial Module modPrincipal
                 If SpriteAnt = True And _
                     (Trim(.Lines(SpriteContador).ToString) = "" Or _
                     SpriteContador = .LinesCount - 1 Or _
-                    Len(SpriteLinha(0)) = 64) Then
-                    ' A sprite closes on a blank line, on the last line, or when a data line has
-                    ' just produced 64 bits. It is then padded with zeros to 128 characters, which
-                    ' is 16 rows of 8. A single data line therefore fills only the top half.
-                    SpriteLinha(1) = SpriteLinha(1) & New String("0", 128 - Len(SpriteLinha(1))) 'completa sprite quando faltar dados
+                    Len(SpriteLinha(0)) = 64 Or Len(SpriteLinha(1)) >= 128) Then
+                    ' A sprite closes on a blank line, on the last line, when a data line has just
+                    ' produced 64 bits, or once it holds 16 rows, so further rows start the next
+                    ' sprite. It is then padded with zeros to (or cut at) 128 characters, which is
+                    ' 16 rows of 8. A single data line therefore fills only the top half.
+                    SpriteLinha(1) = Strings.Left(SpriteLinha(1) & New String("0", 128), 128) 'completa sprite quando faltar dados
                     SpriteIconeConstante(1)
                     If Origem = 0 Then
                         ' Item layout: characters 1-128 are pixels, 129 is ";", and 130-131 are

@@ -391,10 +391,11 @@ Partial Module modPrincipal
             .tabSpriteIcones.SelectedTab.Tag = Val(.tabSpriteIcones.SelectedTab.Tag) + 1
             NumSprite += 1
             .lstSpriteCaptura.Items.Add("")
-            ' With only the new item, there is nothing to shift, and the guard keeps K - 1 from
-            ' going below 0.
+            ' The entries from the new position on move down one, and the new position keeps a
+            ' copy of a neighbour until the caller writes the new entry at NumSprite - 1. With only
+            ' the new item, there is nothing to shift; K stops at 1, as there is no entry above 0.
             If .lstSpriteCaptura.Items.Count > 1 Then
-                For K = .lstSpriteCaptura.Items.Count - 1 To NumSprite - 1 Step -1
+                For K = .lstSpriteCaptura.Items.Count - 1 To Math.Max(NumSprite - 1, 1) Step -1
                     .lstSpriteCaptura.Items(K) = .lstSpriteCaptura.Items(K - 1)
                 Next
             End If

@@ -126,7 +126,16 @@ Public Class Acessorios
         Assert.Contains("$0000 - $0007 = $5000 - 5007 [7]", F.txtCodigoLogCFG.Text)
         ' The last command is the emulator's, with the program and the BIOS files.
         Dim Comandos() As String = Split(F.txtCodigoLogPath.Text, vbNewLine & vbNewLine)
-        Assert.Matches("jzintv\.exe ""[^""]*Temp_IntelliTool\.bin"" -z1 -f0 -v0 -s0 -e .*exec\.bin -g .*grom\.bin -c0 --gfx-palette=default_ntsc$", Comandos(2))
+        Assert.Matches("jzintv\.exe"" ""[^""]*Temp_IntelliTool\.bin"" -z1 -f0 -v0 -s0 -e ""[^""]*exec\.bin"" -g ""[^""]*grom\.bin"" -c0 --gfx-palette=default_ntsc$", Comandos(2))
+        ' An INCLUDE of an open tab on the last line: that tab's code takes its place.
+        File.WriteAllText(Arquivo("sub.bas"), "PRINT AT 20, ""OI""")
+        NovoCodigo(Programa & "INCLUDE ""sub.bas""")
+        Responde(Sub() modPrincipal.CriaTab("sub.bas", Arquivo("sub.bas").Replace("/", "\")))
+        F.tabCodigo.SelectedIndex = 0
+        Responde(Sub() F.btnCodigoTestar.PerformClick())
+        Dim Compilado = File.ReadAllText(Arquivo("Temp_IntelliTool.bas"))
+        Assert.Contains("PRINT AT 20, ""OI""", Compilado)
+        Assert.DoesNotContain("INCLUDE", Compilado)
     End Sub
 
     <Fact>

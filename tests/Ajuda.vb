@@ -13,7 +13,8 @@ Public Module Ajuda
         If Not Iniciado Then
             Iniciado = True
             Dim Origem As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
-            Pasta = Path.Combine(Path.GetTempPath(), "IntelliTool-" & Guid.NewGuid().ToString("N"))
+            ' A space in the folder's name (as in a user's name) reaches the tools' command lines.
+            Pasta = Path.Combine(Path.GetTempPath(), "Intelli Tool-" & Guid.NewGuid().ToString("N"))
             For Each Arq In Directory.GetFiles(Origem, "*", SearchOption.AllDirectories).Where(Function(a) Not a.EndsWith(".dll") And Not a.EndsWith(".pdb"))
                 Dim Destino = Path.Combine(Pasta, Arq.Substring(Origem.Length + 1))
                 Directory.CreateDirectory(Path.GetDirectoryName(Destino))

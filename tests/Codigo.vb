@@ -338,6 +338,17 @@ Public Class Codigo
         Assert.Equal(1, Linhas.Where(Function(l) l.Trim() = "nave:").Count())
         Assert.Contains("BITMAP ""...#....""", Linhas)
         Assert.Equal(8, Linhas.Where(Function(l) l.StartsWith("BITMAP")).Count())
+
+        ' Two sprites, each with its DEFINE line: each keeps its own start, and the code between
+        ' the two lines stays.
+        Abre(NovoArquivo("dois.bas", "DEFINE 5,1, nave: WAIT", "x = 1", "DEFINE 9,1, tiro: WAIT", "nave:", Nave(3), "", "tiro:", Nave(4), ""))
+        Responde(Sub() F.btnSpriteCapturar.PerformClick(), "Yes")
+        Lista.ShowDropDown()
+        Application.DoEvents()
+        Lista.DropDownItems(0).PerformClick()
+        Lista.HideDropDown()
+        Linhas = Editor().Lines
+        Assert.Equal({"DEFINE 5,1, nave: WAIT", "DEFINE 9,1, tiro: WAIT", "x = 1"}, Linhas.Take(3))
     End Sub
 
     ' C15 with a real click on a tab's item: the drop-down shows again with that tab left out, and
@@ -413,7 +424,10 @@ Public Class Codigo
         Responde(Sub() F.menArqProjetoFechar.PerformClick(), "Yes")
         Assert.Equal("IntelliTool", F.Text)
         Assert.Equal(0, F.tabCodigo.TabCount)
+        ' Two screens, the second one's name inside the first one's: both are listed.
+        File.AppendAllLines(Projeto, {"04|" & StrDup(240, "0000") & ";20;12;Fundo2", "04|" & StrDup(240, "0000") & ";20;12;Fundo", "05|" & StrDup(240, "0"), "05|" & StrDup(240, "0")})
         Recente.PerformClick()
+        Assert.Equal({"Fundo2", "Fundo"}, F.cmbTelaNome.Items.Cast(Of String))
         Assert.Equal("IntelliTool - jogo.itt", F.Text)
         Assert.Equal("proj.bas", F.tabCodigo.SelectedTab.Text)
         Assert.Equal({1}, Marcas(Editor()))

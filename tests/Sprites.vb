@@ -129,6 +129,11 @@ Public Class Sprites
         Ed.Text = "muitos:" & vbCrLf & String.Join(vbCrLf, Enumerable.Repeat(Linha("1") & vbCrLf, 17))
         Responde(Sub() F.btnSpriteCapturar.PerformClick(), "Yes", "OK")
         Assert.Equal(16, F.lstSpriteCaptura.Items.Count)
+        ' With no blank line, a sprite ends at 16 rows and the next rows start another.
+        Ed.Text = "longo:" & vbCrLf & String.Join(vbCrLf, Enumerable.Repeat(Linha("10000000"), 24))
+        Responde(Sub() F.btnSpriteCapturar.PerformClick(), "Yes")
+        Dim Linhas = String.Concat(Enumerable.Repeat("10000000", 8))
+        Assert.Equal({Linhas & Linhas, Linhas & StrDup(64, "0")}, {Pixels(F, 0), Pixels(F, 1)})
     End Sub
 
     <Fact>
@@ -316,6 +321,12 @@ Public Class Sprites
         Assert.Equal({"1", "2"}, F.tabSpriteIcones.TabPages.Cast(Of TabPage).Select(Function(t) CStr(t.Tag)))
         Assert.Equal("11000000", Strings.Left(Pixels(F, 2), 8))
         Assert.EndsWith(";tiro", F.lstSpriteCaptura.Items(2))
+        ' With its last sprite moved, the first tab takes a new one at the top of the list.
+        Clica(0)
+        Responde(Sub() F.btnSpriteMover.DropDownItems(0).PerformClick())
+        Responde(Sub() F.btnSpriteInclui.PerformClick())
+        Assert.Equal({"1", "3"}, F.tabSpriteIcones.TabPages.Cast(Of TabPage).Select(Function(t) CStr(t.Tag)))
+        Assert.EndsWith(";nave", F.lstSpriteCaptura.Items(0))
     End Sub
 
     <Fact>
@@ -356,8 +367,11 @@ Public Class Sprites
         ' A click past the last icon leaves the open sprite selected.
         Clica(5)
         Assert.Equal("0;0;0;0;0;0", Icones().Tag)
-        ' On the other tab no icon is selected: the overlay still turns off, locking the tabs.
+        ' On the other tab no icon is selected: a click there picks the icon laid over the open
+        ' sprite, and the overlay still turns off, locking the tabs.
         F.tabSpriteIcones.SelectedIndex = 1
+        Clica(0)
+        Assert.Equal("0;0;2;0;0;2", F.btnSpriteSobreposicao.Tag)
         F.btnSpriteSobreposicao.PerformClick()
         Assert.False(F.tabSpriteIcones.Enabled)
         ' Leaving the sprite turns the overlay off, so the next double-click opens a sprite again.

@@ -15,7 +15,7 @@ Partial Module Principal
                 Arqs.Add(Caminho(Args(i)))
             End If
         Next
-        If Arqs.Count < 2 Then
+        If Arqs.Count < 2 Or Arqs.Count > 3 Then
             Console.WriteLine("Usage: intybasic [--title title] [--jlp] [--cc3] infile.bas outfile.asm [library_path]")
             Return 1
         End If

@@ -25,7 +25,7 @@ Partial Module Principal
                 Arqs.Add(Caminho(Args(i)))
             End If
         Next
-        If Arqs.Count < 2 Then Console.WriteLine("Usage: intycolor [-b] [-i] [-p] [-n] [-fx] [-fy] [-oN] [-r report.bmp] image.bmp output.bas [library]") : Return 1
+        If Arqs.Count < 2 Or Arqs.Count > 3 Then Console.WriteLine("Usage: intycolor [-b] [-i] [-p] [-n] [-fx] [-fy] [-oN] [-r report.bmp] image.bmp output.bas [library]") : Return 1
         Dim Bytes() As Byte = File.ReadAllBytes(Arqs(0))
         If Bytes.Length < 2 OrElse Bytes(0) <> AscW("B") OrElse Bytes(1) <> AscW("M") Then Console.WriteLine("Error: '" & Arqs(0) & "' is not a BMP file") : Return 1
         Dim Imagem As New Bitmap(New MemoryStream(Bytes))
