@@ -3,13 +3,13 @@ Public Class frmBusca
         ' Closing from the title bar is always cancelled and only flashes the cancel button red
         ' for about a tenth of a second; the dialog goes away only through Dispose. The
         ' program's exit is not held up. Timer goes back to 0 at midnight, which also ends the
-        ' wait.
+        ' wait (the Single start may be rounded a little past Timer).
         If e.CloseReason <> CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Dim sngTempo As Single
         sngTempo = Microsoft.VisualBasic.DateAndTime.Timer
         menBotoesBuscaCancela.BackColor = Color.Tomato
-        Do Until Microsoft.VisualBasic.DateAndTime.Timer >= sngTempo + 0.1 Or Microsoft.VisualBasic.DateAndTime.Timer < sngTempo
+        Do Until Microsoft.VisualBasic.DateAndTime.Timer >= sngTempo + 0.1 Or Microsoft.VisualBasic.DateAndTime.Timer < sngTempo - 0.1
             Application.DoEvents()
         Loop
         menBotoesBuscaCancela.BackColor = Color.Gainsboro

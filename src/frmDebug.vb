@@ -39,12 +39,13 @@ Public Class frmDebug
 
         ' The close box never closes the form. It flashes the cancel button for 0.1 seconds, and
         ' that button is the way out. The program's exit is not held up, and ends the emulator
-        ' as Cancel does. Timer goes back to 0 at midnight, which also ends the wait.
+        ' as Cancel does. Timer goes back to 0 at midnight, which also ends the wait (the Single
+        ' start may be rounded a little past Timer).
         If e.CloseReason <> CloseReason.UserClosing Then Executor.Dispose() : Exit Sub
         e.Cancel = True
         Dim Inicio As Single = Microsoft.VisualBasic.DateAndTime.Timer()
         menDebugBotoesCancela.BackColor = Color.Tomato
-        Do While Microsoft.VisualBasic.DateAndTime.Timer < Inicio + 0.1 And Microsoft.VisualBasic.DateAndTime.Timer >= Inicio
+        Do While Microsoft.VisualBasic.DateAndTime.Timer < Inicio + 0.1 And Microsoft.VisualBasic.DateAndTime.Timer > Inicio - 0.1
             Application.DoEvents()
         Loop
         menDebugBotoesCancela.BackColor = Color.Gainsboro

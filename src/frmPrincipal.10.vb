@@ -289,12 +289,13 @@ menOpcoesAjudaInToolEN_Click_Error:
         If txtSpriteAbaNome.Enabled = True Then
             ' Timer counts seconds since midnight. The loop waits about 0.1 s and pumps messages
             ' so the Tomato colour actually gets painted before it is reset; past midnight Timer
-            ' starts again from 0, which also ends the wait.
+            ' starts again from 0, which also ends the wait (the Single start may be rounded a
+            ' little past Timer).
             Dim Time As Single = Microsoft.VisualBasic.DateAndTime.Timer
             btnSpriteAbaNomeOk.BackColor = Color.Tomato
             btnSpriteAbaNomeCancel.BackColor = Color.Tomato
             'Atrasa o desligamento de modo edição do nome para que o usuário veja que foi acionado
-            Do While Microsoft.VisualBasic.DateAndTime.Timer < (Time + 0.1) And Microsoft.VisualBasic.DateAndTime.Timer >= Time
+            Do While Microsoft.VisualBasic.DateAndTime.Timer < (Time + 0.1) And Microsoft.VisualBasic.DateAndTime.Timer > (Time - 0.1)
                 Application.DoEvents()
             Loop
             btnSpriteAbaNomeOk.BackColor = Color.Gainsboro

@@ -196,9 +196,9 @@ Partial Module modPrincipal
                 .btnSpriteAbaNomeOk.BackColor = Color.Tomato
                 .btnSpriteAbaNomeCancel.BackColor = Color.Tomato
                 ' All three blocks time from the same start, so once one flash has waited 0.1 s,
-                ' the later ones pass almost at once. Timer goes back to 0 at midnight, which
-                ' also ends the wait.
-                Do While Microsoft.VisualBasic.DateAndTime.Timer < Timer + 0.1 And Microsoft.VisualBasic.DateAndTime.Timer >= Timer
+                ' the later ones pass almost at once. The clock goes back to 0 at midnight, which
+                ' also ends the wait (the Single start may be rounded a little past it).
+                Do While Microsoft.VisualBasic.DateAndTime.Timer < Timer + 0.1 And Microsoft.VisualBasic.DateAndTime.Timer > Timer - 0.1
                     Application.DoEvents()
                 Loop
                 .btnSpriteAbaNomeOk.BackColor = Color.Gainsboro
@@ -208,7 +208,7 @@ Partial Module modPrincipal
                 e.Cancel = True
                 .btnSpriteAlteraOk.BackColor = Color.Tomato
                 .btnSpriteAlteraCancel.BackColor = Color.Tomato
-                Do While Microsoft.VisualBasic.DateAndTime.Timer < Timer + 0.1 And Microsoft.VisualBasic.DateAndTime.Timer >= Timer
+                Do While Microsoft.VisualBasic.DateAndTime.Timer < Timer + 0.1 And Microsoft.VisualBasic.DateAndTime.Timer > Timer - 0.1
                     Application.DoEvents()
                 Loop
                 .btnSpriteAlteraOk.BackColor = Color.Gainsboro
@@ -218,7 +218,7 @@ Partial Module modPrincipal
                 e.Cancel = True
                 .btnSpriteLibOk.BackColor = Color.Tomato
                 .btnSpriteLibCancelar.BackColor = Color.Tomato
-                Do While Microsoft.VisualBasic.DateAndTime.Timer < Timer + 0.1 And Microsoft.VisualBasic.DateAndTime.Timer >= Timer
+                Do While Microsoft.VisualBasic.DateAndTime.Timer < Timer + 0.1 And Microsoft.VisualBasic.DateAndTime.Timer > Timer - 0.1
                     Application.DoEvents()
                 Loop
                 .btnSpriteLibOk.BackColor = Color.Gainsboro
