@@ -94,7 +94,7 @@ Partial Module modPrincipal
                                 ' bookmarked.
                                 If Val(DadosComp(9)) = 1 Then
                                     For j = 0 To AuxVar.Lines.Count - 1
-                                        If InStr(UCase(AuxVar.Lines(j).ToString), "PROCEDURE") > 0 And InStr(AuxVar.Lines(j).ToString, ":") > 0 Then
+                                        If InStr(UCase(AuxVar.Lines(j)), "PROCEDURE") > 0 And InStr(AuxVar.Lines(j), ":") > 0 Then
                                             AuxVar.Bookmarks.Add(j)
                                         End If
                                     Next
@@ -177,7 +177,7 @@ ErroRotina:
         MensagemBusca(Msg(0))
         ' Any runtime error ends here and shows its number and description; the file is closed.
         FileClose(ArqN)
-        MsgBox(Msg(0) & Err().Number & vbCr & Err().Description, MsgBoxStyle.Critical, Msg(0))
-        Err().Clear()
+        MsgBox(Msg(0) & Err.Number & vbCr & Err.Description, MsgBoxStyle.Critical, Msg(0))
+        Err.Clear()
     End Sub
 End Module

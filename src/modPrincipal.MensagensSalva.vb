@@ -1,5 +1,3 @@
-Imports LibAS1600
-Imports LibTartarugas
 Imports System.ComponentModel
 Imports System.IO
 Imports FastColoredTextBoxNS
@@ -34,7 +32,7 @@ Partial Module modPrincipal
             ' shown.
             Linha = "541"
             MensagemBusca(Linha)
-            MsgBox(Linha & Chr(13) & Arquivo, MsgBoxStyle.Critical, "Erro")
+            MsgBox(Linha & vbCr & Arquivo, MsgBoxStyle.Critical, "Erro")
         End If
 
     End Sub
@@ -140,7 +138,7 @@ Partial Module modPrincipal
 
     End Sub
 
-    Public Sub SalvaCodigo(ByRef SalvarModo As Integer, ByRef SalvarLoop As Integer)
+    Public Sub SalvaCodigo(ByRef SalvarModo As Integer, ByRef NumAba As Integer)
 
         On Error GoTo Erro
         Dim Caminho As String
@@ -155,14 +153,14 @@ Partial Module modPrincipal
         End If
 
         'Descobre aba e campo para salvar
-        If SalvarLoop = -1 Then
+        If NumAba = -1 Then
             EncontraCaixaTxtAtual(Campo)
             VarTela = frmPrincipal.tabCodigo.SelectedIndex
         Else
             ' The editor is found through the number after "txtCodigoAba" in the tab page name.
             ' For example, tab "txtCodigoAba3" uses editor "txtCodigo3".
-            Campo = frmPrincipal.Controls.Find("txtCodigo" & Val(Replace(frmPrincipal.tabCodigo.TabPages(SalvarLoop - 1).Name, "txtCodigoAba", "")), True).FirstOrDefault
-            VarTela = SalvarLoop - 1
+            Campo = frmPrincipal.Controls.Find("txtCodigo" & Val(Replace(frmPrincipal.tabCodigo.TabPages(NumAba - 1).Name, "txtCodigoAba", "")), True).FirstOrDefault
+            VarTela = NumAba - 1
         End If
 
         'Verifica se o aquivo já foi salvo, caso não salve o arquivo
@@ -200,7 +198,7 @@ Partial Module modPrincipal
 
         If SalvarModo = 1 Then
             Campo.Parent.Text = Arquivo
-            Campo.Tag = CStr(TipoArqAtual) & Caminho
+            Campo.Tag = TipoArqAtual & Caminho
         Else
             ' A "*" in the tab text marks unsaved changes.
             Campo.Parent.Text = Replace(Campo.Parent.Text, "*", "")
@@ -215,7 +213,7 @@ Partial Module modPrincipal
 Erro:
         CampoTmp(0) = "553"
         MensagemBusca(CampoTmp(0))
-        MsgBox(CampoTmp(0) & Err.Number & Chr(13) & Err.Description, MsgBoxStyle.Critical, CampoTmp(0))
+        MsgBox(CampoTmp(0) & Err.Number & vbCr & Err.Description, MsgBoxStyle.Critical, CampoTmp(0))
         Err.Clear()
 
     End Sub
@@ -349,7 +347,7 @@ Erro:
 Erro:
         CampoTmp(0) = "553"
         MensagemBusca(CampoTmp(0))
-        MsgBox(CampoTmp(0) & Err.Number & Chr(13) & Err.Description, MsgBoxStyle.Critical, CampoTmp(0))
+        MsgBox(CampoTmp(0) & Err.Number & vbCr & Err.Description, MsgBoxStyle.Critical, CampoTmp(0))
         Err.Clear()
         FileClose(NumArq)
 

@@ -12,7 +12,7 @@ Partial Module modPrincipal
     Public Sub AtualizaMenuRecentes(ByVal Parm As Integer, ByVal TituloTab As String, NomeArqBas As String)
 
         ' <-- Atualiza a lista de arquivos recentes
-        Dim Param As String = CaminhoAppData & "IntelliTool.004"
+        Dim ArqRecentes As String = CaminhoAppData & "IntelliTool.004"
         Dim IdxRecente As Integer
 
         ' Parm == 0 -> Carrega lista de recentes
@@ -30,11 +30,11 @@ Partial Module modPrincipal
 
         Dim linha As String
 
-        Const QtdeRecentes As Integer = 6
+        Const QtdeItensFixos As Integer = 6
 
         ' Recent entries start after the first 6 fixed items of each drop-down, so menu index 6 is
         ' the first (top) recent entry.
-        Dim Inicio As Integer = QtdeRecentes
+        Dim Inicio As Integer = QtdeItensFixos
 
         With frmPrincipal.menArqCodigo  'modifique somente o menuitem de codigos simples
 
@@ -44,10 +44,10 @@ Partial Module modPrincipal
 
                     ' Dir returns an empty string when the settings file is missing, so the menus
                     ' stay unchanged.
-                    If Trim(Dir(Param)) <> "" Then
+                    If Trim(Dir(ArqRecentes)) <> "" Then
 
                         IdxRecente = FreeFile()
-                        FileOpen(IdxRecente, Param, OpenMode.Input)
+                        FileOpen(IdxRecente, ArqRecentes, OpenMode.Input)
 
                         Do Until EOF(IdxRecente)
 
@@ -380,10 +380,8 @@ Partial Module modPrincipal
             ' Loading sets neither flag, so reading the file never rewrites it.
             If AtualizouProj = True Or AtualizouArqs = True Then
 
-                IdxRecente = FreeFile()
-
                 ' False overwrites the file, so it always holds exactly the current menus.
-                Dim arq As New StreamWriter(Param, False)
+                Dim arq As New StreamWriter(ArqRecentes, False)
 
                 ' Escreve primeiro a lista dos recentes de projeto
 

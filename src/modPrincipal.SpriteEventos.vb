@@ -23,17 +23,17 @@ Partial Module modPrincipal
         '           uma mensagem facultativa deve informar quantos icones sobrepostos
         '   executar intercâmbio de icones (SHIFT)
 
-        Dim sprOldClick As Object
+        Dim picIcones As Object
         Dim intLin As Integer
         Dim intPosic
         Dim intPosX As Integer ' coordenadas em pixel convertidas em coordenadas de icones
         Dim intPosY As Integer ' coordenadas em pixel convertidas em coordenadas de icones
         Dim intIndice As Integer ' indice do icone relativamente ao sprite inteiro
-        Dim intIconesPorBanco As Integer ' nº de icones por unidade de banco (64 ou 128)
+        Dim intSpriteAtual As Integer ' sprite aberto, ou -1 (só a sobreposição)
         Dim strAltStr As String
         Dim lstSPR() As String ' lista de propriedades do sprite: Sequencia, Indice
         Dim strArmaz() As String ' lista de propriedades do sprite: Sequencia, Indice
-        Dim intIconeIndice As Integer
+        Dim intPassoIcone As Integer
 
         ' With no captured sprites, the click is ignored and import is disabled.
         If frmPrincipal.lstSpriteCaptura.Items.Count = 0 Then
@@ -41,15 +41,15 @@ Partial Module modPrincipal
             Exit Sub
         End If
 
-        intIconeIndice = 54
-        intPosX = e.X \ intIconeIndice
-        intPosY = e.Y \ intIconeIndice
+        intPassoIcone = 54
+        intPosX = e.X \ intPassoIcone
+        intPosY = e.Y \ intPassoIcone
 
-        Call EncontraPicIconeAtual(sprOldClick)
+        Call EncontraPicIconeAtual(picIcones)
 
         ' The grid uses 54-pixel cells. For example, with a width of 540 (10 columns), a click at
         ' (120, 60) gives column 2, row 1, so index 12.
-        intIndice = (intPosY * (sprOldClick.Width \ intIconeIndice)) + intPosX
+        intIndice = (intPosY * (picIcones.Width \ intPassoIcone)) + intPosX
 
         With frmPrincipal
             ' encontra nome com entrada nº. Algoritmo posterior deve ser mais rápido
@@ -77,7 +77,7 @@ Partial Module modPrincipal
 
             ' With the overlay on, the selection is the open sprite, which Ok and Cancelar write back.
             If frmPrincipal.btnSpriteSobreposicao.Checked Then Exit Sub
-            sprOldClick.Tag = "" '\\\\\\\\\\\\\\\\\\\\\\\\\\\\\ comando definitivo
+            picIcones.Tag = "" '\\\\\\\\\\\\\\\\\\\\\\\\\\\\\ comando definitivo
 
             Call SpriteIconeCursor()
             frmPrincipal.btnSpriteInverterCor.Enabled = False
@@ -99,7 +99,7 @@ Partial Module modPrincipal
             ' se estiver a substituir um de cada vez intercambia o 1o e o segundo: as coordenadas do 2o para o icone fonte - o indice de qualquer um deles é o "icone fonte"
             ' as coordenadas do sprite fonte e de destino só são conhecidas no fim: onde foi largado o ponteiro do mouse, e é definido pela corrente linha da "lstSpriteVis"
 
-            lstSPR = Split(sprOldClick.Tag, ";")
+            lstSPR = Split(picIcones.Tag, ";")
 
         End If
 
@@ -142,7 +142,7 @@ Partial Module modPrincipal
                 .picSpriteSobreposicao.Tag = lstSPR(2) & ";" & lstSPR(5) ' só as coordenadas do icone fonte ; sprite de destino
 
             Else
-                sprOldClick.Tag = strAltStr
+                picIcones.Tag = strAltStr
 
             End If
 
@@ -172,10 +172,10 @@ Partial Module modPrincipal
                 ' Field 2 of the picture's Tag is the open sprite; with an empty Tag (no icon
                 ' selected on this tab) only the overlay is drawn. Val of a non-numeric field
                 ' gives 0.
-                strArmaz = Split(sprOldClick.Tag, ";")
-                intIconesPorBanco = If(sprOldClick.Tag = "", -1, Val(strArmaz(2)))
+                strArmaz = Split(picIcones.Tag, ";")
+                intSpriteAtual = If(picIcones.Tag = "", -1, Val(strArmaz(2)))
 
-                Call SpritePreviewPrepara(intIconesPorBanco)
+                Call SpritePreviewPrepara(intSpriteAtual)
 
             End If
 
@@ -195,10 +195,10 @@ Partial Module modPrincipal
 
         ' carrega lista de sprites da libreria clicada
 
-        intDefItem = Val(Right(sender.Name.ToString, 2))
+        intDefItem = Val(Right(sender.Name, 2))
 
         For Each objItem In frmPrincipal.btnSpriteLibLibs.DropDownItems
-            If objItem.GetType.Name.ToString = "ToolStripMenuItem" Then
+            If objItem.GetType.Name = "ToolStripMenuItem" Then
                 If Not Val(Right(objItem.Name, 2)) = intDefItem Then
                     objItem.Checked = False
                 Else
@@ -253,20 +253,19 @@ Partial Module modPrincipal
         Dim intBytes As Integer
         Dim intPos As Integer
         Dim objItem As ToolStripMenuItem
-        Dim strVAriaveis() As String
+        Dim strVariaveis() As String
         Dim intDefStart() As Integer
         Dim intDefEnd() As Integer ' posso apenas usar uma que quarda o final, se premitir mudar a posicao inicial
-        Dim strVar As Integer
+        Dim intDefInicio As Integer
         Dim intVar As Integer
         Dim intDefCount As Integer
-        Dim strTst As String
-        Dim boolDefEncotrado As Boolean
+        Dim strDefine As String
+        Dim boolDefEncontrado As Boolean
         Dim intLin1 As Integer
         Dim intLin As Integer
         Dim intParam As Integer
         Dim strTemp As Object
         Dim rtbSel As FastColoredTextBox
-        Dim intFotogramas As Integer ' decide se este vai ter de ter 1 ou 2 frames
 
         ' The first four drop-down entries are fixed commands, and sprite entries start at index
         ' 4.
@@ -278,7 +277,7 @@ Partial Module modPrincipal
 
         rtbSel = New FastColoredTextBox ' este é o primeiro a ser necessario, a medida em que vai encontrando cada definição ...
 
-        ReDim strVAriaveis(0)
+        ReDim strVariaveis(0)
 
         ReDim strSPR(2)
 
@@ -290,9 +289,9 @@ Partial Module modPrincipal
 
             objItem = frmPrincipal.btnCodigoSpriteLista.DropDownItems(intLin)
 
-            If CType(objItem, ToolStripMenuItem).Checked Then
+            If objItem.Checked Then
 
-                boolDefEncotrado = True
+                boolDefEncontrado = True
 
                 With frmPrincipal.lstSpriteCaptura.Items
 
@@ -324,15 +323,13 @@ Partial Module modPrincipal
                             Next
 
                             strSPR(2) = strSPR(2) & vbCrLf
-                            ' intPos counts 8-row units per sprite, and strVar carries the running
+                            ' intPos counts 8-row units per sprite, and intDefInicio carries the running
                             ' start. Example: a 128-bit icon and a 64-bit icon give intPos 3 and
                             ' "DEFINE 0,3, name: WAIT", and the next sprite starts at 3.
                             intPos += 1
-                            intFotogramas += 1
 
                             If intBytes = 128 Then
                                 intPos += 1
-                                intFotogramas += 1
 
                             End If
 
@@ -342,12 +339,12 @@ Partial Module modPrincipal
 
                     ' The array always keeps one empty slot at the end, so the loops stop at
                     ' UBound - 1.
-                    strVAriaveis(UBound(strVAriaveis)) = objItem.Text
-                    ReDim Preserve strVAriaveis(UBound(strVAriaveis) + 1)
+                    strVariaveis(UBound(strVariaveis)) = objItem.Text
+                    ReDim Preserve strVariaveis(UBound(strVariaveis) + 1)
 
-                    strTst = strTst & "DEFINE " & strVar & "," & intPos & ", " & objItem.Text & ": WAIT" & vbCrLf
+                    strDefine = strDefine & "DEFINE " & intDefInicio & "," & intPos & ", " & objItem.Text & ": WAIT" & vbCrLf
 
-                    strVar += intPos
+                    intDefInicio += intPos
 
                 End With
 
@@ -356,7 +353,7 @@ Partial Module modPrincipal
         Next
 
         ' Nothing checked: the editor is never touched.
-        If Not boolDefEncotrado Then
+        If Not boolDefEncontrado Then
             Exit Sub
         End If
 
@@ -366,7 +363,7 @@ Partial Module modPrincipal
 
             objItem = frmPrincipal.btnCodigoSpriteLista.DropDownItems(intLin)
 
-            If CType(objItem, ToolStripMenuItem).Checked Then
+            If objItem.Checked Then
 
                 With rtbSel
 
@@ -376,11 +373,11 @@ Partial Module modPrincipal
 
                         ' encontra a primeira linha de substituições da sessão
 
-                        For intVar = 0 To UBound(strVAriaveis) - 1
+                        For intVar = 0 To UBound(strVariaveis) - 1
                             ' Like treats the sprite name as a pattern, so any "[", "?" or "#" in
                             ' a name acts as a wildcard. The match is case-insensitive and finds
                             ' the name anywhere after DEFINE.
-                            If Trim(UCase(.Lines(intLin1).ToString)) Like "DEFINE *" & UCase(strVAriaveis(intVar)) & "*" Then
+                            If Trim(UCase(.Lines(intLin1))) Like "DEFINE *" & UCase(strVariaveis(intVar)) & "*" Then
                                 ' Takes the first argument of the existing DEFINE line (the text
                                 ' between DEFINE and the first comma) and swaps it into the first
                                 ' argument of this sprite's line of the new DEFINE text (intParam
@@ -388,9 +385,9 @@ Partial Module modPrincipal
                                 ' "DEFINE 10,2, BOLA: WAIT" turns a new "DEFINE 0,3, BOLA: WAIT"
                                 ' into "DEFINE 10,3, BOLA: WAIT". A matched line with no comma
                                 ' makes Left get a negative length, which throws.
-                                strTemp = Trim(Replace(Left(UCase(.Lines(intLin1).ToString), InStr(UCase(.Lines(intLin1).ToString), ",") - 1), "DEFINE", ""))
-                                intParam = InStrRev(strTst, "DEFINE ", InStr(strTst, ", " & strVAriaveis(intVar) & ": WAIT"))
-                                strTst = Left(strTst, intParam + 6) & strTemp & Mid(strTst, InStr(intParam, strTst, ","))
+                                strTemp = Trim(Replace(Left(UCase(.Lines(intLin1)), InStr(UCase(.Lines(intLin1)), ",") - 1), "DEFINE", ""))
+                                intParam = InStrRev(strDefine, "DEFINE ", InStr(strDefine, ", " & strVariaveis(intVar) & ": WAIT"))
+                                strDefine = Left(strDefine, intParam + 6) & strTemp & Mid(strDefine, InStr(intParam, strDefine, ","))
 
                                 If intDefStart(0) = -1 Then
                                     intDefStart(0) = intLin1
@@ -404,14 +401,14 @@ Partial Module modPrincipal
                             End If
                         Next
 
-                        If Trim(LCase(.Lines(intLin1).ToString)) = Trim(LCase(objItem.Text)) & ":" Then intDefStart(1) = intLin1
+                        If Trim(LCase(.Lines(intLin1))) = Trim(LCase(objItem.Text)) & ":" Then intDefStart(1) = intLin1
                         If Not intDefStart(1) = -1 Then
                             ' A block ends at the first line after the label that is neither blank
                             ' nor a BITMAP row, or at the last line of the text. And binds tighter
                             ' than Or here.
-                            If (Not Trim(LCase(.Lines(intLin1).ToString)) = Trim(LCase(objItem.Text)) & ":") And _
-                               ((Not Trim(.Lines(intLin1).ToString) = "") And _
-                               Not (Trim(UCase(.Lines(intLin1).ToString)).StartsWith("BITMAP """)) _
+                            If (Not Trim(LCase(.Lines(intLin1))) = Trim(LCase(objItem.Text)) & ":") And _
+                               ((Not Trim(.Lines(intLin1)) = "") And _
+                               Not (Trim(UCase(.Lines(intLin1))).StartsWith("BITMAP """)) _
                                Or (intLin1 = .LinesCount - 1)) Then
 
                                 intDefEnd(1) = intLin1
@@ -419,7 +416,7 @@ Partial Module modPrincipal
                                 ' When the block runs to the last line, a line break is added so
                                 ' that a place exists after the last BITMAP row. Without it the
                                 ' final row would not be deleted.
-                                If intLin1 = .LinesCount - 1 And Trim(UCase(.Lines(intLin1).ToString)).StartsWith("BITMAP """) Then
+                                If intLin1 = .LinesCount - 1 And Trim(UCase(.Lines(intLin1))).StartsWith("BITMAP """) Then
                                     intDefEnd(1) = intDefEnd(1) + 1
                                     .GoEnd()
                                     .InsertText(vbCr)
@@ -451,8 +448,8 @@ Partial Module modPrincipal
                 ' lines between them. The caret is then left at the first, so the new DEFINE
                 ' lines take its place.
                 For intLin1 = intDefEnd(0) To intDefStart(0) Step -1
-                    For intVar = 0 To UBound(strVAriaveis) - 1
-                        If Trim(UCase(.Lines(intLin1).ToString)) Like "DEFINE *" & UCase(strVAriaveis(intVar)) & "*" Then
+                    For intVar = 0 To UBound(strVariaveis) - 1
+                        If Trim(UCase(.Lines(intLin1))) Like "DEFINE *" & UCase(strVariaveis(intVar)) & "*" Then
                             .Selection.Start = New Place(0, intLin1)
                             .Selection.End = New Place(0, intLin1 + 1)
                             .SelectedText = ""
@@ -463,7 +460,7 @@ Partial Module modPrincipal
                 .Selection.Start = New Place(0, intDefStart(0))
             End If
 
-            .InsertText(strTst) ' o final do texto de substituição ...
+            .InsertText(strDefine) ' o final do texto de substituição ...
 
         End With
 

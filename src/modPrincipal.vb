@@ -1,7 +1,6 @@
 Imports System.Runtime.InteropServices
 Imports Microsoft.Win32
 Imports FastColoredTextBoxNS
-Imports System.Net.WebRequestMethods
 Imports System.Media
 
 Partial Module modPrincipal
@@ -39,7 +38,7 @@ Partial Module modPrincipal
                                      "ON ^a FAST GOTO " & vbLf,
                                      "ON ^a FAST GOSUB " & vbLf}
     Private ACdeclarationSnippets() As String = {"BACKTAB(^)", "#MOBSHADOW(^)", "FLASH READ ^,VARPTR #array()", "FLASH WRITE ^,VARPTR #array()", "LEN(^)", "POKE ^,", "POS(^)", "PRINT AT(^)", "PRINT AT SCREENPOS(^) ", "RAND(^)", "RANDOM(^)"}
-    Private EstiloCorData As Date = Date.Now
+    Private UltimaVisitaLinha As Date = Date.Now
 
     ''' <summary>
     ''' ANSI call. shortPath must already be a string of shortBufferSize characters to receive the
@@ -105,7 +104,7 @@ Partial Module modPrincipal
                                         ' position Len(word), or its first colon right after the
                                         ' word. For LOOP1 that means "LOOP1:", with the colon at
                                         ' position 6.
-                                        If InStr(Trim(LCase(.Lines.Item(iVer).ToString)), LCase(sPalavra), vbBinaryCompare) = 1 And (InStr(UCase(.Lines.Item(iVer).ToString), "PROCEDURE", vbBinaryCompare) > 0 And InStr(.Lines.Item(iVer).ToString, ":", vbBinaryCompare) = Len(Trim(sPalavra)) Or InStr(.Lines.Item(iVer).ToString, ":", vbBinaryCompare) = Len(sPalavra) + 1) Then
+                                        If InStr(Trim(LCase(.Lines.Item(iVer))), LCase(sPalavra), vbBinaryCompare) = 1 And (InStr(UCase(.Lines.Item(iVer)), "PROCEDURE", vbBinaryCompare) > 0 And InStr(.Lines.Item(iVer), ":", vbBinaryCompare) = Len(Trim(sPalavra)) Or InStr(.Lines.Item(iVer), ":", vbBinaryCompare) = Len(sPalavra) + 1) Then
                                             ' Pushes the current line before jumping so that a
                                             ' Ctrl+right-click can return. LinhaVoltar must
                                             ' already be an array here, or UBound fails.
@@ -165,9 +164,9 @@ Partial Module modPrincipal
         If visibleText.Selection.IsEmpty AndAlso visibleText.Selection.Start.iLine < visibleText.LinesCount Then
             ' The line is stamped only when the caret reaches a different line. Staying on the
             ' same line keeps its LastVisit.
-            If Not EstiloCorData = visibleText(visibleText.Selection.Start.iLine).LastVisit Then
+            If Not UltimaVisitaLinha = visibleText(visibleText.Selection.Start.iLine).LastVisit Then
                 visibleText(visibleText.Selection.Start.iLine).LastVisit = Date.Now
-                EstiloCorData = visibleText(visibleText.Selection.Start.iLine).LastVisit
+                UltimaVisitaLinha = visibleText(visibleText.Selection.Start.iLine).LastVisit
             End If
         End If
         'remove highlighting from previous highlighted words
@@ -192,14 +191,14 @@ Partial Module modPrincipal
 
     Public Sub AlterouTxt_TextChanged(sender As Object, e As EventArgs)
 
-        Dim vetorAba As String
+        Dim TextoAba As String
 
         With frmPrincipal
-            vetorAba = .tabCodigo.TabPages(.tabCodigo.SelectedIndex).Text
+            TextoAba = .tabCodigo.TabPages(.tabCodigo.SelectedIndex).Text
 
             ' Any "*" already in the title stops a second one from being added.
-            If InStr(vetorAba, "*") = 0 Then
-                .tabCodigo.TabPages(.tabCodigo.SelectedIndex).Text = vetorAba & "*"
+            If InStr(TextoAba, "*") = 0 Then
+                .tabCodigo.TabPages(.tabCodigo.SelectedIndex).Text = TextoAba & "*"
             End If
 
             AtualizaStatusProjeto()
@@ -282,8 +281,8 @@ Partial Module modPrincipal
 
     Public Sub SpriteIconeAbaMove_Click(sender As Object, e As EventArgs)
         Dim picLocal As PictureBox
-        Dim picSpriteMexeuIcone As Object
-        Dim vetorAba As String
+        Dim abaDestino As Object
+        Dim TextoAba As String
         Dim vetorInfo() As String
         Dim iPosIcone(2) As Integer
         Dim iVer As Integer
@@ -298,20 +297,20 @@ Partial Module modPrincipal
         Dim indice As Integer
 
         With frmPrincipal
-            picSpriteMexeuIcone = .Controls.Find(sender.Tag, True).FirstOrDefault
-            vetorAba = .tabSpriteIcones.SelectedTab.Text
+            abaDestino = .Controls.Find(sender.Tag, True).FirstOrDefault
+            TextoAba = .tabSpriteIcones.SelectedTab.Text
         End With
 
         volta = False
         ' Nothing changes unless volta is True afterwards.
-        VerificaLimiteSprites(picSpriteMexeuIcone.Text, iPosIcone(1) - iPosIcone(0) + 1, volta)
+        VerificaLimiteSprites(abaDestino.Text, iPosIcone(1) - iPosIcone(0) + 1, volta)
 
         If volta Then
             With frmPrincipal
                 For iVer = iPosIcone(0) To iPosIcone(1)
                     ' Only the first ";" plus tab name in each entry is replaced, moving the entry
                     ' to the target tab.
-                    .lstSpriteCaptura.Items.Item(iVer) = Replace(.lstSpriteCaptura.Items.Item(iVer), ";" & vetorAba, ";" & picSpriteMexeuIcone.Text, 1)
+                    .lstSpriteCaptura.Items.Item(iVer) = Replace(.lstSpriteCaptura.Items.Item(iVer), ";" & TextoAba, ";" & abaDestino.Text, 1)
                 Next iVer
 
                 ' Rotates the moved block to the end of the list. Each pass appends the item at
