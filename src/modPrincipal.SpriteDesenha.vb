@@ -5,17 +5,12 @@ Partial Module modPrincipal
         'Pode receber instrucao de uma entrada no editor de codigo ou de um lsbox (biblioteca de sprites)
         '-----------------------------------------------------------------------------------------
         Dim SpriteAnt As Boolean
-        Dim Resultado As MsgBoxResult, Mensagem(1) As String, MensagemTexto As Object
+        Dim Resultado As MsgBoxResult, Mensagem(1) As String
         Dim SpriteLinha(2) As String
-        Dim varNumSprites As Integer
         Dim BancoNovoSalva As Integer, SpriteLimite As Boolean
         Dim txt As New FastColoredTextBoxNS.FastColoredTextBox
         Dim SpriteNome As String
-        Dim ConvertexTempArray() As String
-
-        'definicao da mensagem que sera apresentada ao usuario
-        ReDim MensagemTexto(0)
-        MensagemTexto(0) = ""
+        Dim aValoresHex() As String
 
         'Identifica texto atual
         EncontraCaixaTxtAtual(txt)
@@ -28,9 +23,7 @@ Partial Module modPrincipal
                     MensagemBusca(Mensagem(0))
                     Mensagem(1) = "511"
                     MensagemBusca(Mensagem(1))
-                    ' OkCancel (1) plus AbortRetryIgnore (2) gives style 3, which is YesNoCancel.
-                    ' That is why only Cancel, No and Yes are handled.
-                    Resultado = MsgBox(Mensagem(0), MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Question, Mensagem(1))
+                    Resultado = MsgBox(Mensagem(0), MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, Mensagem(1))
                     Select Case Resultado
                         Case MsgBoxResult.Cancel
                             Exit Sub
@@ -49,17 +42,17 @@ Partial Module modPrincipal
         With txt
             For SpriteContador = 0 To .LinesCount - 1
                 'Verifica se existe nome de sprite
-                If Trim(.Lines(SpriteContador).ToString.EndsWith(":")) Then
+                If .Lines(SpriteContador).EndsWith(":") Then
                     ' The name ends at the trailing colon and stays in effect for every following
                     ' sprite until the next label.
-                    SpriteNome = Trim(.Lines(SpriteContador).ToString)
+                    SpriteNome = Trim(.Lines(SpriteContador))
                     SpriteNome = Microsoft.VisualBasic.Left(SpriteNome, Len(SpriteNome) - 1)
                 End If
                 'Verifica se e linha sprite
-                If Trim(.Lines(SpriteContador).ToString).StartsWith("bitmap """, StringComparison.InvariantCultureIgnoreCase) And
-                    Not Trim(.Lines(SpriteContador).ToString).StartsWith("'", StringComparison.InvariantCultureIgnoreCase) And
-                    Not Trim(.Lines(SpriteContador).ToString).StartsWith("rem ", StringComparison.InvariantCultureIgnoreCase) Or
-                    Trim(.Lines(SpriteContador).ToString).StartsWith("data $", StringComparison.InvariantCultureIgnoreCase) Then 'verifica se existe comentario nesta linha
+                If Trim(.Lines(SpriteContador)).StartsWith("bitmap """, StringComparison.InvariantCultureIgnoreCase) And
+                    Not Trim(.Lines(SpriteContador)).StartsWith("'", StringComparison.InvariantCultureIgnoreCase) And
+                    Not Trim(.Lines(SpriteContador)).StartsWith("rem ", StringComparison.InvariantCultureIgnoreCase) Or
+                    Trim(.Lines(SpriteContador)).StartsWith("data $", StringComparison.InvariantCultureIgnoreCase) Then 'verifica se existe comentario nesta linha
                     ' BancoNovoSalva states: 0 means append after No, 2 means replace after Yes
                     ' with the list not yet cleared, 3 means the list was cleared, and 1 means a
                     ' sprite line was found while appending. The list is cleared only on the first
@@ -79,9 +72,9 @@ Partial Module modPrincipal
                             Exit Sub
                         End If
                     End If
-                    If InStr(.Lines(SpriteContador).ToString, "$") = 0 Then
+                    If InStr(.Lines(SpriteContador), "$") = 0 Then
                         'Sprite no formato assembly (bitmap "______###")
-                        SpriteLinha(0) = Replace(LCase(Trim(.Lines(SpriteContador).ToString)), "bitmap """, "")
+                        SpriteLinha(0) = Replace(LCase(Trim(.Lines(SpriteContador))), "bitmap """, "")
                         SpriteLinha(0) = Replace(SpriteLinha(0), """", "")
                         SpriteLinha(0) = Replace(SpriteLinha(0), " ", "")
                         ' x and # mark a set pixel, while _ and . mark a clear one. Only the first
@@ -98,16 +91,16 @@ Partial Module modPrincipal
                         SpriteAnt = True
                     Else
                         'Sprite no formato assembly (data $______,$###)
-                        SpriteLinha(0) = Replace(LCase(Trim(.Lines(SpriteContador).ToString)), "data ", "")
+                        SpriteLinha(0) = Replace(LCase(Trim(.Lines(SpriteContador))), "data ", "")
                         SpriteLinha(0) = Replace(SpriteLinha(0), "$", "")
-                        ConvertexTempArray = Split(SpriteLinha(0), ",")
+                        aValoresHex = Split(SpriteLinha(0), ",")
                         ' Only lines with exactly four values are taken. They give 4 x 16 = 64
                         ' bits, which is eight 8-pixel rows.
-                        If UBound(ConvertexTempArray) = 3 Then
+                        If UBound(aValoresHex) = 3 Then
                             SpriteLinha(0) = ""
-                            For Count = 0 To UBound(ConvertexTempArray)
+                            For Count = 0 To UBound(aValoresHex)
                                 '1. Converte de hexadecimal para binario 
-                                SpriteLinha(2) = Convert.ToString(Convert.ToInt32(ConvertexTempArray(Count), 16), 2).PadLeft(16, "0")
+                                SpriteLinha(2) = Convert.ToString(Convert.ToInt32(aValoresHex(Count), 16), 2).PadLeft(16, "0")
                                 '2. Ajusta Nibbles
                                 SpriteLinha(0) = SpriteLinha(0) & Microsoft.VisualBasic.Right(SpriteLinha(2), 8) & Microsoft.VisualBasic.Left(SpriteLinha(2), 8)
                             Next
@@ -118,7 +111,7 @@ Partial Module modPrincipal
                 End If
                 'verifica se sprite foi completado corretamente
                 If SpriteAnt = True And _
-                    (Trim(.Lines(SpriteContador).ToString) = "" Or _
+                    (Trim(.Lines(SpriteContador)) = "" Or _
                     SpriteContador = .LinesCount - 1 Or _
                     Len(SpriteLinha(0)) = 64 Or Len(SpriteLinha(1)) >= 128) Then
                     ' A sprite closes on a blank line, on the last line, when a data line has just
@@ -137,7 +130,6 @@ Partial Module modPrincipal
                         frmSpriteEscolha.lstSpriteCaptura.Items.Add(SpriteLinha(1) & ";" & "00" & ";" & frmPrincipal.lstSpriteCaptura.Tag & _
                                                             ";" & frmPrincipal.lstSpriteCaptura.Items.Count - 1 & ";" & SpriteNome) 'apresenta sprite definido na lista de sprites
                     End If
-                    varNumSprites = varNumSprites + 1
                     SpriteLinha(1) = ""
                     SpriteAnt = False
                 End If
@@ -162,11 +154,10 @@ Partial Module modPrincipal
     Public Sub SpriteDesenha(ByVal NumSprite As Integer, ByVal Origem As Integer)
         Dim SpriteCor As String
         Dim Graficos As Object, Tabuleiro As Integer
-        Dim TabuleiroX1 As Object, TabuleiroY1 As Object, SpriteX As Object, SpriteY As Object
+        Dim TabuleiroX1 As Object, TabuleiroY1 As Object
         Dim SpriteInicial As Integer, SpriteFinal As Integer
         Dim tmp0() As Integer, tmpY As Integer
-        Dim SpriteCorCodigo As Object
-        Dim Brush As Brush
+        Dim Pincel As Brush
         Dim tmpColor As Color = Nothing
         Dim SpriteCor1 As Integer
         Dim tmp1 As Graphics
@@ -218,15 +209,12 @@ Partial Module modPrincipal
                         End If
                         tmpY = 0 'reinicia contador de atualizacao de tabuleiro
                         SpriteCor1 = Val(Mid(.lstSpriteCaptura.Items(tmpSprite + tmpY), 130, 2))
-                        DefineCor(SpriteCor1, SpriteCor, Brush, tmpColor)
-                        SpriteCorCodigo = tmpColor
+                        DefineCor(SpriteCor1, SpriteCor, Pincel, tmpColor)
                         For Tabuleiro = 0 To 127
                             TabuleiroX1 = (Tabuleiro - (Tabuleiro \ 8) * 8) * 20
                             TabuleiroY1 = (Tabuleiro \ 8) * 20
-                            SpriteX = (Tabuleiro - (Tabuleiro \ 8) * 8) * 8
-                            SpriteY = (Tabuleiro \ 8) * 8
                             If Mid(.lstSpriteCaptura.Items(tmpSprite + tmpY), Tabuleiro + 1, 1) = "1" Then
-                                Graficos.FillRectangle(Brush, TabuleiroX1 + 1, TabuleiroY1 + 1, 19, 19)
+                                Graficos.FillRectangle(Pincel, TabuleiroX1 + 1, TabuleiroY1 + 1, 19, 19)
                             ElseIf Acao = 0 Then
                                 Graficos.FillRectangle(Brushes.Beige, TabuleiroX1 + 1, TabuleiroY1 + 1, 19, 19)
                             End If
@@ -262,15 +250,15 @@ Partial Module modPrincipal
     Public Sub SpritePreviewDesenha(ByRef NumSprite As Integer)
         Dim Corx As String, Res As Object
         Dim SpriteCorAtual As Integer
-        Dim Brixo As Brush
+        Dim Pincel As Brush
         Dim SpriteCorCodigo As Object
 
         ' The new bitmap starts from the current image, so each call adds a layer on top of
         ' earlier sprites.
-        Dim picSpriteSobreposicao As New Bitmap(frmPrincipal.picSpriteSobreposicao.Image)
-        Dim tmp1 As Graphics = Graphics.FromImage(picSpriteSobreposicao)
+        Dim bmpSobreposicao As New Bitmap(frmPrincipal.picSpriteSobreposicao.Image)
+        Dim tmp1 As Graphics = Graphics.FromImage(bmpSobreposicao)
 
-        Dim SpriteRestante As Integer
+        Dim AlturaLinha As Integer
         Dim Tabuleiro As Integer, TabuleiroX As Integer
         With frmPrincipal
             'captura cor
@@ -279,22 +267,22 @@ Partial Module modPrincipal
             ' When characters 65-128 are all zero, only 8 rows are used, so each row is drawn 8 px
             ' tall. Otherwise 16 rows are drawn 4 px tall. Either way the preview is 64 px high.
             If Trim(Replace(Mid(.lstSpriteCaptura.Items(NumSprite), 65, 64), "0", "")) = "" Then
-                SpriteRestante = 8
+                AlturaLinha = 8
             Else
-                SpriteRestante = 4
+                AlturaLinha = 4
             End If
             For Tabuleiro = 1 To 128 Step 8
                 For TabuleiroX = 0 To 7
                     If Mid(.lstSpriteCaptura.Items(NumSprite), Tabuleiro + TabuleiroX, 1) = "1" Then
-                        DefineCor(SpriteCorAtual, Corx, Brixo, SpriteCorCodigo)
+                        DefineCor(SpriteCorAtual, Corx, Pincel, SpriteCorCodigo)
                         ' Res starts as Nothing, which late-bound arithmetic treats as 0. Row n is
-                        ' drawn at y = n * SpriteRestante.
-                        tmp1.FillRectangle(Brixo, TabuleiroX * 8, Res * SpriteRestante, 8, SpriteRestante)
+                        ' drawn at y = n * AlturaLinha.
+                        tmp1.FillRectangle(Pincel, TabuleiroX * 8, Res * AlturaLinha, 8, AlturaLinha)
                     End If
                 Next
                 Res += 1
             Next
-            .picSpriteSobreposicao.Image = picSpriteSobreposicao
+            .picSpriteSobreposicao.Image = bmpSobreposicao
         End With
     End Sub
 
@@ -304,7 +292,7 @@ Partial Module modPrincipal
         Dim SpriteAtualY As Integer, SpriteAtualX As Integer
         Dim tmp2 As Bitmap, tmp1 As Graphics, SpritesColuna As Integer, SpritesLinha As Integer, SpriteTamanho As Integer, TamanhoIcone(2) As Integer
         Dim SpriteLarguraTamanho As Integer, SpriteAlturaTamanho As Integer
-        Dim SpriteCor As String, SpriteCorCodigo As Object, Brixo As Brush
+        Dim SpriteCor As String, Pincel As Brush
         Dim SpriteSobraY As Object
         Dim tmpColor As Color = Nothing
         Dim Margem As Integer = 3
@@ -346,9 +334,8 @@ Partial Module modPrincipal
                 For SpriteAtualY = 1 To 128 Step 8
                     For SpriteAtualX = 0 To 7
                         If Mid(.lstSpriteCaptura.Items(SpriteLoop), SpriteAtualY + SpriteAtualX, 1) = "1" Then
-                            DefineCor(SpriteCor1, SpriteCor, Brixo, tmpColor)
-                            SpriteCorCodigo = tmpColor
-                            tmp1.FillRectangle(Brixo, SpriteAtualX * TamanhoIcone(0) + Margem + IniciaCooX, _
+                            DefineCor(SpriteCor1, SpriteCor, Pincel, tmpColor)
+                            tmp1.FillRectangle(Pincel, SpriteAtualX * TamanhoIcone(0) + Margem + IniciaCooX, _
                                                (SpriteSobraY * TamanhoIcone(2)) + Margem + IniciaCooY, _
                                                TamanhoIcone(0), TamanhoIcone(2))
                         End If
@@ -382,31 +369,31 @@ Partial Module modPrincipal
         With frmSpriteEscolha
             ' The tag holds "x;y;index" of the chosen icon. Empty means nothing is selected.
             If .picSpriteEscolhaIcones.Tag = "" Then Exit Sub
-            Dim SpriteCodigo As Integer
+            Dim SpriteCor As Integer
             Dim tmp4 As Integer = 54
             Dim tmp2() As String
             tmp2 = Split(.picSpriteEscolhaIcones.Tag, ";")
-            SpriteCodigo = Val(Mid(.lstSpriteCaptura.Items(Val(tmp2(2))), 130, 2))
+            SpriteCor = Val(Mid(.lstSpriteCaptura.Items(Val(tmp2(2))), 130, 2))
             Dim tmp6(1) As Integer, SpriteX As Integer, SpriteY As Integer
             SpriteX = Val(tmp2(0))
             SpriteY = Val(tmp2(1))
 
             'Redefine icones
-            Dim tmr0 As New Pen(Color.DarkMagenta, 3)
+            Dim Caneta As New Pen(Color.DarkMagenta, 3)
             ' Refresh erases the previous highlight before the new one is drawn.
             .picSpriteEscolhaIcones.Refresh()
             .picSpriteEscolhaCor.Refresh()
 
             'Desenha o icone
-            .picSpriteEscolhaIcones.CreateGraphics.DrawRectangle(tmr0, SpriteX * tmp4 + 1, SpriteY * tmp4 + 1, tmp4 - 2, tmp4 - 2)
+            .picSpriteEscolhaIcones.CreateGraphics.DrawRectangle(Caneta, SpriteX * tmp4 + 1, SpriteY * tmp4 + 1, tmp4 - 2, tmp4 - 2)
 
             'Desenha a cor
-            tmp6(0) = IIf(SpriteCodigo < 8, SpriteCodigo * 20, (SpriteCodigo - 8) * 20)
-            tmp6(1) = (SpriteCodigo \ 8) * 20
-            Dim tmr1 As Graphics
+            tmp6(0) = IIf(SpriteCor < 8, SpriteCor * 20, (SpriteCor - 8) * 20)
+            tmp6(1) = (SpriteCor \ 8) * 20
+            Dim GrafCor As Graphics
 
-            tmr1 = .picSpriteEscolhaCor.CreateGraphics
-            tmr1.DrawRectangle(Pens.Purple, tmp6(0), tmp6(1), 19, 19)
+            GrafCor = .picSpriteEscolhaCor.CreateGraphics
+            GrafCor.DrawRectangle(Pens.Purple, tmp6(0), tmp6(1), 19, 19)
         End With
     End Sub
 End Module

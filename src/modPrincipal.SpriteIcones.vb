@@ -57,7 +57,7 @@ Partial Module modPrincipal
     '= Sub Lista aba para poder mover
     '=================================================================================================
     Sub SpriteIconeAbaListaMover()
-        Dim Lst As ToolStripItem
+        Dim itmAba As ToolStripItem
             
         With frmPrincipal
             .btnSpriteMover.DropDownItems.Clear()
@@ -65,11 +65,11 @@ Partial Module modPrincipal
                 ' Tabs are compared by caption, so any tab with the same caption as the selected
                 ' one is also left out.
                 If .tabSpriteIcones.TabPages(K).Text <> .tabSpriteIcones.SelectedTab.Text Then
-                    Lst = .btnSpriteMover.DropDownItems.Add(.tabSpriteIcones.TabPages(K).Text)
+                    itmAba = .btnSpriteMover.DropDownItems.Add(.tabSpriteIcones.TabPages(K).Text)
                     ' The tab's internal name goes in Tag so the click handler can find the target
                     ' tab by name, not by caption.
-                    Lst.Tag = .tabSpriteIcones.TabPages(K).Name
-                    AddHandler Lst.Click, AddressOf SpriteIconeAbaMove_Click
+                    itmAba.Tag = .tabSpriteIcones.TabPages(K).Name
+                    AddHandler itmAba.Click, AddressOf SpriteIconeAbaMove_Click
                 End If
             Next
         End With
@@ -129,8 +129,8 @@ Partial Module modPrincipal
     '= Cria constante
     '=================================================================================================================
     Sub SpriteIconeConstante(ByVal Parm As Integer)
-        Dim NumTela As String
-        Dim I, Aux As Object
+        Dim NumConst As String
+        Dim I As Object
         Dim Atributo() As String
         
         With frmPrincipal.lstSpriteCaptura
@@ -139,22 +139,22 @@ Partial Module modPrincipal
                 If UBound(Atributo) > 0 Then
                     For I = 0 To .Items.Count - 1
                         Atributo = Split(.Items(I), ";")
-                        ' Field 2 is compared as text, so the maximum is correct only while screen
-                        ' numbers are zero-padded to the same width.
-                        If Atributo(2) > NumTela Then NumTela = Atributo(2)
+                        ' Field 2 is compared as text, so the maximum is correct only while
+                        ' constants are zero-padded to the same width.
+                        If Atributo(2) > NumConst Then NumConst = Atributo(2)
                     Next
                 End If
             End If
             
             ' With no entries, numbering starts at "001".
-            If Trim(NumTela) = "" Then NumTela = "001"
-            frmPrincipal.lstSpriteCaptura.Tag = NumTela
+            If Trim(NumConst) = "" Then NumConst = "001"
+            frmPrincipal.lstSpriteCaptura.Tag = NumConst
         End With
         If Parm = 0 Then Exit Sub
-        ' When Parm is non-zero, Tag holds the next screen number instead of the highest one, e.g.
+        ' When Parm is non-zero, Tag holds the next constant instead of the highest one, e.g.
         ' "007" becomes "008".
-        NumTela = Format(Val(NumTela) + 1, "000")
-        frmPrincipal.lstSpriteCaptura.Tag = NumTela
+        NumConst = Format(Val(NumConst) + 1, "000")
+        frmPrincipal.lstSpriteCaptura.Tag = NumConst
     End Sub
 
     '=================================================================================================================
@@ -283,20 +283,19 @@ Partial Module modPrincipal
     '=================================================================================================================
     Public Sub SpriteIconeDesenha()
         Dim Margem As Integer = 3
-        Dim le As Integer = 8 'Linha que Exibela quantide de cada linha
+        Dim QtPorLinha As Integer = 8 'quantidade de icones por linha
         
-        Dim QtTela, Tela As Integer
-        Dim SpriteQuadros, Neste As Integer
-        Dim PixelXInicio, PixelYInicio, PixelYAntes As Integer
-        Dim X, Y, ZZ As Integer
-        Dim QtColuna, QtLinha As Integer
+        Dim SpriteCor1, Tela As Integer
+        Dim Neste As Integer
+        Dim LarguraBitmap, AlturaBitmap As Integer
+        Dim Y, ZZ As Integer
+        Dim QtColuna As Integer
         Dim PicBitmap As Bitmap
         Dim Grafico As Graphics
         Dim Tamanho As Integer
-        Dim Caneta As Brush
+        Dim Pincel As Brush
         Dim P As Integer
         Dim Cor As Color
-        Dim CorSomada As Object
         Dim Aux As Object
         Dim NomeCor As String
         Dim Pic As PictureBox
@@ -314,20 +313,20 @@ Partial Module modPrincipal
                 Y = 0
                 ' This is really the number of rows, rounded up: a count of 17 gives 3 rows and a
                 ' 432 x 162 bitmap.
-                QtColuna = Val(.tabSpriteIcones.Controls(Tela).Tag) \ le
-                If QtColuna < Val(.tabSpriteIcones.Controls(Tela).Tag) / le Then
+                QtColuna = Val(.tabSpriteIcones.Controls(Tela).Tag) \ QtPorLinha
+                If QtColuna < Val(.tabSpriteIcones.Controls(Tela).Tag) / QtPorLinha Then
                     QtColuna += 1
                 End If
-                PixelXInicio = le * Tamanho
-                PixelYInicio = QtColuna * Tamanho
+                LarguraBitmap = QtPorLinha * Tamanho
+                AlturaBitmap = QtColuna * Tamanho
                 ' A bitmap cannot have zero height, so an empty tab still gets one pixel.
-                If PixelYInicio = 0 Then PixelYInicio = 1
-                PicBitmap = New Bitmap(PixelXInicio, PixelYInicio)
+                If AlturaBitmap = 0 Then AlturaBitmap = 1
+                PicBitmap = New Bitmap(LarguraBitmap, AlturaBitmap)
                 Grafico = Graphics.FromImage(PicBitmap)
                 
                 For ZZ = 0 To .lstSpriteCaptura.Items.Count - 1
                     If Microsoft.VisualBasic.Right(CStr(.lstSpriteCaptura.Items(ZZ)), Len(.lstSpriteCaptura.Items(ZZ)) - InStrRev(CStr(.lstSpriteCaptura.Items(ZZ)), ";")) = .tabSpriteIcones.Controls(Tela).Text Then
-                        QtTela = Val(Mid(CStr(.lstSpriteCaptura.Items(ZZ)), 130, 2))
+                        SpriteCor1 = Val(Mid(CStr(.lstSpriteCaptura.Items(ZZ)), 130, 2))
                         ValorBit(2) = ValorBit(1)
                         ' A non-zero second half (characters 65-128) means a 16-row icon. Its rows
                         ' are halved to 3 pixels so 16 rows fill the same 48 pixels as 8 rows of
@@ -340,12 +339,8 @@ Partial Module modPrincipal
                         For K = 1 To 128 Step 8
                             For P = 0 To 7
                                 If Mid(CStr(.lstSpriteCaptura.Items(ZZ)), K + P, 1) = "1" Then
-                                    ' The color from the previous DefineCor call is passed back in
-                                    ' on the next call.
-                                    Cor = CorSomada
-                                    DefineCor(QtTela, NomeCor, Caneta, Cor)
-                                    CorSomada = Cor
-                                    Grafico.FillRectangle(Caneta, (P * ValorBit(0)) + Margem + Neste, (Aux * ValorBit(2)) + Margem + Y, ValorBit(0), ValorBit(2))
+                                    DefineCor(SpriteCor1, NomeCor, Pincel, Cor)
+                                    Grafico.FillRectangle(Pincel, (P * ValorBit(0)) + Margem + Neste, (Aux * ValorBit(2)) + Margem + Y, ValorBit(0), ValorBit(2))
                                 End If
                             Next P
                             Aux += 1
@@ -407,7 +402,7 @@ Partial Module modPrincipal
     '= Trabalha o Sprite Icone
     '=================================================================================================================
     Public Sub SpriteIconeOrdena()
-        Dim NumTl, NumAux, XItemAtual As String
+        Dim NumAux, XItemAtual As String
         Dim Atributo() As String
         Dim Nome As String
         Dim Contr, X, Y As Integer

@@ -75,18 +75,18 @@ Partial Module modPrincipal
 
     Public Sub SpriteLibDesenha()
 
-        Dim tamBit As Integer = 3
+        Dim Margem As Integer = 3
         Dim x As Integer
         Dim y As Integer
-        Dim tam As Integer = 48 + (tamBit * 2)
+        Dim tam As Integer = 48 + (Margem * 2)
         Dim tamX As Integer = 8
         Dim tamY As Integer
-        Dim coords(2) As Integer
+        Dim TamanhoIcone(2) As Integer
         For c1 = 0 To 2
-            coords(c1) = 6
+            TamanhoIcone(c1) = 6
         Next
-        Dim cores As Object
-        Dim coisi As String
+        Dim Linha As Object
+        Dim SpriteBits As String
 
         With frmPrincipal
 
@@ -105,14 +105,14 @@ Partial Module modPrincipal
             For aa = 0 To .lstSpriteLibTemp.Items.Count - 1
                 ' Items starting with "§§" are skipped and take no grid cell.
                 If Left(.lstSpriteLibTemp.Items(aa), 2) <> "§§" Then
-                    coords(2) = coords(1)
-                    coisi = Right(.lstSpriteLibTemp.Items(aa), Len(.lstSpriteLibTemp.Items(aa)) - InStr(.lstSpriteLibTemp.Items(aa), ";"))
+                    TamanhoIcone(2) = TamanhoIcone(1)
+                    SpriteBits = Right(.lstSpriteLibTemp.Items(aa), Len(.lstSpriteLibTemp.Items(aa)) - InStr(.lstSpriteLibTemp.Items(aa), ";"))
 
                     ' A sprite with any bit set in rows 9-16 is drawn at half row height (3 px) on
                     ' a Moccasin background, so all 16 rows fit in 48 px; otherwise only the first
                     ' 8 rows can hold ink, at 6 px each.
-                    If Replace(Mid(coisi, 65, 64), "0", "") <> "" Then
-                        coords(2) = coords(1) \ 2
+                    If Replace(Mid(SpriteBits, 65, 64), "0", "") <> "" Then
+                        TamanhoIcone(2) = TamanhoIcone(1) \ 2
                         g.FillRectangle(Brushes.Moccasin, x, y, tam - 1, tam - 1)
                     End If
 
@@ -122,14 +122,14 @@ Partial Module modPrincipal
                     ' 8.
                     For h = 1 To 128 Step 8
                         For i = 0 To 7
-                            If Mid(coisi, h + i, 1) = "1" Then
-                                g.FillRectangle(Brushes.Black, (i * coords(0)) + tamBit + x, (cores * coords(2)) + tamBit + y, coords(0), coords(2))
+                            If Mid(SpriteBits, h + i, 1) = "1" Then
+                                g.FillRectangle(Brushes.Black, (i * TamanhoIcone(0)) + Margem + x, (Linha * TamanhoIcone(2)) + Margem + y, TamanhoIcone(0), TamanhoIcone(2))
                             End If
                         Next
-                        cores += 1
+                        Linha += 1
                     Next
                     ' The row counter must restart at zero for each sprite.
-                    cores = 0
+                    Linha = 0
 
                     x += tam
                     If x >= imag.Width Then
@@ -185,30 +185,30 @@ Partial Module modPrincipal
     Public Sub TelaAtualizaConstante()
 
         With frmPrincipal
-            Dim lista As String
-            Dim listaNew As String
-            Dim lista1 As Integer
+            Dim ConstAntiga As String
+            Dim ConstNovaTexto As String
+            Dim ConstNova As Integer
 
             ' Captures are renumbered 1, 2, 3… in characters 133-135, and every screen cell that
             ' pointed at the old number is moved to the new one.
             For a = 0 To .lstSpriteCaptura.Items.Count - 1
-                lista = Mid(.lstSpriteCaptura.Items(a), 133, 3)
-                lista1 = a + 1
-                listaNew = Format(lista1, "000")
-                Mid(.lstSpriteCaptura.Items(a), 133, 3) = listaNew
-                lista = Hex(lista)
-                If Len(lista) = 1 Then lista = "0" & lista
+                ConstAntiga = Mid(.lstSpriteCaptura.Items(a), 133, 3)
+                ConstNova = a + 1
+                ConstNovaTexto = Format(ConstNova, "000")
+                Mid(.lstSpriteCaptura.Items(a), 133, 3) = ConstNovaTexto
+                ConstAntiga = Hex(ConstAntiga)
+                If Len(ConstAntiga) = 1 Then ConstAntiga = "0" & ConstAntiga
                 For b = 0 To .cmbTelaNome.Items.Count - 1
                     ' The cells run up to the first ";" of the screen, four characters each; the
                     ' last two characters of a cell are the sprite number in hex.
                     For c = 1 To InStr(.lstTela.Items(b), ";") - 1 Step 4
-                        If Right(Mid(.lstTela.Items(b), c, 4), 2) = lista Then
+                        If Right(Mid(.lstTela.Items(b), c, 4), 2) = ConstAntiga Then
                             ' Adding &H64 marks a cell as already renumbered, so a later old
                             ' number cannot match it again; the second pass below removes the
                             ' mark. Example: old 05 becoming 2 is stored as 66 here, then 66 -
                             ' &H64 gives 02. The result stays two hex digits only while the new
                             ' number is at most 155.
-                            Mid(.lstTela.Items(b), c + 2, 2) = Hex(lista1 + &H64)
+                            Mid(.lstTela.Items(b), c + 2, 2) = Hex(ConstNova + &H64)
                         End If
                     Next
                 Next
@@ -216,11 +216,11 @@ Partial Module modPrincipal
 
             For b = 0 To .cmbTelaNome.Items.Count - 1
                 For c = 1 To InStr(.lstTela.Items(b), ";") - 1 Step 4
-                    lista1 = Val("&H" & Mid(.lstTela.Items(b), c + 2, 2))
-                    If lista1 >= &H64 Then lista1 -= &H64
-                    listaNew = Hex(lista1)
-                    If Len(listaNew) = 1 Then listaNew = "0" & listaNew
-                    Mid(.lstTela.Items(b), c + 2, 2) = listaNew
+                    ConstNova = Val("&H" & Mid(.lstTela.Items(b), c + 2, 2))
+                    If ConstNova >= &H64 Then ConstNova -= &H64
+                    ConstNovaTexto = Hex(ConstNova)
+                    If Len(ConstNovaTexto) = 1 Then ConstNovaTexto = "0" & ConstNovaTexto
+                    Mid(.lstTela.Items(b), c + 2, 2) = ConstNovaTexto
                 Next
             Next
 
@@ -336,7 +336,7 @@ Partial Module modPrincipal
     Public Sub TelaAtualizaMapa(ByRef PosX As Single, ByRef PosY As Single, ByRef StringTela As String, ByVal Botao As String, ByRef Shift As Boolean)
 
         Dim picSpriteIconeAtual As Object
-        Dim iSprite As String
+        Dim sSprite As String
         Dim inc1 As Integer
         Dim tag() As String
         Dim tamX As Single
@@ -354,13 +354,13 @@ Partial Module modPrincipal
             ' Four characters per cell: colour a, colour b, then the two-digit hex sprite number.
             inc1 = ((PosY * tamX) + PosX) * 4
             If Botao = "R" Then
-                iSprite = "000"
+                sSprite = "000"
                 ' Right button clears the whole cell to "0000".
-                Mid(StringTela, inc1 + 1, 4) = iSprite & "0"
+                Mid(StringTela, inc1 + 1, 4) = sSprite & "0"
             Else
-                iSprite = Hex(Mid(.lstSpriteCaptura.Items(Val(tag(2))), 133, 3))
-                If Len(iSprite) = 1 Then iSprite = "0" & iSprite
-                Mid(StringTela, inc1 + 3, 2) = iSprite
+                sSprite = Hex(Mid(.lstSpriteCaptura.Items(Val(tag(2))), 133, 3))
+                If Len(sSprite) = 1 Then sSprite = "0" & sSprite
+                Mid(StringTela, inc1 + 3, 2) = sSprite
                 Mid(StringTela, inc1 + 1, 1) = Hex(.picSpriteCor2a.Tag)
                 Mid(StringTela, inc1 + 2, 1) = Hex(.picSpriteCor2b.Tag)
             End If
@@ -387,7 +387,7 @@ Partial Module modPrincipal
                 inc1 = (ini2 * tamX) + ini1
                 For c2 = 0 To fim2 - ini2
                     For c1 = 0 To fim1 - ini1
-                        Mid(StringTela, ((inc1 + c1 + (tamX * c2)) * 4) + 3, 2) = iSprite
+                        Mid(StringTela, ((inc1 + c1 + (tamX * c2)) * 4) + 3, 2) = sSprite
                         ' The right button clears the colours too, as its single click does.
                         Mid(StringTela, ((inc1 + c1 + (tamX * c2)) * 4) + 1, 2) = If(Botao = "R", "0", Hex(.picSpriteCor2a.Tag))
                         Mid(StringTela, ((inc1 + c1 + (tamX * c2)) * 4) + 2, 2) = If(Botao = "R", "0", Hex(.picSpriteCor2b.Tag))

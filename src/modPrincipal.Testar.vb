@@ -9,24 +9,24 @@ Partial Module modPrincipal
     Sub Testar(TipoTeste As Integer, NomeArqBin As String)
         Dim strCmdBasic, strCmdAS1600 As String
         Dim strCaminhoTemp, strCaminhoSmap, strCaminhoJZ As String
-        Dim strArqTemp(), strConfParms(), strMemParms() As String
+        Dim strArqTemp(), strConfParms(), strJzParms() As String
         Dim arrScript(), arrArqGerados() As String
         Dim sPrc As Process
         Dim psi
-        Dim ArgsCmd() As String
+        Dim Msg() As String
         Dim strNomeArqBin As String
         On Error GoTo Mensagens
         If frmPrincipal.tabCodigo.SelectedIndex = -1 Then Exit Sub
-        Dim TextBox As Object
+        Dim Caixa As Object
         EncontraCaixaTxtBas()
-        EncontraCaixaTxtAtual(TextBox)
-        If Trim(TextBox.Text) = "" Then Exit Sub
+        EncontraCaixaTxtAtual(Caixa)
+        If Trim(Caixa.Text) = "" Then Exit Sub
         ReDim arrArqGerados(5), arrScript(2), strArqTemp(10)
         strCmdBasic = CaminhoLib & "\" & "intybasic.exe"
         strCmdAS1600 = CaminhoLib & "\" & "as1600.exe"
         strCaminhoSmap = CaminhoLib & "\" & "intysmap.exe"
         strCaminhoJZ = CaminhoLib & "\" & "jzintv.exe"
-        ReDim ArgsCmd(2)
+        ReDim Msg(2)
         arrArqGerados(0) = CaminhoAppData & "Temp_IntelliTool.bas"    'Arquivo de código em BASIC
         arrArqGerados(1) = CaminhoAppData & "Temp_IntelliTool.out"    'Arquivo .out com log de execução do compilador BASIC
         arrArqGerados(2) = CaminhoAppData & "Temp_IntelliTool.asm"    'Arquivo ASM gerado pelo BASIC
@@ -36,16 +36,16 @@ Partial Module modPrincipal
 
         'Validação de existência de arquivos e diretórios:
         If Not System.IO.File.Exists(CaminhoLib & "\" & "grom.bin") Then   'Se não existir o arquivo grom.bin
-            ArgsCmd(0) = "547" : MensagemBusca(ArgsCmd(0))     'Mensagem 547 - Arquivo não encontrado
-            MsgBox(ArgsCmd(0) & vbNewLine & CaminhoLib & "\" & "grom.bin", MsgBoxStyle.Critical, "") : Exit Sub
+            Msg(0) = "547" : MensagemBusca(Msg(0))     'Mensagem 547 - Arquivo não encontrado
+            MsgBox(Msg(0) & vbNewLine & CaminhoLib & "\" & "grom.bin", MsgBoxStyle.Critical, "") : Exit Sub
         End If
         If Not System.IO.File.Exists(CaminhoLib & "\" & "exec.bin") Then   'Se não existir o arquivo exec.bin
-            ArgsCmd(0) = "547" : MensagemBusca(ArgsCmd(0))     'Mensagem 547 - Arquivo não encontrado
-            MsgBox(ArgsCmd(0) & vbNewLine & CaminhoLib & "\" & "exec.bin", MsgBoxStyle.Critical, "") : Exit Sub
+            Msg(0) = "547" : MensagemBusca(Msg(0))     'Mensagem 547 - Arquivo não encontrado
+            MsgBox(Msg(0) & vbNewLine & CaminhoLib & "\" & "exec.bin", MsgBoxStyle.Critical, "") : Exit Sub
         End If
-        strMemParms = Split(frmPrincipal.lstParms.Items(3), ";")       'Last global configuration
-        strConfParms = Split(TextBox.Parent.Tag, ";")           'Configuration saved into current project file
-        frmPrincipal.txtCodigoTemp.Text = TextBox.Text          'txtCodigoTemp is used only to save temporary file and passed as last parm to Basic and As1600
+        strJzParms = Split(frmPrincipal.lstParms.Items(3), ";")       'Last global configuration
+        strConfParms = Split(Caixa.Parent.Tag, ";")           'Configuration saved into current project file
+        frmPrincipal.txtCodigoTemp.Text = Caixa.Text          'txtCodigoTemp is used only to save temporary file and passed as last parm to Basic and As1600
         VerificaIncludes()          'Save included files
         'Save temporay files to be compiled
         If frmPrincipal.btnCodigoBas.Checked = True Then        'Save .bas or .asm from textBox?
@@ -75,7 +75,7 @@ Partial Module modPrincipal
                 If Trim(strConfParms(3)) <> "" And .btnCodigoParmBasicTitulo.Checked = True Then
                     strArqTemp(4) = " --title " & Chr(34) & Trim(strConfParms(3)) & Chr(34)
                 Else
-                    strArqTemp(4) = " --title " & Chr(34) & Replace(Replace(TextBox.Parent.Text, ".bas", ""), "*", "") & Chr(34)
+                    strArqTemp(4) = " --title " & Chr(34) & Replace(Replace(Caixa.Parent.Text, ".bas", ""), "*", "") & Chr(34)
                 End If
                 strArqTemp(5) = strArqTemp(4) & _
                         strArqTemp(1) & strArqTemp(2) & strArqTemp(3) & Chr(34) & arrArqGerados(0) & Chr(34) & " " & Chr(34) & arrArqGerados(2) & Chr(34) & " " & Chr(34) & CaminhoLib & Chr(34)
@@ -150,13 +150,13 @@ Partial Module modPrincipal
 
                 If TipoTeste = 2 Then
                     'Copia os novos arquivos gerados para o mesmo diretório do código do projeto
-                    strNomeArqBin = Replace(Replace(TextBox.Parent.Text, ".bas", ".bin", 1, -1, vbTextCompare), "*", "")
+                    strNomeArqBin = Replace(Replace(Caixa.Parent.Text, ".bas", ".bin", 1, -1, vbTextCompare), "*", "")
                     With frmPrincipal.dlgSaveFile
-                        ArgsCmd(0) = "527" : MensagemBusca(ArgsCmd(0))      'Mensagem 527 - Escolha do arquivo binário gerado
-                        ArgsCmd(1) = "504" : MensagemBusca(ArgsCmd(1))      'Mensagem 504 - Arquivos bin
-                        ArgsCmd(2) = "518" : MensagemBusca(ArgsCmd(2))      'Mensagem 518 - Todos os arquivos
-                        .Title = ArgsCmd(0)
-                        .Filter = ArgsCmd(1) & "|*.bin;*.int|" & ArgsCmd(2) & "|*.*"
+                        Msg(0) = "527" : MensagemBusca(Msg(0))      'Mensagem 527 - Escolha do arquivo binário gerado
+                        Msg(1) = "504" : MensagemBusca(Msg(1))      'Mensagem 504 - Arquivos bin
+                        Msg(2) = "518" : MensagemBusca(Msg(2))      'Mensagem 518 - Todos os arquivos
+                        .Title = Msg(0)
+                        .Filter = Msg(1) & "|*.bin;*.int|" & Msg(2) & "|*.*"
                         .FileName = strNomeArqBin
                         If .ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
                         Dim strNomeArqCFG As String = IO.Path.ChangeExtension(.FileName, ".cfg")
@@ -198,28 +198,28 @@ Partial Module modPrincipal
             End If
             strArqTemp(1) = Chr(34) & arrArqGerados(3) & Chr(34)
             If strConfParms(6) = "0" Then strArqTemp(3) = " -a0" Else strArqTemp(3) = ""
-            strArqTemp(4) = " -z" & strMemParms(1) & " -f" & strMemParms(2) & " -v" & strConfParms(4) & " -s" & strConfParms(5) & " -e " & Chr(34) & Left(strCaminhoJZ, InStrRev(strCaminhoJZ, "\")) & "exec.bin" & Chr(34)
+            strArqTemp(4) = " -z" & strJzParms(1) & " -f" & strJzParms(2) & " -v" & strConfParms(4) & " -s" & strConfParms(5) & " -e " & Chr(34) & Left(strCaminhoJZ, InStrRev(strCaminhoJZ, "\")) & "exec.bin" & Chr(34)
             strArqTemp(5) = " -g " & Chr(34) & Left(strCaminhoJZ, InStrRev(strCaminhoJZ, "\")) & "grom.bin" & Chr(34)
             If strConfParms(5) = "1" Then strArqTemp(6) = " -E " & Chr(34) & Left(strCaminhoJZ, InStrRev(strCaminhoJZ, "\")) & "ecs.bin" & Chr(34) Else strArqTemp(6) = ""
             If Trim(strConfParms(7)) <> "" And .btnCodigoParmJzKeyhack.Checked = True Then
-                strCaminhoTemp = Left(TextBox.Tag, InStrRev(TextBox.Tag, "\"))      'Extrai o caminho do projeto
+                strCaminhoTemp = Left(Caixa.Tag, InStrRev(Caixa.Tag, "\"))      'Extrai o caminho do projeto
                 strCaminhoTemp = Right(strCaminhoTemp, Len(strCaminhoTemp) - 1)      'Compatibiliza o caminho do projeto com o arquivo de keyhack
                 If System.IO.File.Exists(strCaminhoTemp & strConfParms(7)) Then
                     strArqTemp(7) = " --kbdhackfile=" & Chr(34) & strCaminhoTemp & strConfParms(7) & Chr(34)
                 Else
-                    ArgsCmd(0) = "547" : MensagemBusca(ArgsCmd(0)) : MsgBox(ArgsCmd(0) & vbCr & strCaminhoTemp & strConfParms(7), MsgBoxStyle.Critical, "")
+                    Msg(0) = "547" : MensagemBusca(Msg(0)) : MsgBox(Msg(0) & vbCr & strCaminhoTemp & strConfParms(7), MsgBoxStyle.Critical, "")
                 End If
             End If
-            strArqTemp(8) = " -c" & strMemParms(3)
-            If strMemParms(4) = 1 Then strArqTemp(8) = strArqTemp(8) & " -P" 'Use MOB-Picture data (USECSDP = ON)
+            strArqTemp(8) = " -c" & strJzParms(3)
+            If strJzParms(4) = 1 Then strArqTemp(8) = strArqTemp(8) & " -P" 'Modo PAL (50Hz)
             If Trim(strConfParms(8)) <> "" And .btnCodigoParmJzParms.Checked = True Then strArqTemp(8) = strArqTemp(8) & " " & strConfParms(8)
             If strConfParms(0) = "1" And InStr(strArqTemp(8), "-J") = 0 Then strArqTemp(8) = strArqTemp(8) & " -J3" 'Automatically use --jlp parm as JLP/PinCart
             strArqTemp(9) = " --gfx-palette="
-            Select Case strMemParms(5)
+            Select Case strJzParms(5)
                 Case 0 : strArqTemp(9) = strArqTemp(9) & "default_ntsc"
                 Case 1 : strArqTemp(9) = strArqTemp(9) & "default_pal"
                 Case 2 : strArqTemp(9) = strArqTemp(9) & Chr(34) & CaminhoAppData & "Grayscale.jzp" & Chr(34)
-                Case 3 : strArqTemp(9) = strArqTemp(9) & strMemParms(6)
+                Case 3 : strArqTemp(9) = strArqTemp(9) & strJzParms(6)
             End Select
             strArqTemp(0) = strArqTemp(0) & strArqTemp(1) & strArqTemp(2) & strArqTemp(3) & strArqTemp(4) & strArqTemp(5) & strArqTemp(6) & strArqTemp(7) & strArqTemp(8) & strArqTemp(9)
 
@@ -241,9 +241,9 @@ Finaliza:
         strArqTemp(10) = Trim(Replace(Replace(strArqTemp(10), " /c > ", ""), " 2>&1", "")) : strArqTemp(10) = Trim(Replace(strArqTemp(10), Chr(34) & arrArqGerados(1) & Chr(34) & " ", "")) : frmPrincipal.txtCodigoLogPath.Text = strArqTemp(10)
         Exit Sub
 Mensagens:
-        ArgsCmd(0) = "553"
-        MensagemBusca(ArgsCmd(0))
-        MsgBox(ArgsCmd(0) & Err.Number & vbCr & Err.Description, MsgBoxStyle.Critical, "")
+        Msg(0) = "553"
+        MensagemBusca(Msg(0))
+        MsgBox(Msg(0) & Err.Number & vbCr & Err.Description, MsgBoxStyle.Critical, "")
         Err.Clear()
     End Sub
 

@@ -17,7 +17,7 @@ Partial Module modPrincipal
               & " 6  $8040 - $9FFF 8K (use $8800)" & vbCrLf _
               & New String("─", 33) & vbCrLf & vbCrLf & "[mapping]" & vbCrLf
         Dim i As Integer
-        With frmPrincipal ' Me
+        With frmPrincipal
 
             'Separa os blocos de Memória
             CMemoria = Split(TempTxt, vbLf)
@@ -69,9 +69,9 @@ Partial Module modPrincipal
         Dim Arquivo As String
         Dim txtCodigo As FastColoredTextBoxNS.FastColoredTextBox
         Dim aLinha() As String
-        With frmPrincipal ' Me
+        With frmPrincipal
             Do
-                Linha = UCase(CStr(.txtCodigoTemp.Lines(i)))
+                Linha = UCase(.txtCodigoTemp.Lines(i))
                 If InStr(Linha, "INCLUDE ") > 0 Then
                     aIncludeTxt(0) = Replace(Linha, "ASM INCLUDE ", "")
                     aIncludeTxt(0) = Replace(aIncludeTxt(0), "INCLUDE ", "")
@@ -100,7 +100,7 @@ Partial Module modPrincipal
                                 ' Removes the include line; the tab's text is then inserted in its
                                 ' place. The last line has no next line, so its own text is selected.
                                 .txtCodigoTemp.Selection.Start = New Place(0, i)
-                                .txtCodigoTemp.Selection.End = If(i < .txtCodigoTemp.LinesCount - 1, New Place(0, i + 1), New Place(Len(.txtCodigoTemp.Lines(i).ToString), i))
+                                .txtCodigoTemp.Selection.End = If(i < .txtCodigoTemp.LinesCount - 1, New Place(0, i + 1), New Place(Len(.txtCodigoTemp.Lines(i)), i))
                                 .txtCodigoTemp.SelectedText = ""
                                 If InStr(LCase(aIncludeTxt(0)), ".asm") > 0 Then
                                     Arquivo = ""
@@ -134,7 +134,7 @@ Partial Module modPrincipal
                                     .txtCodigoTemp.SelectedText = ""
                                 Else
                                     .txtCodigoTemp.Selection.Start = New Place(0, i)
-                                    .txtCodigoTemp.Selection.End = New Place(Len(.txtCodigoTemp.Lines(i).ToString), i)
+                                    .txtCodigoTemp.Selection.End = New Place(Len(.txtCodigoTemp.Lines(i)), i)
                                 End If
                                 If InStr(LCase(aIncludeTxt(0)), ".asm") > 0 Then
                                     .txtCodigoTemp.InsertText("ASM INCLUDE """ & aDirIncl(a) & aIncludeTxt(0) & """" & vbCr)
@@ -185,8 +185,8 @@ Partial Module modPrincipal
     End Sub
 
     Public Sub VerificaOpcaoAberta(ByRef e As TabControlCancelEventArgs)
-        Dim Timer As Single
-        Timer = DateAndTime.Timer
+        Dim Inicio As Single
+        Inicio = DateAndTime.Timer
         With frmPrincipal
             If .btnSpriteAbaNomeOk.Enabled = True And .tabGeral.SelectedIndex <> 1 Then
                 ' The tab change is refused while a confirm button is still enabled, unless it
@@ -198,7 +198,7 @@ Partial Module modPrincipal
                 ' All three blocks time from the same start, so once one flash has waited 0.1 s,
                 ' the later ones pass almost at once. The clock goes back to 0 at midnight, which
                 ' also ends the wait (the Single start may be rounded a little past it).
-                Do While Microsoft.VisualBasic.DateAndTime.Timer < Timer + 0.1 And Microsoft.VisualBasic.DateAndTime.Timer > Timer - 0.1
+                Do While Microsoft.VisualBasic.DateAndTime.Timer < Inicio + 0.1 And Microsoft.VisualBasic.DateAndTime.Timer > Inicio - 0.1
                     Application.DoEvents()
                 Loop
                 .btnSpriteAbaNomeOk.BackColor = Color.Gainsboro
@@ -208,7 +208,7 @@ Partial Module modPrincipal
                 e.Cancel = True
                 .btnSpriteAlteraOk.BackColor = Color.Tomato
                 .btnSpriteAlteraCancel.BackColor = Color.Tomato
-                Do While Microsoft.VisualBasic.DateAndTime.Timer < Timer + 0.1 And Microsoft.VisualBasic.DateAndTime.Timer > Timer - 0.1
+                Do While Microsoft.VisualBasic.DateAndTime.Timer < Inicio + 0.1 And Microsoft.VisualBasic.DateAndTime.Timer > Inicio - 0.1
                     Application.DoEvents()
                 Loop
                 .btnSpriteAlteraOk.BackColor = Color.Gainsboro
@@ -218,7 +218,7 @@ Partial Module modPrincipal
                 e.Cancel = True
                 .btnSpriteLibOk.BackColor = Color.Tomato
                 .btnSpriteLibCancelar.BackColor = Color.Tomato
-                Do While Microsoft.VisualBasic.DateAndTime.Timer < Timer + 0.1 And Microsoft.VisualBasic.DateAndTime.Timer > Timer - 0.1
+                Do While Microsoft.VisualBasic.DateAndTime.Timer < Inicio + 0.1 And Microsoft.VisualBasic.DateAndTime.Timer > Inicio - 0.1
                     Application.DoEvents()
                 Loop
                 .btnSpriteLibOk.BackColor = Color.Gainsboro
@@ -236,9 +236,8 @@ Partial Module modPrincipal
             Dim aMsg As String
             If frmPrincipal.Text.EndsWith("*") = True Then
                 aMsg = "545" : Call MensagemBusca(aMsg)
-                ' OkCancel + AbortRetryIgnore adds up to 3, the YesNoCancel style, so the Yes and
-                ' Cancel results can come back. No leaves Retorno as the caller set it.
-                vRes = MsgBox(aMsg, MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Question, "")
+                ' No leaves Retorno as the caller set it.
+                vRes = MsgBox(aMsg, MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, "")
                 Select Case vRes
                     Case MsgBoxResult.Cancel : Retorno = 1 'Cancel
 
@@ -260,7 +259,7 @@ Partial Module modPrincipal
         With frmPrincipal
             Select Case Parm
                 Case 0
-                    ' Returns before 263, so the constant text and buttons stay as they are.
+                    ' Returns early, so the constant text and buttons set after End Select stay as they are.
                     If .tabCodigo.TabCount = 0 Then Exit Sub
                     With .btnCodigoSpriteLista
                         Dim aMsg As String
