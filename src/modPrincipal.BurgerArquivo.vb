@@ -159,7 +159,7 @@ Partial Module modPrincipal
         End With
     End Sub
     Public Sub BurgerLimpaVariaveis(Parm As Integer, ByRef Retorno As Boolean)
-        Dim Texto As String, Some As Integer
+        Dim Texto As String, NumTela As Integer
         Dim Resposta
 
         If Parm = 0 Then Texto = 523 Else Texto = 524
@@ -171,8 +171,8 @@ Partial Module modPrincipal
             If Parm = 0 Then
                 .lstTelaBurger.Items(.cmbTelaBurgerNome.SelectedIndex) = StrDup(360, "0")
             Else
-                For Some = 0 To 7
-                    .lstTelaBurger.Items(Some) = StrDup(360, "0")
+                For NumTela = 0 To 7
+                    .lstTelaBurger.Items(NumTela) = StrDup(360, "0")
                 Next
                 .btnBurgerTelaAtalho1.Checked = False
                 .btnBurgerTelaAtalho2.Checked = False
@@ -190,8 +190,8 @@ Partial Module modPrincipal
     End Sub
     Public Sub BurgerSalva(ByRef SalvarModo As Integer)
         Dim Segmento As String, NomeArquivo As String
-        Dim NumArq As Integer, Some As Integer, Mold As String
-        Dim CruzNome(5) As String, Atalhos() As String, Count1 As Integer, Count3 As Integer, Count4 As Integer
+        Dim NumArq As Integer, NumLinha As Integer, LinhaArq As String
+        Dim Texto(5) As String, Atalhos() As String, Count1 As Integer, Count3 As Integer, Count4 As Integer
         On Error GoTo Fim01
         Segmento = " |=15234P*"
         ' Mode 2 always writes the temporary file with no dialog. Any other mode falls back to the
@@ -203,11 +203,11 @@ Partial Module modPrincipal
         End If
         If SalvarModo = 1 Then
             With frmPrincipal.dlgSaveFile
-                CruzNome(0) = 527 : MensagemBusca(CruzNome(0))
-                .Title = CruzNome(0)
-                CruzNome(0) = 503 : MensagemBusca(CruzNome(0))
-                CruzNome(1) = 518 : MensagemBusca(CruzNome(1))
-                .Filter = CruzNome(0) & "|*.txt|" & CruzNome(1) & "|*.*"
+                Texto(0) = 527 : MensagemBusca(Texto(0))
+                .Title = Texto(0)
+                Texto(0) = 503 : MensagemBusca(Texto(0))
+                Texto(1) = 518 : MensagemBusca(Texto(1))
+                .Filter = Texto(0) & "|*.txt|" & Texto(1) & "|*.*"
                 If Trim(frmPrincipal.txtTelaBurgerArquivo.Tag) = "" Or Trim(frmPrincipal.txtTelaBurgerArquivo.Tag) = "*" Then
                     .FileName = "BT_newlevels.txt"
                 Else
@@ -235,10 +235,10 @@ Partial Module modPrincipal
             PrintLine(NumArq, vbCr)
             Atalhos = Split(.btnBurgerTelaAtalho.Tag, ";")
             For Count3 = 0 To 7
-                Some = -1
+                NumLinha = -1
                 For Count1 = 1 To 360 Step 36
-                    Some = Some + 1
-                    Mold = Some & " "
+                    NumLinha = NumLinha + 1
+                    LinhaArq = NumLinha & " "
                     For Count4 = 0 To 35 Step 2
                         ' A screen whose shortcut flag is "1" is written from the preset in
                         ' lstTelaBurgerSpriteLibTemp.Tag instead of its list item. The eighth flag
@@ -247,12 +247,12 @@ Partial Module modPrincipal
                             ' Each two-digit code picks a character from Segmento, e.g. "01" → Val
                             ' 1 → Mid(Segmento, 2, 1) = "|". Empty cells hold "00", so they are
                             ' written as spaces.
-                            Mold = Mold & Mid(Segmento, Val(Mid(.lstTelaBurger.Items(Count3), Count1 + Count4, 2)) + 1, 1)
+                            LinhaArq = LinhaArq & Mid(Segmento, Val(Mid(.lstTelaBurger.Items(Count3), Count1 + Count4, 2)) + 1, 1)
                         Else
-                            Mold = Mold & Mid(Segmento, Val(Mid(.lstTelaBurgerSpriteLibTemp.Tag, Count1 + Count4, 2)) + 1, 1)
+                            LinhaArq = LinhaArq & Mid(Segmento, Val(Mid(.lstTelaBurgerSpriteLibTemp.Tag, Count1 + Count4, 2)) + 1, 1)
                         End If
                     Next
-                    PrintLine(NumArq, Mold)
+                    PrintLine(NumArq, LinhaArq)
                 Next
                 PrintLine(NumArq, vbLf)
             Next
@@ -264,8 +264,8 @@ Partial Module modPrincipal
         Exit Sub
 
 Fim01:
-        CruzNome(0) = 553 : MensagemBusca(CruzNome(0))
-        MsgBox(CruzNome(0) & Err.Number & vbCr & Err.Description, vbCritical, CruzNome(0)) : Err.Clear()
+        Texto(0) = 553 : MensagemBusca(Texto(0))
+        MsgBox(Texto(0) & Err.Number & vbCr & Err.Description, vbCritical, Texto(0)) : Err.Clear()
         FileClose(NumArq)
     End Sub
     Public Sub BurgerTelaAtalhoCria()

@@ -2,28 +2,27 @@ Imports System.Runtime.InteropServices
 Imports System.ComponentModel
 Imports System.Reflection
 Imports System.IO
-Imports System.Windows.Forms.ListView
 Partial Module modPrincipal
 
 #Region "Burger Time"
     Public Sub BurgerTelaDesenhaMapa(ByVal NumTela As Integer, ByVal CursorX As Integer, ByVal CursorY As Integer)
-        Dim n, x, y, TelaNF, NumSprite, TamTelaX, TamTelaY As Integer, LinhaT As String
+        Dim n, x, y, TelaNF, NumSprite, PosChar, QtdeSprites As Integer, LinhaT As String
         Dim MapaImg As New Bitmap(frmPrincipal.picTelaBurger.Width, frmPrincipal.picTelaBurger.Height)
-        Dim grafico As Graphics = Graphics.FromImage(CType(MapaImg, Image))
+        Dim grafico As Graphics = Graphics.FromImage(MapaImg)
         Dim ImagemLinha() As String, Pixel As Integer
         Dim tmp1, tmp2 As Integer, SpriteCor As String, objBrush As Brush, TelaNFbloco As Integer
-        Dim Zoom As Integer = 25, LinhaTB As String, Cor As Object
+        Dim Zoom As Integer = 25, Cor As Object
         Dim NumSpriteChar As Object
 
         ' Each screen line is 180 two-digit cells, 18 per row and 10 rows. Walking backwards
         ' paints lower-numbered cells last, so they cover any overlap from later cells.
-        For TamTelaX = 359 To 1 Step -2
+        For PosChar = 359 To 1 Step -2
             If NumTela >= 0 Then     'exibir sprite e fundo da tela
                 ' A negative NumTela draws the line held in the Tag instead of a screen. A cell
                 ' value of 0 means empty and gives TelaNF -1.
-                TelaNF = Val(Mid(frmPrincipal.lstTelaBurger.Items(NumTela), TamTelaX, 2)) - 1
+                TelaNF = Val(Mid(frmPrincipal.lstTelaBurger.Items(NumTela), PosChar, 2)) - 1
             Else
-                TelaNF = Val(Mid(frmPrincipal.lstTelaBurgerSpriteLibTemp.Tag, TamTelaX, 2)) - 1
+                TelaNF = Val(Mid(frmPrincipal.lstTelaBurgerSpriteLibTemp.Tag, PosChar, 2)) - 1
             End If
 
             If TelaNF >= 0 Then                 'se possuir fase nessa tela
@@ -53,14 +52,14 @@ Partial Module modPrincipal
                 ' More than three fields means a group of three sprites; fields 2 and 3, counted
                 ' from zero, are the one-based library lines of the second and third sprites.
                 If UBound(ImagemLinha) > 2 Then     'se possuir paramtros de sprites alem de class e tamTela
-                    TamTelaY = 3
+                    QtdeSprites = 3
                 Else
-                    TamTelaY = 1
+                    QtdeSprites = 1
                 End If
 
                 tmp2 = 0   'usado para salvar referencias conf
 
-                For NumSprite = 1 To TamTelaY    '+1 pois irá nas linhas seguintes do arquivo para ler as info de cada sprite 
+                For NumSprite = 1 To QtdeSprites    '+1 pois irá nas linhas seguintes do arquivo para ler as info de cada sprite 
                     If NumSprite > 1 Then
                         LinhaT = frmPrincipal.lstTelaBurgerSpriteLibTemp.Items(CInt(ImagemLinha(NumSprite)) - 1)
                         ' tmp2 shifts the cell. For char 1, tmp2 values of 0, 2 and 3 give
@@ -76,7 +75,7 @@ Partial Module modPrincipal
                         For n = 0 To 7
                             If Val(Mid(LinhaT, Pixel + n, 1)) > 0 Then
                                 'calculos simples de conversão da posição do SpriteMapa para a posição X e Y do sprite
-                                tmp1 = (TamTelaX + tmp2) \ 2
+                                tmp1 = (PosChar + tmp2) \ 2
                                 ' Example: char 37 with tmp2 0 gives tmp1 18, so y is 1 and x is
                                 ' 0.
                                 y = tmp1 \ 18
@@ -93,7 +92,7 @@ Partial Module modPrincipal
                     NumSpriteChar = 0
                 Next
             End If
-        Next TamTelaX
+        Next PosChar
 
         frmPrincipal.picTelaBurger.Image = MapaImg
     End Sub
@@ -135,12 +134,12 @@ Partial Module modPrincipal
         ' Shift fills the rectangle between this click and the previous one saved in
         ' picTelaBurger.Tag.
         If Shift Then       'desenha quadrado
-            Dim Str(17, 9) As String
+            Dim Celulas(17, 9) As String
 
             i = 0
             j = 0
             For TamTela = 1 To 360 Step 2
-                Str(i, j) = Mid(frmPrincipal.lstTelaBurger.Items(NumTela), TamTela, 2)
+                Celulas(i, j) = Mid(frmPrincipal.lstTelaBurger.Items(NumTela), TamTela, 2)
 
                 i += 1
                 If i = 18 Then i = 0 : j += 1
@@ -154,14 +153,14 @@ Partial Module modPrincipal
             If tmp3 > tmp4 Then tmp3 = tmp3 Xor tmp4 : tmp4 = tmp3 Xor tmp4 : tmp3 = tmp3 Xor tmp4
             For j = tmp1 To tmp2
                 For ii = tmp3 To tmp4
-                    Str(j, ii) = Format(Sprite, "00")
+                    Celulas(j, ii) = Format(Sprite, "00")
                 Next
             Next
 
             ' Rebuilt row by row so the line keeps its 18-cells-per-row order.
             For TamTela = 0 To 9
                 For i = 0 To 17
-                    v += Str(i, TamTela)
+                    v += Celulas(i, TamTela)
                 Next
             Next
             frmPrincipal.lstTelaBurger.Items(NumTela) = v
@@ -175,10 +174,10 @@ Partial Module modPrincipal
     End Sub
 
     Public Sub BurgerTelaSpriteCarrega()
-        Dim ListaLinha As Object, DT As Integer
+        Dim ListaLinha As Object, NumArq As Integer
 
         With frmPrincipal
-            DT = FreeFile()
+            NumArq = FreeFile()
             Dim FileMap As String
 
             FileMap = CaminhoAppData & "BurgerTime.tls"
@@ -187,38 +186,38 @@ Partial Module modPrincipal
 
             ' Each line becomes one library entry, and screen cells refer to these by one-based
             ' position.
-            FileOpen(DT, FileMap, OpenMode.Input)
-            Do While Not EOF(DT)
-                ListaLinha = LineInput(DT)
+            FileOpen(NumArq, FileMap, OpenMode.Input)
+            Do While Not EOF(NumArq)
+                ListaLinha = LineInput(NumArq)
                 .lstTelaBurgerSpriteLibTemp.Items.Add(ListaLinha)
             Loop
-            FileClose(DT)
+            FileClose(NumArq)
         End With
 
     End Sub
 
     Public Sub BurgerTesta(ByVal TipoTeste As Integer, ByVal NomeArqBin As String)
-        Dim Parms(5), Str(8) As String, P As Process, NomeArq As String
-        Dim BtnEditMap As String, BtnEditInt As String, Retorno As Boolean, Msg As String, ParmsJzInt() As String, TxtBox As Object
-        Dim i As Integer, si As Object, Cl As String, ParmsIntV(2) As String, ParmsCodigo() As String
+        Dim Parms(5), Partes(8) As String, P As Process, NomeArq As String
+        Dim BtEditExe As String, BurgerInt As String, Retorno As Boolean, Msg As String, ParmsJzInt() As String, TxtBox As Object
+        Dim i As Integer, si As Object, Texto(2) As String, ParmsCodigo() As String
 
         On Error GoTo Erro
 
-        BtnEditMap = CaminhoLib & "\bt_edit.exe"
-        BtnEditInt = CaminhoLib & "\BurgerTime.int"
+        BtEditExe = CaminhoLib & "\bt_edit.exe"
+        BurgerInt = CaminhoLib & "\BurgerTime.int"
         NomeArq = CaminhoLib & "\jzintv.exe"
 
         ' Screens 1 to 8 must each hold at least one nonzero cell, so the list needs at least
         ' eight lines.
         For i = 0 To 7
             If Replace(frmPrincipal.lstTelaBurger.Items(i), "0", "") = "" Then ' se alguma linha não tem sprites
-                ParmsIntV(0) = "564" : MensagemBusca(ParmsIntV(0))
-                MsgBox(ParmsIntV(0), MsgBoxStyle.Critical, "") 'exibe menssagem de erro
+                Texto(0) = "564" : MensagemBusca(Texto(0))
+                MsgBox(Texto(0), MsgBoxStyle.Critical, "") 'exibe menssagem de erro
                 Exit Sub
             End If
         Next
 
-        Parms(0) = CaminhoAppData & "Temp_BT_newlevels.txt" 'nome do arquivo temporario m64 gerado para teste
+        Parms(0) = CaminhoAppData & "Temp_BT_newlevels.txt" 'nome do arquivo temporario gerado para teste
         Parms(1) = CaminhoAppData & "Temp_BT_newlevels.out"     'arquivo de saida do BT_Edit
         Parms(2) = CaminhoAppData & "Temp_BT_newlevels.bin"     'arquivo binario de saida do BT_Edit
 
@@ -229,10 +228,10 @@ Partial Module modPrincipal
 
         ' cmd /c runs bt_edit with stdout and stderr sent to the .out file, which is read back as
         ' the log.
-        Str(0) = " /c > """ & Parms(1) & """ """ & BtnEditMap & Chr(34) & " -w """ & BtnEditInt & Chr(34) & " """ & Parms(0) & Chr(34) & " """ & Parms(2) & Chr(34) & " 2>&1"    'MontaString chamada arquivo
-        Str(1) = "BT_EDIT" & vbCrLf & New String("─"c, 7)
+        Partes(0) = " /c > """ & Parms(1) & """ """ & BtEditExe & Chr(34) & " -w """ & BurgerInt & Chr(34) & " """ & Parms(0) & Chr(34) & " """ & Parms(2) & Chr(34) & " 2>&1"    'MontaString chamada arquivo
+        Partes(1) = "BT_EDIT" & vbCrLf & New String("─"c, 7)
 
-        si = New ProcessStartInfo("cmd.exe", Replace(Str(0), "\", "/"))
+        si = New ProcessStartInfo("cmd.exe", Replace(Partes(0), "\", "/"))
         si.WindowStyle = ProcessWindowStyle.Minimized
 
         'Executa comando Dos
@@ -240,14 +239,14 @@ Partial Module modPrincipal
         ' Waiting makes sure the log is complete before it is read.
         P.WaitForExit()     'espera proceso ser finalizado
 
-        Str(2) = System.IO.File.ReadAllText(Parms(1))   'Le os dados do arquivo de log gerada pelo BTEdit
+        Partes(2) = System.IO.File.ReadAllText(Parms(1))   'Le os dados do arquivo de log gerada pelo BTEdit
 
         With frmPrincipal
-            .txtBurgerLog.Text = Str(1) & vbCrLf & Str(2) & vbCrLf
+            .txtBurgerLog.Text = Partes(1) & vbCrLf & Partes(2) & vbCrLf
 
             ' The build counts as good only if the log contains "success!"; otherwise nothing is
             ' saved or started.
-            If InStr(Str(2), "success!") > 0 Then
+            If InStr(Partes(2), "success!") > 0 Then
                 .tabBurgerLog1.BackColor = Color.Transparent
             Else
                 .tabBurgerLog1.BackColor = Color.Red
@@ -257,14 +256,14 @@ Partial Module modPrincipal
 
         If TipoTeste = 1 Then
             With frmPrincipal.dlgSaveFile       'Abre dialogo save file para Jogador selecionar diretorio
-                ParmsIntV(0) = "527" : MensagemBusca(ParmsIntV(0))
-                ParmsIntV(1) = "504" : MensagemBusca(ParmsIntV(1))
-                ParmsIntV(2) = "518" : MensagemBusca(ParmsIntV(2))
-                .Title = ParmsIntV(0)
-                .Filter = ParmsIntV(1) & "|*.bin;*.int|" & ParmsIntV(2) & "|*.*"
+                Texto(0) = "527" : MensagemBusca(Texto(0))
+                Texto(1) = "504" : MensagemBusca(Texto(1))
+                Texto(2) = "518" : MensagemBusca(Texto(2))
+                .Title = Texto(0)
+                .Filter = Texto(1) & "|*.bin;*.int|" & Texto(2) & "|*.*"
                 ' The suggested name gets a .bin extension, replacing .txt in any letter case.
                 NomeArqBin = Replace(NomeArqBin, ".txt", ".bin", , , CompareMethod.Text)
-                If InStr(NomeArqBin, ".bin") = False Then NomeArqBin = NomeArqBin & ".bin"
+                If InStr(NomeArqBin, ".bin") = 0 Then NomeArqBin = NomeArqBin & ".bin"
                 .FileName = NomeArqBin
 
                 If .ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
@@ -282,42 +281,42 @@ Partial Module modPrincipal
             Else
                 ' Default fields used when no code tab is open; indexes 4 to 8 feed the options
                 ' below.
-                ParmsCodigo = Split("0;0;;;0;0;1;0;;0;1;0;0;0;0;0;0;;", ";")
+                ParmsCodigo = Split(ParmsProjetoPadrao, ";")
             End If
 
-            Str(0) = Chr(34) & NomeArq & Chr(34) & " "   'carrega String lincha JzInt
-            Str(2) = ""
+            Partes(0) = Chr(34) & NomeArq & Chr(34) & " "   'carrega String lincha JzInt
+            Partes(2) = ""
             ' This is the same path as Parms(2), the binary bt_edit just wrote.
-            Str(1) = Chr(34) & Strings.Left(Parms(0), Len(Parms(0)) - 3) & "bin" & Chr(34)
+            Partes(1) = Chr(34) & Strings.Left(Parms(0), Len(Parms(0)) - 3) & "bin" & Chr(34)
 
-            If ParmsCodigo(6) = "0" Then Str(3) = " -a0"                  'ntsc/pal, apenas para NES
+            If ParmsCodigo(6) = "0" Then Partes(3) = " -a0"                  'som desligado
 
-            Str(4) = " -z" & ParmsJzInt(1) & " -f" & ParmsJzInt(2) & " -v" & ParmsCodigo(4) & " -s" & ParmsCodigo(5) & " -e " & Chr(34) & Strings.Left(NomeArq, InStrRev(NomeArq, "\")) & "exec.bin" & Chr(34) 'cores do border, caminho do exec.bin
+            Partes(4) = " -z" & ParmsJzInt(1) & " -f" & ParmsJzInt(2) & " -v" & ParmsCodigo(4) & " -s" & ParmsCodigo(5) & " -e " & Chr(34) & Strings.Left(NomeArq, InStrRev(NomeArq, "\")) & "exec.bin" & Chr(34) 'resolução, tela cheia, voz, ECS, caminho do exec.bin
 
-            Str(5) = " -g " & Chr(34) & Strings.Left(NomeArq, InStrRev(NomeArq, "\")) & "grom.bin" & Chr(34)
+            Partes(5) = " -g " & Chr(34) & Strings.Left(NomeArq, InStrRev(NomeArq, "\")) & "grom.bin" & Chr(34)
 
-            Str(6) = " -E " & Chr(34) & Strings.Left(NomeArq, InStrRev(NomeArq, "\")) & "ecs.bin" & Chr(34)
+            Partes(6) = " -E " & Chr(34) & Strings.Left(NomeArq, InStrRev(NomeArq, "\")) & "ecs.bin" & Chr(34)
 
             'carrega codigo de teclas especiais no mapa
-            If ParmsCodigo(7) = "0" Then Str(7) = "" Else Str(7) = " --kbdhackfile=" & Chr(34) & Strings.Left(NomeArq, InStrRev(NomeArq, "\")) & "kbdhackfile" & Chr(34)
+            If ParmsCodigo(7) = "0" Then Partes(7) = "" Else Partes(7) = " --kbdhackfile=" & Chr(34) & Strings.Left(NomeArq, InStrRev(NomeArq, "\")) & "kbdhackfile" & Chr(34)
 
-            Str(8) = " -c" & ParmsJzInt(3)                  'teclas especiais
+            Partes(8) = " -c" & ParmsJzInt(3)                  'cache
 
             If Trim(ParmsCodigo(8)) <> "" And frmPrincipal.btnCodigoParmJzParms.Checked = True Then
-                Str(8) = Str(8) & " " & ParmsCodigo(8)    'se permitir parms inseridos no codigo
+                Partes(8) = Partes(8) & " " & ParmsCodigo(8)    'se permitir parms inseridos no codigo
             End If
 
-            Str(0) = Str(0) & Str(1) & Str(2) & Str(3) & Str(4) & Str(5) & Str(6) & Str(7) & Str(8)  'monta linha de  chamda
+            Partes(0) = Partes(0) & Partes(1) & Partes(2) & Partes(3) & Partes(4) & Partes(5) & Partes(6) & Partes(7) & Partes(8)  'monta linha de  chamda
             ' Shell does not wait, so the emulator runs on its own.
-            Shell(Replace(Str(0), "\", "/"), AppWinStyle.NormalFocus)
+            Shell(Replace(Partes(0), "\", "/"), AppWinStyle.NormalFocus)
         End If
 
         Exit Sub
 Erro:
         ' Any runtime error, such as a missing log file or a failed process start, ends here with
         ' message 553 and the error number.
-        Cl = "553" : MensagemBusca(Cl)
-        MsgBox(Cl & Err.Number & vbCr & Err.Description, MsgBoxStyle.Critical, "")  'se houver erro exibe menssagem
+        Msg = "553" : MensagemBusca(Msg)
+        MsgBox(Msg & Err.Number & vbCr & Err.Description, MsgBoxStyle.Critical, "")  'se houver erro exibe menssagem
         Err.Clear()
 
     End Sub

@@ -163,10 +163,8 @@ Partial Module modPrincipal
         ''' </summary>
         Public Overrides Function GetTextForReplace() As String
             Dim r As Range = Parent.Fragment
-            Dim [end] As Place = r.End
 
             r.Start = enterPlace
-            r.End = r.End
             'return text for replace
             Return Environment.NewLine + r.Text
         End Function

@@ -119,7 +119,7 @@ Partial Module modPrincipal
         End With
     End Sub
 
-    'Desenha o estado atual do quad na picTela (picTela = PictureBox "Residente" em InteliTool)
+    'Desenha o estado atual do quad na picTela (picTela = PictureBox "Residente" em IntelliTool)
     'Mapa principal atual definido por .cmbTelaNome.text
     'Coordenada do canto sup.esquerdo visivel = picTelaHScroll.Value,picTelaVScroll.Value
     Public Sub TelaDesenha()
@@ -230,7 +230,7 @@ Partial Module modPrincipal
             .picTela.Image = bmp
 
             .picTelaGrade.Tag = nome
-            .lblTelaStatus1.Text = CStr(linhas(1)) & "/" & CStr(linhas(2)) & "(" & CStr(CInt(linhas(1)) * CInt(linhas(2))) & ")"
+            .lblTelaStatus1.Text = linhas(1) & "/" & linhas(2) & "(" & CStr(CInt(linhas(1)) * CInt(linhas(2))) & ")"
             .lblTelaStatus2.Text = "0/0(0)"
             .lblTelaStatus3.Text = "0/0(0)"
 

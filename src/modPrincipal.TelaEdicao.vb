@@ -29,8 +29,8 @@ Partial Module modPrincipal
                 b1Int = bInt Xor b1Int
                 bInt = bInt Xor b1Int
             End If
-            Dim imgInicial As Object
-            imgInicial = (bInt * TelaLinhaMaximo) + aInt
+            Dim QuadInicial As Object
+            QuadInicial = (bInt * TelaLinhaMaximo) + aInt
             Select Case Val(opcoesSplit(0))
 
                 ' Option 1 cuts and option 2 copies. Each row of the clip ends with "|".
@@ -42,12 +42,12 @@ Partial Module modPrincipal
                             ' Each cell is four characters, and Mid$ is 1-based, so cell n starts
                             ' at n*4+1. With a width of 32 (Maximum 15), cell (3,2) is index 67
                             ' and starts at character 269.
-                            TelaLinhaRecorte &= Mid$(TelaLinha, ((((imgInicial + indexC2 + (TelaLinhaMaximo * indexC1)) * 4) + 1)), 4)
+                            TelaLinhaRecorte &= Mid$(TelaLinha, ((((QuadInicial + indexC2 + (TelaLinhaMaximo * indexC1)) * 4) + 1)), 4)
                             If Val(opcoesSplit(0)) = 1 Then
-                                Mid$(TelaLinha, ((((imgInicial + indexC2 + (TelaLinhaMaximo * indexC1)) * 4) + 1)), 1) = Hex(.picSpriteCor2a.Tag)
-                                Mid$(TelaLinha, ((((imgInicial + indexC2 + (TelaLinhaMaximo * indexC1)) * 4) + 2)), 1) = Hex(.picSpriteCor2b.Tag)
+                                Mid$(TelaLinha, ((((QuadInicial + indexC2 + (TelaLinhaMaximo * indexC1)) * 4) + 1)), 1) = Hex(.picSpriteCor2a.Tag)
+                                Mid$(TelaLinha, ((((QuadInicial + indexC2 + (TelaLinhaMaximo * indexC1)) * 4) + 2)), 1) = Hex(.picSpriteCor2b.Tag)
                                 ' A cut cell gets the two colours, a hex digit each, followed by "00".
-                                Mid$(TelaLinha, ((((imgInicial + indexC2 + (TelaLinhaMaximo * indexC1)) * 4) + 3)), 2) = "00"
+                                Mid$(TelaLinha, ((((QuadInicial + indexC2 + (TelaLinhaMaximo * indexC1)) * 4) + 3)), 2) = "00"
                             End If
                         Next indexC2
                         TelaLinhaRecorte &= "|"
@@ -66,11 +66,11 @@ Partial Module modPrincipal
                     Dim indexC2 As Single, indexC3 As Single
                     ' Paste mode stores -1;-1 as the other corner, so the swap above leaves the
                     ' clicked cell in (a1Int, b1Int): the paste starts there.
-                    imgInicial = (b1Int * TelaLinhaMaximo) + a1Int
+                    QuadInicial = (b1Int * TelaLinhaMaximo) + a1Int
                     ' Split on the trailing "|" leaves an empty last element, so the loop stops
                     ' one short of UBound.
                     For indexC1 = 0 To UBound(TelaLinhaRecorteColar) - 1
-                        indexC2 = ((imgInicial + (TelaLinhaMaximo * indexC1)) * 4) + 1
+                        indexC2 = ((QuadInicial + (TelaLinhaMaximo * indexC1)) * 4) + 1
                         indexC3 = Len(TelaLinhaRecorteColar(indexC1))
                         ' Mid$ assignment never changes the string length. Rows that would pass
                         ' the cell data before the first ";" are cut short so they do not reach
@@ -99,9 +99,9 @@ Partial Module modPrincipal
                         ' Reading the row backwards and writing it back from the left edge mirrors
                         ' the selection horizontally.
                         For indexC2 = a1Int - aInt To 0 Step -1
-                            TelaLinhaEditada &= Mid$(TelaLinha, ((((imgInicial + indexC2 + (TelaLinhaMaximo * indexC1)) * 4) + 1)), 4)
+                            TelaLinhaEditada &= Mid$(TelaLinha, ((((QuadInicial + indexC2 + (TelaLinhaMaximo * indexC1)) * 4) + 1)), 4)
                         Next indexC2
-                        Mid$(TelaLinha, ((((imgInicial + (TelaLinhaMaximo * indexC1)) * 4) + 1)), Len(TelaLinhaEditada)) = TelaLinhaEditada
+                        Mid$(TelaLinha, ((((QuadInicial + (TelaLinhaMaximo * indexC1)) * 4) + 1)), Len(TelaLinhaEditada)) = TelaLinhaEditada
                     Next indexC1
                     .btnTelaEdicaoFlipX.PerformClick()
 
@@ -114,11 +114,11 @@ Partial Module modPrincipal
                     ' bottom, which flips the selection vertically.
                     For indexC1 = b1Int - bInt To 0 Step -1
                         ReDim Preserve TelaLinhaEditadaVetor(index + 1)
-                        TelaLinhaEditadaVetor(index) = Mid$(TelaLinha, ((((imgInicial + (TelaLinhaMaximo * indexC1)) * 4) + 1)), (a1Int - aInt + 1) * 4)
+                        TelaLinhaEditadaVetor(index) = Mid$(TelaLinha, ((((QuadInicial + (TelaLinhaMaximo * indexC1)) * 4) + 1)), (a1Int - aInt + 1) * 4)
                         index += 1
                     Next indexC1
                     For indexC1 = 0 To b1Int - bInt
-                        Mid$(TelaLinha, ((((imgInicial + (TelaLinhaMaximo * indexC1)) * 4) + 1)), Len(TelaLinhaEditadaVetor(indexC1))) = TelaLinhaEditadaVetor(indexC1)
+                        Mid$(TelaLinha, ((((QuadInicial + (TelaLinhaMaximo * indexC1)) * 4) + 1)), Len(TelaLinhaEditadaVetor(indexC1))) = TelaLinhaEditadaVetor(indexC1)
                     Next indexC1
                     .btnTelaEdicaoFlipY.PerformClick()
 
@@ -130,54 +130,53 @@ Partial Module modPrincipal
 
     Public Sub TelaInserir(ByRef Tipo As Integer)
         'Linhas que serão inseridas no programa
-        Dim ADDcb As New FastColoredTextBox()
+        Dim Caixa As New FastColoredTextBox()
         Dim Linha_EDIT(3) As Integer
         Dim Linha_ADD(2) As String
         'Localiza a Caixa de Texto Ativa
-        EncontraCaixaTxtAtual(ADDcb)
+        EncontraCaixaTxtAtual(Caixa)
         ' The exact upper-case INCLUDE line is removed from the log when both the editor and the
         ' log already include constants.bas. Replace is case-sensitive here, so other spellings
         ' stay. The full log is kept in Linha_ADD(2) and put back afterwards.
-        If InStr(LCase(ADDcb.Text), "include " & Chr(34) & "constants.bas" & Chr(34)) > 0 And InStr(LCase(frmPrincipal.txtTilesLog2.Text), "include " & Chr(34) & "constants.bas" & Chr(34)) > 0 Then
+        If InStr(LCase(Caixa.Text), "include " & Chr(34) & "constants.bas" & Chr(34)) > 0 And InStr(LCase(frmPrincipal.txtTilesLog2.Text), "include " & Chr(34) & "constants.bas" & Chr(34)) > 0 Then
             Linha_ADD(2) = frmPrincipal.txtTilesLog2.Text
             frmPrincipal.txtTilesLog2.Text = Replace(frmPrincipal.txtTilesLog2.Text, "INCLUDE " & Chr(34) & "constants.bas" & Chr(34), "")
         End If
         If Tipo = 1 Then
-            ADDcb.InsertText(frmPrincipal.txtTilesLog2.Text)
+            Caixa.InsertText(frmPrincipal.txtTilesLog2.Text)
             If Trim(Linha_ADD(2)) <> "" Then
                 frmPrincipal.txtTilesLog2.Text = Linha_ADD(2)
             End If
         Else
-            Dim LogSplit() As String
-            Dim frmPrincipalControl1 As TextBox
-            frmPrincipalControl1 = frmPrincipal.txtTilesLog2
+            Dim txtLog As TextBox
+            txtLog = frmPrincipal.txtTilesLog2
             Dim LogLinhas() As String
-            LogLinhas = Split(frmPrincipalControl1.Text, vbLf)
+            LogLinhas = Split(txtLog.Text, vbLf)
             Dim OpcoesLinhas() As String
             ' The tag holds four line indexes into the log: the first and last bitmap lines, then
             ' the first and last data lines. A first value of -1 means there is no bitmap block.
-            OpcoesLinhas = Split(frmPrincipalControl1.Tag, ";")
-            Dim frmPrincipalControl1For1 As Object
-            Dim frmPrincipalControl1For1s As Object, frmPrincipalControl1For1i As Object
-            Dim frmPrincipalControl1For2 As Object
-            Dim frmPrincipalControl1For2s As Object, frmPrincipalControl1For2i As Object
-            frmPrincipalControl1For1 = CInt(OpcoesLinhas(0))
-            frmPrincipalControl1For2 = CInt(OpcoesLinhas(1))
-            If frmPrincipalControl1For1 > -1 Then
-                For frmPrincipalControl1For1i = frmPrincipalControl1For1 To frmPrincipalControl1For2 Step 1
+            OpcoesLinhas = Split(txtLog.Tag, ";")
+            Dim BitmapIni As Object
+            Dim DadosIni As Object, LinBitmap As Object
+            Dim BitmapFim As Object
+            Dim DadosFim As Object, LinDados As Object
+            BitmapIni = CInt(OpcoesLinhas(0))
+            BitmapFim = CInt(OpcoesLinhas(1))
+            If BitmapIni > -1 Then
+                For LinBitmap = BitmapIni To BitmapFim Step 1
                     ' Lines are joined with nothing between them. The split has already removed
                     ' the vbLf.
-                    Linha_ADD(0) &= LogLinhas(frmPrincipalControl1For1i)
-                Next frmPrincipalControl1For1i
+                    Linha_ADD(0) &= LogLinhas(LinBitmap)
+                Next LinBitmap
             End If
-            frmPrincipalControl1For1s = CInt(OpcoesLinhas(2))
-            frmPrincipalControl1For2s = CInt(OpcoesLinhas(3))
-            For frmPrincipalControl1For2i = frmPrincipalControl1For1s To frmPrincipalControl1For2s Step 1
-                Linha_ADD(1) &= LogLinhas(frmPrincipalControl1For2i)
-            Next frmPrincipalControl1For2i
-            frmPrincipalControl1 = Nothing
-            With ADDcb
-                If frmPrincipalControl1For1 > -1 Then
+            DadosIni = CInt(OpcoesLinhas(2))
+            DadosFim = CInt(OpcoesLinhas(3))
+            For LinDados = DadosIni To DadosFim Step 1
+                Linha_ADD(1) &= LogLinhas(LinDados)
+            Next LinDados
+            txtLog = Nothing
+            With Caixa
+                If BitmapIni > -1 Then
                     Linha_EDIT(0) = -1
                     Dim index As Integer
                     For index = 0 To .LinesCount - 1

@@ -9,11 +9,11 @@ Partial Module modPrincipal
         On Error GoTo trata_erro
 
         Dim Y, X As Integer
-        Dim Byte_Color
+        Dim CodSprite
         Dim Defc As Integer
         Dim Cor1 As Brush, Cor2 As Brush
         Dim DefCor2
-        Dim Ini, Fim, i, j As Integer
+        Dim Ini, PosTile, i, j As Integer
         Dim t() As String
         Dim cont
 
@@ -33,25 +33,25 @@ Partial Module modPrincipal
             ' two-digit card number.
             For Ini = 1 To Len(Tela(0)) Step 4
 
-                Byte_Color = Val("&H" & Mid$(Tela(0), Ini + 2, 2))
+                CodSprite = Val("&H" & Mid$(Tela(0), Ini + 2, 2))
                 ' Ini is 1, 5, 9, …, so Ini \ 4 gives the tile index 0, 1, 2, …. With width
                 ' 20, tile 45 gives Y = 2 and X = 5.
-                Fim = Ini \ 4     ' posição do tile no início da letra
-                Y = Fim \ CInt(Tela(1)) ' posição linha  do tile 
-                X = Fim - Y * CInt(Tela(1)) 'posição coluna do tile 
+                PosTile = Ini \ 4     ' posição do tile no início da letra
+                Y = PosTile \ CInt(Tela(1)) ' posição linha  do tile 
+                X = PosTile - Y * CInt(Tela(1)) 'posição coluna do tile 
                 Defc = Val("&H" & Mid$(Tela(0), Ini + 1, 1))
                 DefineCor(Defc, "", Cor1, DefCor2)
                 f_bmp.FillRectangle(Cor1, X * 8, Y * 8, 8, 8)
 
                 ' Card number 0 draws only the background colour.
-                If Byte_Color > 0 Then
+                If CodSprite > 0 Then
                     Defc = Val("&H" & Mid$(Tela(0), Ini, 1))
                     DefineCor(Defc, "", Cor2, DefCor2)
                     ' This searches for the capture whose third field equals the card number.
                     ' retorno is left at that index.
                     For retorno = 0 To .lstSpriteCaptura.Items.Count - 1
                         t = Split(.lstSpriteCaptura.Items.Item(retorno), ";")
-                        If Val(t(2)) = Byte_Color Then
+                        If Val(t(2)) = CodSprite Then
                             Exit For
                         End If
                     Next
@@ -80,7 +80,7 @@ Partial Module modPrincipal
                     If Modo = 0 Then
                         retorno_Txt(0) = CStr(542)
                         MensagemBusca(retorno_Txt(0))
-                        MsgBox(retorno_Txt(0) & Chr(13) & NomeArqBmp, MsgBoxStyle.Information, "")
+                        MsgBox(retorno_Txt(0) & vbCr & NomeArqBmp, MsgBoxStyle.Information, "")
                     Else
                         ' In batch mode the Tag collects every saved path, each followed by
                         ' ";", instead of showing a message per file.
@@ -122,7 +122,7 @@ Partial Module modPrincipal
                 retorno_Txt(0) = CStr(542)
                 ' Arquivo salvo
                 MensagemBusca(retorno_Txt(0))
-                MsgBox(retorno_Txt(0) & Chr(13) & FileDlgSaveImage1.FileName, MsgBoxStyle.Information, "")
+                MsgBox(retorno_Txt(0) & vbCr & FileDlgSaveImage1.FileName, MsgBoxStyle.Information, "")
                 FileDlgSaveImage1 = Nothing
 
 
@@ -171,8 +171,8 @@ Partial Module modPrincipal
 
                     ret_string = File.ReadAllText(Arqs(1))
                     frmPrincipal.txtTilesLog1.Text = ret_string & vbCrLf
-                    ret_f1 = InStr(ret_string, Chr(10))
-                    ret_f2 = InStr(ret_f1 + 1, ret_string & Chr(10), Chr(10))
+                    ret_f1 = InStr(ret_string, vbLf)
+                    ret_f2 = InStr(ret_f1 + 1, ret_string & vbLf, vbLf)
                     ' Takes the second line of the output, including its line feed (one is added
                     ' at the end, so a one-line log gives an empty line). The run
                     ' counts as successful only if that line starts with "Used".
@@ -197,7 +197,7 @@ Partial Module modPrincipal
                     If .btnTelaParmIntycolorReport.Checked Then .picTelaReport.ImageLocation = Replace(Arqs(4), "\", "/")
 
                     .txtTilesLog2.Tag = ""
-                    Dim lines() As String, tot As Integer, arq_bit14 As Integer
+                    Dim lines() As String, tot As Integer, Banco As Integer
                     Dim ind1, ind2
                     Dim contL As Object
                     ' The generic labels are renamed after the screen so that sources from
@@ -250,21 +250,21 @@ Partial Module modPrincipal
                             ret_string2 = ""
 
                             If InStr(LCase(.lstTemp.Items.Item(j)), "data") > 0 Then
-                                StartPar = Replace(Replace(Replace(Trim(.lstTemp.Items.Item(j)), "DATA ", ""), Chr(9), ""), Chr(13), "")
+                                StartPar = Replace(Replace(Replace(Trim(.lstTemp.Items.Item(j)), "DATA ", ""), vbTab, ""), vbCr, "")
                                 lines = Split(StartPar, ",")
                                 For i = 0 To UBound(lines)
                                     cont = cont + 1
                                     ' This is the digit at position cont in the bank string of
                                     ' the selected screen. Digits above 2 are lowered by one,
                                     ' so 3 becomes bank 2.
-                                    arq_bit14 = Mid$(.lstTelaBit14.Items.Item(.cmbTelaNome.SelectedIndex), cont, 1)
+                                    Banco = Mid$(.lstTelaBit14.Items.Item(.cmbTelaNome.SelectedIndex), cont, 1)
                                     lines(i) = Replace(lines(i), "$", "")
-                                    If Replace(Replace(lines(i), "0", ""), Chr(13), "") <> "" Then
-                                        If arq_bit14 > 2 Then arq_bit14 = arq_bit14 - 1
+                                    If Replace(Replace(lines(i), "0", ""), vbCr, "") <> "" Then
+                                        If Banco > 2 Then Banco = Banco - 1
                                         ' Adds the bank times $4000. For example, $0120 with
                                         ' digit 1 becomes $4120, and with digit 3 it becomes
                                         ' $8120.
-                                        lines(i) = Hex(CLng("&H" & lines(i)) + arq_bit14 * 16384)
+                                        lines(i) = Hex(CLng("&H" & lines(i)) + Banco * 16384)
                                     Else
                                         ' Zero values stay zero in every bank.
                                         lines(i) = "0000"
@@ -282,15 +282,15 @@ Partial Module modPrincipal
                         For tot = 0 To .lstTemp.Items.Count - 1
                             ' Splitting on LF left CRs behind, so each line is stripped and
                             ' ended with CRLF.
-                            ret_string2 = ret_string2 & Replace(.lstTemp.Items.Item(tot), Chr(13), "") & vbCrLf
+                            ret_string2 = ret_string2 & Replace(.lstTemp.Items.Item(tot), vbCr, "") & vbCrLf
                         Next
                         .txtTilesLog2.Text = ret_string2
                         .txtTilesLog2.Tag = ind1 & ";" & ind2 & ";" & (retorno - 1) & ";" & .lstTemp.Items.Count
-                        ' usado (minimizar codigo)
-                        '  ind1 = inicio da secao de bitmaps
-                        ' ind2= inicio de sprites qtd bytes
-                        ' retorno - 1 inicio telas
-                        ' lstTemp.Items.Count tot linhas do arquivo
+                        ' Campos do Tag (índices de linha, lidos por TelaInserir):
+                        '  ind1 = primeira linha do BITMAP (-1 se não houver)
+                        ' ind2= última linha do BITMAP
+                        ' retorno - 1 primeira linha dos DATA (o rótulo da tela)
+                        ' lstTemp.Items.Count última linha dos DATA (= total de linhas, o fim do texto)
 
                         .lstTemp.Items.Clear()
                         .lstTemp.Sorted = True
@@ -305,7 +305,7 @@ trata_erro:
         retorno_Txt(1) = CStr(553)
         ' "Atenção: Operação assembler não foi efetuada.; Erro"
         MensagemBusca(retorno_Txt(1))
-        MsgBox(retorno_Txt(1) & Err.Number & Chr(13) & Err.Description, MsgBoxStyle.Critical, "")
+        MsgBox(retorno_Txt(1) & Err.Number & vbCr & Err.Description, MsgBoxStyle.Critical, "")
         Err.Clear()
 
     End Sub
