@@ -14,7 +14,7 @@ Partial Public Class TabControlX
     ''' <summary>
     ''' &amp;H201 is the left-button-down message; other buttons never close a tab.
     ''' </summary>
-    Private Const WM_MOUSEDOWN As Integer = &H201
+    Private Const WM_LBUTTONDOWN As Integer = &H201
     Private Const TCM_FIRST As Integer = &H1300
     ''' <summary>
     ''' TCM_HITTEST returns the index of the tab under a point, or -1 when there is none.
@@ -213,7 +213,7 @@ Partial Public Class TabControlX
         ' Adds half the close-button height to the horizontal padding: Padding.X 6 with a font
         ' height of 16 gives 14.
         If m.Msg = TCM_SETPADDING Then m.LParam = MAKELPARAM(Me.Padding.X + (CloseButtonHeight \ 2), Me.Padding.Y)
-        If m.Msg = WM_MOUSEDOWN AndAlso Not DesignMode Then
+        If m.Msg = WM_LBUTTONDOWN AndAlso Not DesignMode Then
             ' Uses the cursor position converted from screen coordinates rather than the message's
             ' lParam.
             Dim pt As Point = PointToClient(Cursor.Position)
@@ -232,7 +232,7 @@ Partial Public Class TabControlX
                         sai = HotTabIndex
                         Dim msg As String = "517"
                         MensagemBusca(msg)
-                        Select Case MsgBox(msg, MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question Or MsgBoxStyle.OkCancel, msg)
+                        Select Case MsgBox(msg, MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, msg)
                             Case MsgBoxResult.Yes
                                 If Trim(t.Tag) = "" Then resposta = 1 Else resposta = 0
                                 SalvaCodigo(resposta, sai + 1)
@@ -438,11 +438,8 @@ Partial Public Class TabControlX
             ' On Left tabs the button is centred at the top; on Right tabs it is centred at the
             ' bottom.
             Case TabAlignment.Left : closeButtonRect.Offset(((rect.Width - closeButtonRect.Width) \ 2), 0)
-                Exit Select
             Case TabAlignment.Right : closeButtonRect.Offset(((rect.Width - closeButtonRect.Width) \ 2), rect.Height - closeButtonRect.Height)
-                Exit Select
             Case Else : closeButtonRect.Offset(rect.Width - closeButtonRect.Width, ((rect.Height - closeButtonRect.Height) \ 2))
-                Exit Select
         End Select
 
         Return closeButtonRect

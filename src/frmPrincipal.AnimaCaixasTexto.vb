@@ -85,7 +85,7 @@ Partial Public Class frmPrincipal
 
     Private Sub txtCodigoBreakLinha_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodigoBreakLinha.KeyPress
         ' Only digits and control keys such as Backspace get through.
-        If Char.IsNumber(e.KeyChar) OrElse Char.IsControl(e.KeyChar) Then Else e.KeyChar = ChrW(0)
+        If Char.IsNumber(e.KeyChar) OrElse Char.IsControl(e.KeyChar) Then Else e.KeyChar = vbNullChar
     End Sub
 
     Private Sub txtCodigoBreakLinha_Leave(sender As Object, e As EventArgs) Handles txtCodigoBreakLinha.Leave
@@ -98,18 +98,18 @@ Partial Public Class frmPrincipal
     Private Sub txtCodigoLogLST_SelectionChangedDelayed(sender As Object, e As EventArgs) Handles txtCodigoLogLST.SelectionChangedDelayed
         If btnLSTdestacar.Checked And txtCodigoLogLST.SelectionLength > 0 Then
             Dim p, pp, linha
-            Dim txt As Single
+            Dim NumLinha As Single
             linha = Trim(txtCodigoLogLST.Lines(txtCodigoLogLST.Selection.Start.iLine))
             ' Only log lines starting with ";[" are followed. The text between the first "[" and
             ' "]" is the editor line number.
             If Strings.Left(linha, 2) = ";[" Then
                 p = InStr(CStr(linha), "[", CompareMethod.Binary) + 1 : pp = InStr(CStr(linha), "]", CompareMethod.Binary)
-                txt = Mid(linha, p, pp - p)
+                NumLinha = Mid(linha, p, pp - p)
                 Dim wTxt
                 EncontraCaixaTxtAtual(wTxt)
                 With wTxt
                     ' The selection is not moved past the end of the editor.
-                    .Selection.Start = New Place(0, txt - 1)
+                    .Selection.Start = New Place(0, NumLinha - 1)
                     .DoSelectionVisible()
                     .Invalidate()
                 End With
@@ -119,7 +119,7 @@ Partial Public Class frmPrincipal
 
     Private Sub txtSpriteAbaNome_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtSpriteAbaNome.KeyPress
         ' Spaces typed in a tab name are dropped, and Enter confirms the name.
-        If e.KeyChar = " " Then e.KeyChar = ChrW(0)
+        If e.KeyChar = " " Then e.KeyChar = vbNullChar
         If e.KeyChar = vbCr Then btnSpriteAbaNomeOk.PerformClick()
     End Sub
 
@@ -129,12 +129,12 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub txtSpriteLibIcone_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtSpriteLibIcone.KeyPress
-        If e.KeyChar = "§" Or e.KeyChar = "|" Then e.KeyChar = ChrW(0)
+        If e.KeyChar = "§" Or e.KeyChar = "|" Then e.KeyChar = vbNullChar
     End Sub
 
     Private Sub txtSpriteMultiplo_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtSpriteMultiplo.KeyPress
         ' Only digits and control keys are accepted.
-        If Char.IsNumber(e.KeyChar) OrElse Char.IsControl(e.KeyChar) Then Else e.KeyChar = ChrW(0)
+        If Char.IsNumber(e.KeyChar) OrElse Char.IsControl(e.KeyChar) Then Else e.KeyChar = vbNullChar
     End Sub
 
 End Class

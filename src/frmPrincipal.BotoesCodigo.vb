@@ -38,7 +38,7 @@ Partial Public Class frmPrincipal
 
     Private Sub btnCodigoBreakIncluiTudo_Click(sender As Object, e As EventArgs) Handles btnCodigoBreakIncluiTudo.Click
         Dim i As Integer
-        Dim sLinha, iProc, sProc As String
+        Dim sLinha, strNumera, sProc As String
         Dim saToken() As String
         Dim caixa As FastColoredTextBox
 
@@ -50,7 +50,7 @@ Partial Public Class frmPrincipal
             If caixa.Bookmarks.Count > 0 Then
 
                 For iCont As Integer = 0 To caixa.Bookmarks.Count - 1
-                    sLinha = caixa.Lines(caixa.Bookmarks.GetBookmark(iCont).LineIndex).ToString
+                    sLinha = caixa.Lines(caixa.Bookmarks.GetBookmark(iCont).LineIndex)
                     ' A procedure line is labelled by its text before the colon. Any other line
                     ' shows its first 15 trimmed characters, with "..." when the trimmed line is
                     ' longer than 15.
@@ -62,8 +62,8 @@ Partial Public Class frmPrincipal
                     End If
                     ' The line index is 0-based, so 1 is added to show the editor's line number,
                     ' zero-padded.
-                    iProc = Format(caixa.Bookmarks.GetBookmark(iCont).LineIndex + 1, New String("0", Len(caixa.LinesCount + 1)))
-                    lstTemp.Items.Add("[" & iProc & "] " & sProc)
+                    strNumera = Format(caixa.Bookmarks.GetBookmark(iCont).LineIndex + 1, New String("0", Len(caixa.LinesCount + 1)))
+                    lstTemp.Items.Add("[" & strNumera & "] " & sProc)
                 Next
             Else
                 'Usuário está definindo todos os breakpoints
@@ -74,8 +74,8 @@ Partial Public Class frmPrincipal
                     For i = 0 To caixa.Lines.Count - 1
                         ' A line counts as a procedure only if it holds "PROCEDURE", in any case,
                         ' and a colon.
-                        If InStr(UCase(caixa.Lines(i).ToString), "PROCEDURE") > 0 And InStr(caixa.Lines(i).ToString, ":") > 0 Then
-                            sProc = Trim(Replace(Trim(Replace(Trim(caixa.Lines(i).ToString), "PROCEDURE", "", , , CompareMethod.Text)), ":", ""))
+                        If InStr(UCase(caixa.Lines(i)), "PROCEDURE") > 0 And InStr(caixa.Lines(i), ":") > 0 Then
+                            sProc = Trim(Replace(Trim(Replace(Trim(caixa.Lines(i)), "PROCEDURE", "", , , CompareMethod.Text)), ":", ""))
                             lstTemp.Items.Add("[" & Format(i + 1, New String("0", Len(.LinesCount + 1))) & "] " & sProc)
                             caixa.Bookmarks.Add(i)
                         End If
@@ -101,7 +101,7 @@ Partial Public Class frmPrincipal
     Private Sub btnCodigoComentar_Click(sender As Object, e As EventArgs) Handles btnCodigoComentar.Click
         Dim nLineStart, nLineEnd, nCont As Integer
         Dim sBloco(1) As String
-        Dim resp As Object
+        Dim intPos As Object
         Dim caixa As FastColoredTextBox
 
         EncontraCaixaTxtAtual(caixa)
@@ -111,25 +111,25 @@ Partial Public Class frmPrincipal
 
         ' The first selected line alone decides the mode. If it starts with ', the whole block is
         ' uncommented; otherwise every line gets "' ", even lines already commented.
-        If Strings.Left(Trim(caixa.Lines(nLineStart).ToString), 1) <> "'" Then
+        If Strings.Left(Trim(caixa.Lines(nLineStart)), 1) <> "'" Then
             'Há um bloco de código para ser comentado abaixo de uma linha
             For nCont = nLineStart To nLineEnd
-                sBloco(0) = sBloco(0) & "' " & caixa.Lines(nCont).ToString & vbLf
+                sBloco(0) = sBloco(0) & "' " & caixa.Lines(nCont) & vbLf
             Next nCont
             'Cortando último caracter
             sBloco(0) = Strings.Left(sBloco(0), Len(sBloco(0)) - 1)
         Else
             'Há um bloco de código comentado que será descomentado
             For nCont = nLineStart To nLineEnd
-                sBloco(1) = caixa.Lines(nCont).ToString
+                sBloco(1) = caixa.Lines(nCont)
                 ' Lines not starting with "' " after trimming, such as a bare "'", pass through
                 ' unchanged.
                 If Strings.Left(Trim(sBloco(1)), 2) = "' " Then
-                    resp = InStr(sBloco(1), "' ")
+                    intPos = InStr(sBloco(1), "' ")
                     ' Only the first "' " is replaced, and only after leading spaces. This keeps
                     ' the line's indentation while the marker characters stand in for the two
                     ' removed characters until the block is joined.
-                    Mid(sBloco(1), resp, 2) = Chr(254) & Chr(254)
+                    Mid(sBloco(1), intPos, 2) = Chr(254) & Chr(254)
                 End If
                 sBloco(0) = sBloco(0) & sBloco(1) & vbLf
             Next
@@ -144,7 +144,7 @@ Partial Public Class frmPrincipal
             ' the last, so the rebuilt block replaces full lines even if the selection started
             ' mid-line.
             .Selection.Start = New Place(0, nLineStart)
-            .Selection.End = New Place(Len(.Lines(nLineEnd).ToString), nLineEnd)
+            .Selection.End = New Place(Len(.Lines(nLineEnd)), nLineEnd)
             .SelectedText = sBloco(0)
             .Refresh()
         End With

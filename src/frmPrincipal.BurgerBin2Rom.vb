@@ -367,7 +367,7 @@ Erro_btnBin2RomSalvar:
                 ' A line with "PROCEDURE" and a colon is listed by the text before its first
                 ' colon. Any other line is listed by its first 15 characters, with "..." when
                 ' longer.
-                strLinha = .Lines(.Bookmarks.GetBookmark(intCont).LineIndex).ToString
+                strLinha = .Lines(.Bookmarks.GetBookmark(intCont).LineIndex)
 
                 If InStr(UCase(strLinha), "PROCEDURE") > 0 And InStr(UCase(strLinha), ":") > 0 Then
                     strNome = Trim(Strings.Left(strLinha, InStr(strLinha, ":") - 1))

@@ -311,18 +311,18 @@ Partial Public Class frmPrincipal
 
     '> Botão Aba Excluir
     Private Sub btnSpriteAbaExcluir_Click(sender As Object, e As EventArgs) Handles btnSpriteAbaExcluir.Click
-        Dim filtro As String
-        Dim msg As Object
+        Dim Mensagem As String
+        Dim resposta As Object
 
         Dim aba As String
         Dim partes() As String
-        Dim resp As Boolean
-        Dim sprites As Object
+        Dim achou As Boolean
+        Dim indice As Object
 
         ' Guards the SelectedIndex lookup below, which would fail with no tabs.
         If tabSpriteIcones.TabCount = 0 Then Exit Sub
 
-        resp = False
+        achou = False
         Dim na As Integer
         Dim ic As Integer
 
@@ -337,12 +337,12 @@ Partial Public Class frmPrincipal
                 If InStr(lstTela.Items(ic), partes(2)) > 0 And lstSpriteCaptura.Items(na).EndsWith(";" & aba) Then
                     ' Confirmation is asked once, before the first replacement, so answering No
                     ' exits with nothing changed.
-                    If resp = False Then
-                        filtro = "538"
-                        Call MensagemBusca(filtro)
-                        msg = MsgBox(filtro, vbYesNo + vbQuestion, "")
-                        If msg = vbNo Then Exit Sub
-                        resp = True
+                    If achou = False Then
+                        Mensagem = "538"
+                        Call MensagemBusca(Mensagem)
+                        resposta = MsgBox(Mensagem, vbYesNo + vbQuestion, "")
+                        If resposta = vbNo Then Exit Sub
+                        achou = True
                     End If
                     ' Remove o código do ícone no lstTela
                     lstTela.Items(ic) = Replace(lstTela.Items(ic), partes(2), "OOO")
@@ -352,15 +352,15 @@ Partial Public Class frmPrincipal
 
         ' When icons were in use the first answer already counts as consent, so the plain removal
         ' question is skipped.
-        If resp = True Then
+        If achou = True Then
             ' Atualiza do lstTela
             Call cmbTelaNome_SelectedIndexChanged(sender, e)
         Else
             ' Verifica se o usuário realmente quer remover a aba.
-            filtro = "508"
-            Call MensagemBusca(filtro)
-            msg = MsgBox(filtro & Chr(13) & "(" & aba & ")", vbYesNo + vbQuestion, "")
-            If msg = vbNo Then
+            Mensagem = "508"
+            Call MensagemBusca(Mensagem)
+            resposta = MsgBox(Mensagem & vbCr & "(" & aba & ")", vbYesNo + vbQuestion, "")
+            If resposta = vbNo Then
                 Exit Sub
             End If
         End If
@@ -371,14 +371,14 @@ Partial Public Class frmPrincipal
             ' items are never skipped. The loop ends once the index equals the count, including
             ' when the list becomes empty. The Count > 0 guard is needed because the body runs
             ' before the test.
-            sprites = 0
+            indice = 0
             Do
-                If lstSpriteCaptura.Items(sprites).EndsWith(";" & aba) Then
-                    lstSpriteCaptura.Items.RemoveAt(sprites)
-                    sprites = -1
+                If lstSpriteCaptura.Items(indice).EndsWith(";" & aba) Then
+                    lstSpriteCaptura.Items.RemoveAt(indice)
+                    indice = -1
                 End If
-                sprites += 1
-            Loop Until sprites = lstSpriteCaptura.Items.Count
+                indice += 1
+            Loop Until indice = lstSpriteCaptura.Items.Count
         End If
 
         ' Removendo Aba
@@ -591,10 +591,9 @@ Partial Public Class frmPrincipal
     End Sub
     '!!! Botão Inty Color: Parms Offset Texto: Key Press
     Private Sub btnIntycolorParmsOffsetTxt_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles btnIntycolorParmsOffsetTxt.KeyPress
-        ' Only numeric and control keys such as Backspace are kept; Chr(0) discards any other key.
-        ' The additional-parameters box uses the same filter.
+        ' Only numeric and control keys such as Backspace are kept; vbNullChar discards any other key.
         If Not Char.IsNumber(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar) Then
-            e.KeyChar = Chr(0)
+            e.KeyChar = vbNullChar
         End If
     End Sub
 

@@ -121,8 +121,8 @@ menOpcoesAjudaInToolEN_Click_Error:
         Dim CorTemp As Color
         EncontraPicIconeAtual(picAtual)
         'Calcula o sprite em que o evento esta ocorrendo, e sua cor, para que possa ser feita a comparação para definir a cor a ser desenhada		
-        Dim x As Integer = (((e.X \ 20) * 20) \ 20)
-        Dim y As Integer = (((e.Y \ 20) * 20) \ 20) * 8
+        Dim x As Integer = (e.X \ 20)
+        Dim y As Integer = (e.Y \ 20) * 8
         Dim LinhaSprite As Integer = Val(Microsoft.VisualBasic.Right(picAtual.Tag, Len(picAtual.Tag) - InStrRev(picAtual.Tag, ";")))
         ' The tag snapshot is taken only while a sprite is open on the first sub-tab, and only once
         ' per edit.
@@ -182,15 +182,15 @@ menOpcoesAjudaInToolEN_Click_Error:
         SpriteSelTempInd = (DimensionaY * 8) + DimensionaX
         If SpriteSelTempInd >= lstSpriteLibTemp.Items.Count Then Exit Sub
         ' The tag holds the start and end of the selection as "x;y;index;x;y;index".
-        Dim Cursor As String() = Split(picSpriteLibIcone.Tag, ";")
+        Dim Selecao As String() = Split(picSpriteLibIcone.Tag, ";")
         'Se usar Shift, marca como final
         If Control.ModifierKeys = Keys.Shift Then
             ' "-" or an empty Tag marks that no start exists, so Shift here begins a fresh
             ' single-icon selection.
-            If Cursor(0) = "-" Or Cursor(0) = "" Then
+            If Selecao(0) = "-" Or Selecao(0) = "" Then
                 picSpriteLibIcone.Tag = DimensionaX & ";" & DimensionaY & ";" & SpriteSelTempInd & ";" & DimensionaX & ";" & DimensionaY & ";" & SpriteSelTempInd
             Else
-                picSpriteLibIcone.Tag = Cursor(0) & ";" & Cursor(1) & ";" & Cursor(2) & ";" & DimensionaX & ";" & DimensionaY & ";" & SpriteSelTempInd
+                picSpriteLibIcone.Tag = Selecao(0) & ";" & Selecao(1) & ";" & Selecao(2) & ";" & DimensionaX & ";" & DimensionaY & ";" & SpriteSelTempInd
             End If
         Else
             picSpriteLibIcone.Tag = DimensionaX & ";" & DimensionaY & ";" & SpriteSelTempInd & ";" & DimensionaX & ";" & DimensionaY & ";" & SpriteSelTempInd
@@ -279,7 +279,6 @@ menOpcoesAjudaInToolEN_Click_Error:
         ' (60,60) gives 4 + 1 + 1 = 6.
         SpriteSelTempInd = (DimensionaY * 4) + DimensionaX + 1
         If SpriteSelTempInd >= 10 Then Exit Sub
-        Dim Cursor As String() = Split(picTelaBurgerIcones.Tag, ";")
         picTelaBurgerIcones.Tag = DimensionaX & ";" & DimensionaY & ";" & SpriteSelTempInd
         BurgerTelaCursor(SpriteSelTempInd)
     End Sub
@@ -291,11 +290,11 @@ menOpcoesAjudaInToolEN_Click_Error:
             ' so the Tomato colour actually gets painted before it is reset; past midnight Timer
             ' starts again from 0, which also ends the wait (the Single start may be rounded a
             ' little past Timer).
-            Dim Time As Single = Microsoft.VisualBasic.DateAndTime.Timer
+            Dim Inicio As Single = Microsoft.VisualBasic.DateAndTime.Timer
             btnSpriteAbaNomeOk.BackColor = Color.Tomato
             btnSpriteAbaNomeCancel.BackColor = Color.Tomato
             'Atrasa o desligamento de modo edição do nome para que o usuário veja que foi acionado
-            Do While Microsoft.VisualBasic.DateAndTime.Timer < (Time + 0.1) And Microsoft.VisualBasic.DateAndTime.Timer > (Time - 0.1)
+            Do While Microsoft.VisualBasic.DateAndTime.Timer < (Inicio + 0.1) And Microsoft.VisualBasic.DateAndTime.Timer > (Inicio - 0.1)
                 Application.DoEvents()
             Loop
             btnSpriteAbaNomeOk.BackColor = Color.Gainsboro
@@ -387,8 +386,7 @@ menOpcoesAjudaInToolEN_Click_Error:
 
     Private Sub tabGeral_SelectedIndexChanged(sender As Object, e As EventArgs) Handles tabGeral.SelectedIndexChanged
         'Ativa/desativa botões e exibe avisos para qualquer aba selecionada, com exceção de Sprites
-        Dim AbaTemp As Object
-        SpriteAtualizaBotoes(AbaTemp)
+        SpriteAtualizaBotoes(0)
         'Função que habilita o mover o mouse sobre o sprite, para elaboração de tela a partir de sprites, somente quando as condições forem obedecidas. Não é possível usar um bloco de código direto em tabGeral_Enter, para que funcione tanto ao acessa-la, quanto ao voltar para ela a partir de outra aba.
         If tabGeral.SelectedIndex = 1 And tabSpriteTela.SelectedIndex = 1 Then SpriteLibCursor()
         'Cursores de seleção do icone somente existem na aba Sprite

@@ -22,18 +22,18 @@ Partial Public Class frmPrincipal
 
     Private Sub btnSpriteAbaIncluir_Click(sender As Object, e As EventArgs) Handles btnSpriteAbaIncluir.Click
         Dim Num As Integer
-        Dim Novo(1) As String, Tudo As String
+        Dim Novo(1) As String, NomeBase As String
         Novo(0) = ";"
         For i = 0 To tabSpriteIcones.TabCount - 1
             Novo(0) = Novo(0) & UCase(tabSpriteIcones.TabPages(i).Text) & ";"
         Next
-        Tudo = "529"
-        MensagemBusca(Tudo)
+        NomeBase = "529"
+        MensagemBusca(NomeBase)
         Do
             ' The suffix starts at 0 and goes up until the candidate is not found in the
             ' ";"-joined upper-case list of tab names. If tabs "X0" and "X1" exist, the new name
             ' is "X2" and Num ends at 3, so Num - 1 is the suffix that was used.
-            Novo(1) = Tudo & Num
+            Novo(1) = NomeBase & Num
             Num += 1
         Loop While InStr(Novo(0), UCase(Novo(1))) <> 0
         SpriteIconeAbaCria(Num - 1, Novo(1))

@@ -2,7 +2,7 @@ Partial Public Class frmPrincipal
     Inherits System.Windows.Forms.Form
 
     Private Sub btnSpriteDireita_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpriteDireita.Click
-        Dim tabelemento As Integer, pic As Object, auxstring12 As String, linha As Integer, col As Integer
+        Dim tabelemento As Integer, pic As Object, auxstring As String, linha As Integer, col As Integer
 
         EncontraPicIconeAtual(pic)
         ' The icon's Tag holds six fields separated by ";"; the last one is the list index of the
@@ -15,49 +15,49 @@ Partial Public Class frmPrincipal
         ' row.
         For linha = 0 To 120 Step 8
             ' The rightmost character is saved so it can wrap around to column 1.
-            auxstring12 = Mid$(lstSpriteCaptura.Items(tabelemento), linha + 8, 1)
+            auxstring = Mid$(lstSpriteCaptura.Items(tabelemento), linha + 8, 1)
             ' Columns are copied from right to left so each source character is read before it is
             ' overwritten.
             For col = 8 To 2 Step -1
                 Mid(lstSpriteCaptura.Items(tabelemento), col + linha, 1) = Mid$(lstSpriteCaptura.Items(tabelemento), col + linha - 1, 1)
             Next
-            Mid(lstSpriteCaptura.Items(tabelemento), linha + 1) = auxstring12
+            Mid(lstSpriteCaptura.Items(tabelemento), linha + 1) = auxstring
         Next
 
         SpriteDesenha(tabelemento, 0)
     End Sub
 
     Private Sub btnSpriteEsquerda_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpriteEsquerda.Click
-        Dim tabelemento As Integer, pic As Object, auxstring12 As String, linha As Integer, col As Integer
+        Dim tabelemento As Integer, pic As Object, auxstring As String, linha As Integer, col As Integer
 
         EncontraPicIconeAtual(pic)
         tabelemento = Val(Strings.Right(pic.Tag, Len(pic.Tag) - InStrRev(pic.Tag, ";")))
         If picSprite.Tag = "" Then picSprite.Tag = lstSpriteCaptura.Items(tabelemento)
         For linha = 0 To 120 Step 8
             ' The leftmost character is saved so it can wrap around to column 8.
-            auxstring12 = Mid$(lstSpriteCaptura.Items(tabelemento), linha + 1, 1)
+            auxstring = Mid$(lstSpriteCaptura.Items(tabelemento), linha + 1, 1)
             For col = 1 To 7
                 Mid(lstSpriteCaptura.Items(tabelemento), col + linha, 1) = Mid$(lstSpriteCaptura.Items(tabelemento), col + linha + 1, 1)
             Next
-            Mid(lstSpriteCaptura.Items(tabelemento), linha + 8) = auxstring12
+            Mid(lstSpriteCaptura.Items(tabelemento), linha + 8) = auxstring
         Next
 
         SpriteDesenha(tabelemento, 0)
     End Sub
 
     Private Sub btnSpriteCima3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpriteCima3.Click
-        Dim tabelemento As Integer, pic As Object, auxstring12 As String, linha As Integer
+        Dim tabelemento As Integer, pic As Object, auxstring As String, linha As Integer
 
         EncontraPicIconeAtual(pic)
         tabelemento = Val(Strings.Right(pic.Tag, Len(pic.Tag) - InStrRev(pic.Tag, ";")))
         If picSprite.Tag = "" Then picSprite.Tag = lstSpriteCaptura.Items(tabelemento)
         ' The first row is saved before rows are moved up, then it becomes the last row.
-        auxstring12 = Strings.Left(lstSpriteCaptura.Items(tabelemento), 8)
+        auxstring = Strings.Left(lstSpriteCaptura.Items(tabelemento), 8)
         For linha = 0 To 120 Step 8
             Mid(lstSpriteCaptura.Items(tabelemento), linha + 1, 8) = Mid$(lstSpriteCaptura.Items(tabelemento), linha + 9, 8)
         Next
         ' This overwrites whatever the last loop pass copied into row 16 (positions 121 to 128).
-        Mid(lstSpriteCaptura.Items(tabelemento), 121, 8) = auxstring12
+        Mid(lstSpriteCaptura.Items(tabelemento), 121, 8) = auxstring
 
         SpriteDesenha(tabelemento, 0)
         btnSpriteCima.DropDown.Show()
@@ -119,7 +119,7 @@ Partial Public Class frmPrincipal
 
     Private Sub btnSpriteExclui_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpriteExclui.Click
         Dim pic As PictureBox
-        Dim stemp() As String, apaga(2) As Integer, resposta As Object: Dim linha As String
+        Dim stemp() As String, apaga(2) As Integer, resposta As Object: Dim Mensagem As String
         Dim apagantes As Integer, itens As Integer
         Dim achou As Boolean = False
 
@@ -138,9 +138,9 @@ Partial Public Class frmPrincipal
                         ' The question is asked only at the first hit. Answering No leaves the
                         ' screen maps unchanged and deletes nothing.
                         If achou = False Then
-                            linha = "538"
-                            MensagemBusca(linha)
-                            resposta = MsgBox(linha, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "")
+                            Mensagem = "538"
+                            MensagemBusca(Mensagem)
+                            resposta = MsgBox(Mensagem, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "")
                             If resposta = MsgBoxResult.No Then Exit Sub
                             achou = True
                         End If
@@ -154,11 +154,11 @@ Partial Public Class frmPrincipal
         If achou Then
             cmbTelaNome_SelectedIndexChanged(sender, e)
         Else
-            linha = "515"
-            MensagemBusca(linha)
+            Mensagem = "515"
+            MensagemBusca(Mensagem)
             ' The selection size goes in place of "§" in the message.
-            linha = Replace(linha, "§", apaga(2))
-            resposta = MsgBox(linha, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "")
+            Mensagem = Replace(Mensagem, "§", apaga(2))
+            resposta = MsgBox(Mensagem, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "")
             If resposta = MsgBoxResult.No Then Exit Sub
         End If
 
@@ -179,10 +179,10 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub btnSpriteDuplica_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpriteDuplica.Click
-        Dim espacos(2) As Integer, temp As String = ""
-        Dim pique As Integer
+        Dim espacos(2) As Integer, AbaDestino As String = ""
+        Dim NumSprite As Integer
         Dim pic As PictureBox
-        Dim pulousprt As Boolean
+        Dim LimiteOk As Boolean
         Dim stemp() As String
         Dim i As Integer
 
@@ -190,20 +190,20 @@ Partial Public Class frmPrincipal
         stemp = Split(pic.Tag, ";")
         espacos(0) = Val(stemp(2)) : espacos(1) = Val(stemp(5))
 
-        pulousprt = False
+        LimiteOk = False
 
-        VerificaLimiteSprites(temp, espacos(1) - espacos(0) + 1, pulousprt)
-        ' Duplicating goes ahead only when VerificaLimiteSprites sets pulousprt to True.
-        If pulousprt = False Then Exit Sub
+        VerificaLimiteSprites(AbaDestino, espacos(1) - espacos(0) + 1, LimiteOk)
+        ' Duplicating goes ahead only when VerificaLimiteSprites sets LimiteOk to True.
+        If LimiteOk = False Then Exit Sub
 
         For i = espacos(0) To espacos(1)
-            SpriteIconeInsereNovo(pique)
+            SpriteIconeInsereNovo(NumSprite)
             SpriteIconeConstante(1)
 
-            lstSpriteCaptura.Items(pique - 1) = lstSpriteCaptura.Items(i)
+            lstSpriteCaptura.Items(NumSprite - 1) = lstSpriteCaptura.Items(i)
             ' The copy receives lstSpriteCaptura.Tag in positions 133 to 135, not the constant of
             ' the source sprite.
-            Mid(lstSpriteCaptura.Items(pique - 1), 133, 3) = lstSpriteCaptura.Tag
+            Mid(lstSpriteCaptura.Items(NumSprite - 1), 133, 3) = lstSpriteCaptura.Tag
         Next
 
         SpriteIconeAtualizaNumSprite()
@@ -403,16 +403,16 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub btnSpriteInclui_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpriteInclui.Click
-        Dim temp As String = "", pique As Integer, pulousprt As Boolean
+        Dim AbaDestino As String = "", NumSprite As Integer, LimiteOk As Boolean
 
         ' With no tab given, VerificaLimiteSprites checks the current tab and returns its name.
-        VerificaLimiteSprites(temp, 1, pulousprt)
-        If pulousprt = False Then Exit Sub
+        VerificaLimiteSprites(AbaDestino, 1, LimiteOk)
+        If LimiteOk = False Then Exit Sub
 
-        SpriteIconeInsereNovo(pique)
+        SpriteIconeInsereNovo(NumSprite)
         SpriteIconeConstante(1)
         ' A blank 8x8 sprite in the colour chosen on the left button, with the next constant.
-        lstSpriteCaptura.Items(pique - 1) = StrDup(128, "0") & ";" & Format(Val(picSpriteCor2a.Tag), "00") & ";" & lstSpriteCaptura.Tag & ";0;" & temp
+        lstSpriteCaptura.Items(NumSprite - 1) = StrDup(128, "0") & ";" & Format(Val(picSpriteCor2a.Tag), "00") & ";" & lstSpriteCaptura.Tag & ";0;" & AbaDestino
 
         SpriteIconeAtualizaNumSprite()
         SpriteIconeOrdena()

@@ -39,7 +39,7 @@ Partial Public Class frmPrincipal
         ' The file name is the text of the checked menu item. Separators and other item types are
         ' skipped.
         For Each it As Object In btnSpriteLibLibs.DropDownItems
-            If it.GetType().Name.ToString() = "ToolStripMenuItem" Then
+            If it.GetType().Name = "ToolStripMenuItem" Then
                 If it.Checked = True Then Libs = it.ToString() : Exit For
             End If
         Next
@@ -425,20 +425,20 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub btnSpriteLibExportar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSpriteLibExportar.Click
-        Dim temp As String = "", pique As Integer, pulousprt As Boolean, Icone As String
+        Dim AbaDestino As String = "", NumSprite As Integer, LimiteOk As Boolean, Bits As String
         If Trim(picSpriteLibIcone.Tag) = "" Then Exit Sub
         Dim Vetor() As String = Split(picSpriteLibIcone.Tag, ";")
 
-        VerificaLimiteSprites(temp, Val(Vetor(5)) - Val(Vetor(2)) + 1, pulousprt)
-        If pulousprt = False Then Exit Sub
+        VerificaLimiteSprites(AbaDestino, Val(Vetor(5)) - Val(Vetor(2)) + 1, LimiteOk)
+        If LimiteOk = False Then Exit Sub
 
         For p = Val(Vetor(2)) To Val(Vetor(5))
-            SpriteIconeInsereNovo(pique)
+            SpriteIconeInsereNovo(NumSprite)
             SpriteIconeConstante(1)
             ' The library bits (after the first ";") become a sprite of the current tab.
-            Icone = lstSpriteLibTemp.Items(p)
-            Icone = Strings.Left(Mid(Icone, InStr(Icone, ";") + 1) & StrDup(128, "0"), 128)
-            lstSpriteCaptura.Items(pique - 1) = Icone & ";" & Format(Val(picSpriteCor2a.Tag), "00") & ";" & lstSpriteCaptura.Tag & ";0;" & temp
+            Bits = lstSpriteLibTemp.Items(p)
+            Bits = Strings.Left(Mid(Bits, InStr(Bits, ";") + 1) & StrDup(128, "0"), 128)
+            lstSpriteCaptura.Items(NumSprite - 1) = Bits & ";" & Format(Val(picSpriteCor2a.Tag), "00") & ";" & lstSpriteCaptura.Tag & ";0;" & AbaDestino
         Next
 
         SpriteIconeAtualizaNumSprite()

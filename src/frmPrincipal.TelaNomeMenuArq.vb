@@ -15,15 +15,15 @@ Partial Public Class frmPrincipal
     Private Sub btnTelaNomeAlterar_Click(sender As Object, e As EventArgs) Handles btnTelaNomeAlterar.Click
         If cmbTelaNome.Text = "" Then Exit Sub
         'tela deve estar visível!
-        Dim NumTela() As String
+        Dim CamposTela() As String
         With frmTelaTamanho
             ' ShowDialog throws on a form that is already visible, so the dialog is hidden first.
             .Hide()
-            .cmbTelaTamTileH.Tag = "1"
-            .cmbTelaTamTileV.Tag = "1"
-            NumTela = Split(lstTela.Items(cmbTelaNome.SelectedIndex), ";")
-            .cmbTelaTamTileH.Value = CSng(NumTela(1))
-            .cmbTelaTamTileV.Value = CSng(NumTela(2))
+            .nudTelaTamTileH.Tag = "1"
+            .nudTelaTamTileV.Tag = "1"
+            CamposTela = Split(lstTela.Items(cmbTelaNome.SelectedIndex), ";")
+            .nudTelaTamTileH.Value = CSng(CamposTela(1))
+            .nudTelaTamTileV.Value = CSng(CamposTela(2))
             .ShowDialog()
         End With
 
@@ -33,38 +33,38 @@ Partial Public Class frmPrincipal
             Exit Sub
         End If
 
-        Dim nmTileH As Single = frmTelaTamanho.cmbTelaTamTileH.Value
-        Dim nmTileV As Single = frmTelaTamanho.cmbTelaTamTileV.Value
+        Dim nmTileH As Single = frmTelaTamanho.nudTelaTamTileH.Value
+        Dim nmTileV As Single = frmTelaTamanho.nudTelaTamTileV.Value
         ' The sizes are read before Dispose. A default form instance reached after Dispose would
         ' be a new form with its initial values.
         frmTelaTamanho.Dispose()
         'dim novastrings: ler strings atuais, alterar dimensões
-        Dim novastr(CInt(CSng(NumTela(2)))), novastrBit14(CInt(CSng(NumTela(2)))) As String
+        Dim novastr(CInt(CSng(CamposTela(2)))), novastrBit14(CInt(CSng(CamposTela(2)))) As String
         Dim ptM, ptN
         ptM = 1 : ptN = 1
         For n = 0 To UBound(novastr) - 1
             ' Mid is 1-based, so ptM and ptN start at 1. For example, with H=20 each data row is
             ' 80 characters and each bit row is 20.
-            novastr(n) = Mid(lstTela.Items(cmbTelaNome.SelectedIndex), ptM, CSng(NumTela(1)) * 4)
-            ptM += CSng(NumTela(1)) * 4
-            novastrBit14(n) = Mid(lstTelaBit14.Items(cmbTelaNome.SelectedIndex), ptN, CSng(NumTela(1)))
-            ptN += CSng(NumTela(1))
+            novastr(n) = Mid(lstTela.Items(cmbTelaNome.SelectedIndex), ptM, CSng(CamposTela(1)) * 4)
+            ptM += CSng(CamposTela(1)) * 4
+            novastrBit14(n) = Mid(lstTelaBit14.Items(cmbTelaNome.SelectedIndex), ptN, CSng(CamposTela(1)))
+            ptN += CSng(CamposTela(1))
         Next
         'abaixo se X quadro maior q o atual
         For n = 0 To UBound(novastr) - 1
             ' Width is adjusted before height, so every old row already has the new width when
             ' rows are added or dropped. Example: going from 20 to 24 pads each data row by 16
             ' zeros and each bit row by 4.
-            If nmTileH > CSng(NumTela(1)) Then
-                novastr(n) = novastr(n) + StrDup(CInt((nmTileH - CSng(NumTela(1))) * 4), "0")
-                novastrBit14(n) = novastrBit14(n) + StrDup(CInt(nmTileH - CSng(NumTela(1))), "0")
+            If nmTileH > CSng(CamposTela(1)) Then
+                novastr(n) = novastr(n) + StrDup(CInt((nmTileH - CSng(CamposTela(1))) * 4), "0")
+                novastrBit14(n) = novastrBit14(n) + StrDup(CInt(nmTileH - CSng(CamposTela(1))), "0")
             End If
-            If nmTileH < CSng(NumTela(1)) Then
+            If nmTileH < CSng(CamposTela(1)) Then
                 novastr(n) = Microsoft.VisualBasic.Left(novastr(n), nmTileH * 4)
                 novastrBit14(n) = Microsoft.VisualBasic.Left(novastrBit14(n), nmTileH)
             End If
         Next
-        If nmTileV > CSng(NumTela(2)) Then
+        If nmTileV > CSng(CamposTela(2)) Then
             ' ptM is reused here as the first new row index, which is the old V. Example: going
             ' from 12 to 14 rows fills rows 12 and 13 with zeros at the new width.
             ptM = UBound(novastr)
@@ -75,7 +75,7 @@ Partial Public Class frmPrincipal
                 novastrBit14(n) = StrDup(CInt(nmTileH), "0")
             Next
         End If
-        If nmTileV < CSng(NumTela(2)) Then
+        If nmTileV < CSng(CamposTela(2)) Then
             'mudar tamanho string
             ReDim Preserve novastr(nmTileV)
             ReDim Preserve novastrBit14(nmTileV)
@@ -89,7 +89,7 @@ Partial Public Class frmPrincipal
             novastringBN = novastringBN & novastrBit14(m)
         Next m
         ' The name is carried over unchanged from the old entry. Only H and V change.
-        novastring = novastring & ";" & nmTileH & ";" & nmTileV & ";" & NumTela(3)
+        novastring = novastring & ";" & nmTileH & ";" & nmTileV & ";" & CamposTela(3)
         lstTela.Items(cmbTelaNome.SelectedIndex) = novastring
         lstTelaBit14.Items(cmbTelaNome.SelectedIndex) = novastringBN
 
@@ -171,32 +171,33 @@ Partial Public Class frmPrincipal
         frmTelaTamanho.ShowDialog()
         If frmTelaTamanho.Tag = "X" Then frmTelaTamanho.Dispose() : Exit Sub
 
-        Dim nTileH As Integer = frmTelaTamanho.cmbTelaTamTileH.Value
-        Dim nTileV As Integer = frmTelaTamanho.cmbTelaTamTileV.Value
+        Dim nTileH As Integer = frmTelaTamanho.nudTelaTamTileH.Value
+        Dim nTileV As Integer = frmTelaTamanho.nudTelaTamTileV.Value
         frmTelaTamanho.Dispose()
         With cmbTelaNome
             .Enabled = True
-            Dim strNum As Object
+            Dim Numero As Object
             Dim lista As String
-            Dim num As String
+            Dim Prefixo As String
             lista = ";"
             For n = 0 To .Items.Count - 1
                 lista = lista & .Items(n) & ";"
             Next
             ' The counter starts at the item count and increases until prefix plus number is
-            ' absent. The list is ";"-delimited, so the candidate only counts as taken if a name
-            ' starts with it. Example: with "Tela1" and "Tela2" present, the result is "Tela3".
-            strNum = .Items.Count - 1
-            num = "521"
-            MensagemBusca(num)
+            ' absent. InStr searches the whole ";"-joined list, so the candidate counts as taken
+            ' if it appears anywhere in it, even inside another name. Example: with "Tela1" and
+            ' "Tela2" present, the result is "Tela3".
+            Numero = .Items.Count - 1
+            Prefixo = "521"
+            MensagemBusca(Prefixo)
             Do
-                strNum = strNum + 1
-            Loop Until InStr(lista, num & Trim(strNum)) = 0
+                Numero = Numero + 1
+            Loop Until InStr(lista, Prefixo & Trim(Numero)) = 0
             lstTelaBit14.Items.Add(StrDup(nTileH * nTileV, "0"))
             ' A new map is all zeros. Example: 20x12 gives 960 data characters and 240 bit
             ' characters.
-            lstTela.Items.Add(StrDup(nTileH * nTileV * 4, "0") & ";" & nTileH & ";" & nTileV & ";" & num & Trim(strNum))
-            .Items.Add(num & Trim(strNum))
+            lstTela.Items.Add(StrDup(nTileH * nTileV * 4, "0") & ";" & nTileH & ";" & nTileV & ";" & Prefixo & Trim(Numero))
+            .Items.Add(Prefixo & Trim(Numero))
             .SelectedIndex = .Items.Count - 1
             SpriteAtualizaBotoes(0)
             DesHabBotoes(12)
@@ -271,9 +272,9 @@ Partial Public Class frmPrincipal
 
     Private Sub btnTelaParmIntycolorOffsetTxt_KeyPress(sender As Object, e As KeyPressEventArgs) Handles btnTelaParmIntycolorOffsetTxt.KeyPress
         ' Only digits and control keys such as Backspace get through. Any other key is replaced by
-        ' ChrW(0) and dropped.
+        ' vbNullChar and dropped.
         If Char.IsControl(e.KeyChar) = False AndAlso Char.IsNumber(e.KeyChar) = False Then
-            e.KeyChar = ChrW(0)
+            e.KeyChar = vbNullChar
         End If
     End Sub
 
@@ -349,31 +350,31 @@ Partial Public Class frmPrincipal
         If Trim(btnTelaSalvarTodos.Tag) <> "" Then
             'remover último ";"
             btnTelaSalvarTodos.Tag = Microsoft.VisualBasic.Left(btnTelaSalvarTodos.Tag, Len(btnTelaSalvarTodos.Tag) - 1)
-            msgErro = Replace(btnTelaSalvarTodos.Tag, ";", Chr(13) & Chr(10))
+            msgErro = Replace(btnTelaSalvarTodos.Tag, ";", vbCrLf)
             mensagem = "542"
             MensagemBusca(mensagem)
-            MsgBox(mensagem & Chr(13) & msgErro, vbInformation, "")
+            MsgBox(mensagem & vbCr & msgErro, vbInformation, "")
             btnTelaSalvarTodos.Tag = ""
         End If
     End Sub
 
     Private Sub btnTelaVScroll1_Click(sender As Object, e As EventArgs) Handles btnTelaVScroll1.Click
         ' Example: a value of 30 goes to 24, 24 goes to 12, and 5 goes to 0.
-        Dim resto As Integer = picTelaVScroll.Value
-        resto = (resto \ 12) * 12             'gerar múltiplo de 12 para alinhar figura com grid
-        If resto = picTelaVScroll.Value Then resto = resto - 12
-        If resto < 0 Then resto = 0
-        picTelaVScroll.Value = resto
+        Dim Scroll As Integer = picTelaVScroll.Value
+        Scroll = (Scroll \ 12) * 12             'gerar múltiplo de 12 para alinhar figura com grid
+        If Scroll = picTelaVScroll.Value Then Scroll = Scroll - 12
+        If Scroll < 0 Then Scroll = 0
+        picTelaVScroll.Value = Scroll
     End Sub
 
     Private Sub btnTelaVScroll2_Click(sender As Object, e As EventArgs) Handles btnTelaVScroll2.Click
         ' Example: a value of 30 goes to 36. If the next multiple passes Maximum it steps back 12,
         ' so with value 38 and Maximum 40 the result is 36.
-        Dim resto As Integer = picTelaVScroll.Value
-        resto = ((resto \ 12) + 1) * 12             'gerar múltiplo de 12 para alinhar figura com grid
-        If resto = picTelaVScroll.Value Then resto = resto + 12
-        If resto > picTelaVScroll.Maximum Then resto = resto - 12
-        picTelaVScroll.Value = resto
+        Dim Scroll As Integer = picTelaVScroll.Value
+        Scroll = ((Scroll \ 12) + 1) * 12             'gerar múltiplo de 12 para alinhar figura com grid
+        If Scroll = picTelaVScroll.Value Then Scroll = Scroll + 12
+        If Scroll > picTelaVScroll.Maximum Then Scroll = Scroll - 12
+        picTelaVScroll.Value = Scroll
     End Sub
 
     Private Sub cmbBin2RomSoft_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbBin2RomSoft.SelectedIndexChanged
@@ -507,7 +508,7 @@ Partial Public Class frmPrincipal
 TrataErro:
         Dim mensagem As Object = "547"
         MensagemBusca(mensagem)
-        MsgBox(mensagem & Chr(13) & CaminhoLib & "\docs_IntyBASIC-EN.txt", vbCritical, "Erro")
+        MsgBox(mensagem & vbCr & CaminhoLib & "\docs_IntyBASIC-EN.txt", vbCritical, "Erro")
 
     End Sub
 End Class

@@ -84,12 +84,6 @@ Partial Public Class frmPrincipal
     ' Transição de guias
     Dim PreviousTab As TabPage
 
-    ''' <summary>
-    ''' Both tab fields are Nothing when the form is created, because nothing in this class assigns
-    ''' them. Code that reads or compares them on the first tab change must allow for Nothing.
-    ''' Unlike the controls above, they are not WithEvents, so no Handles clause can bind to their
-    ''' events.
-    ''' </summary>
     Dim CurrentTab As TabPage
 
 End Class
