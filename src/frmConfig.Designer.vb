@@ -73,7 +73,7 @@ Partial Class frmConfig
         Me.rdbIdioma0 = New System.Windows.Forms.RadioButton()
         Me.tabConfig = New System.Windows.Forms.TabControl()
         Me.tabConfigCores = New System.Windows.Forms.TabPage()
-        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.grpCoresDark = New System.Windows.Forms.GroupBox()
         Me.picCorB6 = New System.Windows.Forms.PictureBox()
         Me.btnCorB6 = New System.Windows.Forms.Button()
         Me.btnCorB1 = New System.Windows.Forms.Button()
@@ -103,7 +103,7 @@ Partial Class frmConfig
         Me.picCorA4 = New System.Windows.Forms.PictureBox()
         Me.picCorA3 = New System.Windows.Forms.PictureBox()
         Me.btnCorA4 = New System.Windows.Forms.Button()
-        Me.ColorDialog1 = New System.Windows.Forms.ColorDialog()
+        Me.dlgCores = New System.Windows.Forms.ColorDialog()
         Me.menBotoesConfig.SuspendLayout()
         Me.tabConfigJzintv.SuspendLayout()
         Me.grpJzIntvPaleta.SuspendLayout()
@@ -115,7 +115,7 @@ Partial Class frmConfig
         Me.grpIdioma.SuspendLayout()
         Me.tabConfig.SuspendLayout()
         Me.tabConfigCores.SuspendLayout()
-        Me.GroupBox1.SuspendLayout()
+        Me.grpCoresDark.SuspendLayout()
         CType(Me.picCorB6, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picCorB1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picCorB5, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -705,7 +705,7 @@ Partial Class frmConfig
         '
         Me.tabConfigCores.BackColor = System.Drawing.Color.Transparent
         Me.tabConfigCores.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.tabConfigCores.Controls.Add(Me.GroupBox1)
+        Me.tabConfigCores.Controls.Add(Me.grpCoresDark)
         Me.tabConfigCores.Controls.Add(Me.grpCoresLight)
         Me.tabConfigCores.Location = New System.Drawing.Point(4, 28)
         Me.tabConfigCores.Name = "tabConfigCores"
@@ -714,28 +714,28 @@ Partial Class frmConfig
         Me.tabConfigCores.TabIndex = 3
         Me.tabConfigCores.Text = " Cores "
         '
-        'GroupBox1
+        'grpCoresDark
         '
-        Me.GroupBox1.Controls.Add(Me.picCorB6)
-        Me.GroupBox1.Controls.Add(Me.btnCorB6)
-        Me.GroupBox1.Controls.Add(Me.btnCorB1)
-        Me.GroupBox1.Controls.Add(Me.rdbCor2)
-        Me.GroupBox1.Controls.Add(Me.btnCorB0)
-        Me.GroupBox1.Controls.Add(Me.picCorB1)
-        Me.GroupBox1.Controls.Add(Me.btnCorB2)
-        Me.GroupBox1.Controls.Add(Me.picCorB5)
-        Me.GroupBox1.Controls.Add(Me.picCorB2)
-        Me.GroupBox1.Controls.Add(Me.btnCorB5)
-        Me.GroupBox1.Controls.Add(Me.btnCorB3)
-        Me.GroupBox1.Controls.Add(Me.picCorB4)
-        Me.GroupBox1.Controls.Add(Me.picCorB3)
-        Me.GroupBox1.Controls.Add(Me.btnCorB4)
-        Me.GroupBox1.Font = New System.Drawing.Font("Courier New", 9.0!, System.Drawing.FontStyle.Bold)
-        Me.GroupBox1.Location = New System.Drawing.Point(296, 16)
-        Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(248, 272)
-        Me.GroupBox1.TabIndex = 1
-        Me.GroupBox1.TabStop = False
+        Me.grpCoresDark.Controls.Add(Me.picCorB6)
+        Me.grpCoresDark.Controls.Add(Me.btnCorB6)
+        Me.grpCoresDark.Controls.Add(Me.btnCorB1)
+        Me.grpCoresDark.Controls.Add(Me.rdbCor2)
+        Me.grpCoresDark.Controls.Add(Me.btnCorB0)
+        Me.grpCoresDark.Controls.Add(Me.picCorB1)
+        Me.grpCoresDark.Controls.Add(Me.btnCorB2)
+        Me.grpCoresDark.Controls.Add(Me.picCorB5)
+        Me.grpCoresDark.Controls.Add(Me.picCorB2)
+        Me.grpCoresDark.Controls.Add(Me.btnCorB5)
+        Me.grpCoresDark.Controls.Add(Me.btnCorB3)
+        Me.grpCoresDark.Controls.Add(Me.picCorB4)
+        Me.grpCoresDark.Controls.Add(Me.picCorB3)
+        Me.grpCoresDark.Controls.Add(Me.btnCorB4)
+        Me.grpCoresDark.Font = New System.Drawing.Font("Courier New", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.grpCoresDark.Location = New System.Drawing.Point(296, 16)
+        Me.grpCoresDark.Name = "grpCoresDark"
+        Me.grpCoresDark.Size = New System.Drawing.Size(248, 272)
+        Me.grpCoresDark.TabIndex = 1
+        Me.grpCoresDark.TabStop = False
         '
         'picCorB6
         '
@@ -1126,8 +1126,8 @@ Partial Class frmConfig
         Me.grpIdioma.PerformLayout()
         Me.tabConfig.ResumeLayout(False)
         Me.tabConfigCores.ResumeLayout(False)
-        Me.GroupBox1.ResumeLayout(False)
-        Me.GroupBox1.PerformLayout()
+        Me.grpCoresDark.ResumeLayout(False)
+        Me.grpCoresDark.PerformLayout()
         CType(Me.picCorB6, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picCorB1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picCorB5, System.ComponentModel.ISupportInitialize).EndInit()
@@ -1183,7 +1183,7 @@ Partial Class frmConfig
     Friend WithEvents rdbIdioma0 As System.Windows.Forms.RadioButton
     Friend WithEvents tabConfig As System.Windows.Forms.TabControl
     Friend WithEvents tabConfigCores As System.Windows.Forms.TabPage
-    Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
+    Friend WithEvents dlgCores As System.Windows.Forms.ColorDialog
     Friend WithEvents btnCorA1 As System.Windows.Forms.Button
     Friend WithEvents picCorA1 As System.Windows.Forms.PictureBox
     Friend WithEvents picCorA5 As System.Windows.Forms.PictureBox
@@ -1198,7 +1198,7 @@ Partial Class frmConfig
     Friend WithEvents rdbCor2 As System.Windows.Forms.RadioButton
     Friend WithEvents rdbCor1 As System.Windows.Forms.RadioButton
     Friend WithEvents grpCoresLight As System.Windows.Forms.GroupBox
-    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents grpCoresDark As System.Windows.Forms.GroupBox
     Friend WithEvents btnCorB1 As System.Windows.Forms.Button
     Friend WithEvents btnCorB0 As System.Windows.Forms.Button
     Friend WithEvents picCorB1 As System.Windows.Forms.PictureBox

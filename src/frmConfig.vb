@@ -4,14 +4,8 @@ Public Class frmConfig
     ''' Returns an opaque colour (alpha forced to 255) from the dialog, or Color.Empty when the
     ''' dialog is not confirmed.
     ''' </summary>
-    Private Function EscolheCor(ByRef Cor As String)
-        Dim dlgCores As ColorDialog = ColorDialog1
-        Dim objResponse As Object
-
-        objResponse = dlgCores.ShowDialog
-        ' GetHashCode of the boxed DialogResult is its underlying enum value, so this compares the
-        ' result with OK.
-        If objResponse.GetHashCode = System.Windows.Forms.DialogResult.OK Then
+    Private Function EscolheCor()
+        If dlgCores.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             Return Color.FromArgb(255, dlgCores.Color.R, dlgCores.Color.G, dlgCores.Color.B)
         Else
             Return Color.Empty
@@ -123,7 +117,7 @@ Public Class frmConfig
     End Sub
 
     Private Sub btnCorA1_Click(sender As Object, e As EventArgs) Handles btnCorA1.Click
-        Dim Cor As Object = EscolheCor(Cor)
+        Dim Cor As Object = EscolheCor()
 
         ' Color.Empty means the dialog was cancelled, and the current colour is kept. A chosen
         ' colour always has alpha 255, so it never equals Empty.
@@ -132,35 +126,35 @@ Public Class frmConfig
         End If
     End Sub
     Private Sub btnCorA2_Click(sender As Object, e As EventArgs) Handles btnCorA2.Click
-        Dim Cor As Object = EscolheCor(Cor)
+        Dim Cor As Object = EscolheCor()
 
         If Cor <> Color.Empty Then
             picCorA2.BackColor = Cor
         End If
     End Sub
     Private Sub btnCorA3_Click(sender As Object, e As EventArgs) Handles btnCorA3.Click
-        Dim Cor As Object = EscolheCor(Cor)
+        Dim Cor As Object = EscolheCor()
 
         If Cor <> Color.Empty Then
             picCorA3.BackColor = Cor
         End If
     End Sub
     Private Sub btnCorA4_Click(sender As Object, e As EventArgs) Handles btnCorA4.Click
-        Dim Cor As Object = EscolheCor(Cor)
+        Dim Cor As Object = EscolheCor()
 
         If Cor <> Color.Empty Then
             picCorA4.BackColor = Cor
         End If
     End Sub
     Private Sub btnCorA5_Click(sender As Object, e As EventArgs) Handles btnCorA5.Click
-        Dim Cor As Object = EscolheCor(Cor)
+        Dim Cor As Object = EscolheCor()
 
         If Cor <> Color.Empty Then
             picCorA5.BackColor = Cor
         End If
     End Sub
     Private Sub btnCorA6_Click(sender As Object, e As EventArgs) Handles btnCorA6.Click
-        Dim Cor As Object = EscolheCor(Cor)
+        Dim Cor As Object = EscolheCor()
 
         If Cor <> Color.Empty Then
             picCorA6.BackColor = Cor
@@ -179,42 +173,42 @@ Public Class frmConfig
     End Sub
 
     Private Sub btnCorB1_Click(sender As Object, e As EventArgs) Handles btnCorB1.Click
-        Dim Cor As Object = EscolheCor(Cor)
+        Dim Cor As Object = EscolheCor()
 
         If Cor <> Color.Empty Then
             picCorB1.BackColor = Cor
         End If
     End Sub
     Private Sub btnCorB2_Click(sender As Object, e As EventArgs) Handles btnCorB2.Click
-        Dim Cor As Object = EscolheCor(Cor)
+        Dim Cor As Object = EscolheCor()
 
         If Cor <> Color.Empty Then
             picCorB2.BackColor = Cor
         End If
     End Sub
     Private Sub btnCorB3_Click(sender As Object, e As EventArgs) Handles btnCorB3.Click
-        Dim Cor As Object = EscolheCor(Cor)
+        Dim Cor As Object = EscolheCor()
 
         If Cor <> Color.Empty Then
             picCorB3.BackColor = Cor
         End If
     End Sub
     Private Sub btnCorB4_Click(sender As Object, e As EventArgs) Handles btnCorB4.Click
-        Dim Cor As Object = EscolheCor(Cor)
+        Dim Cor As Object = EscolheCor()
 
         If Cor <> Color.Empty Then
             picCorB4.BackColor = Cor
         End If
     End Sub
     Private Sub btnCorB5_Click(sender As Object, e As EventArgs) Handles btnCorB5.Click
-        Dim Cor As Object = EscolheCor(Cor)
+        Dim Cor As Object = EscolheCor()
 
         If Cor <> Color.Empty Then
             picCorB5.BackColor = Cor
         End If
     End Sub
     Private Sub btnCorB6_Click(sender As Object, e As EventArgs) Handles btnCorB6.Click
-        Dim Cor As Object = EscolheCor(Cor)
+        Dim Cor As Object = EscolheCor()
 
         If Cor <> Color.Empty Then
             picCorB6.BackColor = Cor
@@ -226,9 +220,8 @@ Public Class frmConfig
     ''' </summary>
     Private Sub btnJzIntvPaleta3_Click(sender As Object, e As EventArgs) Handles btnJzIntvPaleta3.Click
         Dim arrMsg(1) As String
-        Dim fDlg As OpenFileDialog = frmPrincipal.dlgOpenFile
 
-        With fDlg
+        With frmPrincipal.dlgOpenFile
             .Multiselect = False
             .InitialDirectory = CaminhoAppData
             arrMsg(0) = "565" : MensagemBusca(arrMsg(0))

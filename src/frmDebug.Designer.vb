@@ -60,7 +60,7 @@ Partial Class frmDebug
         Me.btnDebugSticGramText = New System.Windows.Forms.Button()
         Me.btnDebugSticGramShot = New System.Windows.Forms.Button()
         Me.chkDebugSticHaltIntrm = New System.Windows.Forms.CheckBox()
-        Me.chkDebugSticHaltBusqr = New System.Windows.Forms.CheckBox()
+        Me.chkDebugSticHaltBusrq = New System.Windows.Forms.CheckBox()
         Me.btnDebugSticNonInterrupt = New System.Windows.Forms.Button()
         Me.chkDebugSticHaltBlanks = New System.Windows.Forms.CheckBox()
         Me.chkDebugSticFifoLoads = New System.Windows.Forms.CheckBox()
@@ -483,15 +483,15 @@ Partial Class frmDebug
         Me.chkDebugSticHaltIntrm.Text = "Halt on Dropped INTRM"
         Me.chkDebugSticHaltIntrm.UseVisualStyleBackColor = True
         '
-        'chkDebugSticHaltBusqr
+        'chkDebugSticHaltBusrq
         '
-        Me.chkDebugSticHaltBusqr.AutoSize = True
-        Me.chkDebugSticHaltBusqr.Location = New System.Drawing.Point(192, 104)
-        Me.chkDebugSticHaltBusqr.Name = "chkDebugSticHaltBusqr"
-        Me.chkDebugSticHaltBusqr.Size = New System.Drawing.Size(173, 19)
-        Me.chkDebugSticHaltBusqr.TabIndex = 4
-        Me.chkDebugSticHaltBusqr.Text = "Halt on Dropped BUSRQ"
-        Me.chkDebugSticHaltBusqr.UseVisualStyleBackColor = True
+        Me.chkDebugSticHaltBusrq.AutoSize = True
+        Me.chkDebugSticHaltBusrq.Location = New System.Drawing.Point(192, 104)
+        Me.chkDebugSticHaltBusrq.Name = "chkDebugSticHaltBusrq"
+        Me.chkDebugSticHaltBusrq.Size = New System.Drawing.Size(173, 19)
+        Me.chkDebugSticHaltBusrq.TabIndex = 4
+        Me.chkDebugSticHaltBusrq.Text = "Halt on Dropped BUSRQ"
+        Me.chkDebugSticHaltBusrq.UseVisualStyleBackColor = True
         '
         'btnDebugSticNonInterrupt
         '
@@ -611,7 +611,7 @@ Partial Class frmDebug
         Me.tabDebugCommandStic.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.tabDebugCommandStic.Controls.Add(Me.chkDebugSticHaltIntrm)
         Me.tabDebugCommandStic.Controls.Add(Me.chkDebugSticDropWrite)
-        Me.tabDebugCommandStic.Controls.Add(Me.chkDebugSticHaltBusqr)
+        Me.tabDebugCommandStic.Controls.Add(Me.chkDebugSticHaltBusrq)
         Me.tabDebugCommandStic.Controls.Add(Me.chkDebugSticDropRead)
         Me.tabDebugCommandStic.Controls.Add(Me.btnDebugSticNonInterrupt)
         Me.tabDebugCommandStic.Controls.Add(Me.chkDebugSticFifoLoads)
@@ -949,7 +949,7 @@ Partial Class frmDebug
     Friend WithEvents tabDebugListsGram As System.Windows.Forms.TabPage
     Friend WithEvents txtDebugGram As System.Windows.Forms.TextBox
     Friend WithEvents btnDebugSticNonInterrupt As System.Windows.Forms.Button
-    Friend WithEvents chkDebugSticHaltBusqr As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDebugSticHaltBusrq As System.Windows.Forms.CheckBox
     Friend WithEvents chkDebugSticHaltIntrm As System.Windows.Forms.CheckBox
     Friend WithEvents tabDebugCommand As System.Windows.Forms.TabControl
     Friend WithEvents tabDebugCommandRun As System.Windows.Forms.TabPage

@@ -400,7 +400,7 @@ Public Class frmDebug
 
     End Sub
 
-    Private Sub chkDebugSticHaltBusqr_CheckStateChanged(sender As System.Object, e As System.EventArgs) Handles chkDebugSticHaltBusqr.CheckStateChanged
+    Private Sub chkDebugSticHaltBusrq_CheckStateChanged(sender As System.Object, e As System.EventArgs) Handles chkDebugSticHaltBusrq.CheckStateChanged
 
         DebugEnviarComando("bb", 0)
 
@@ -606,9 +606,8 @@ Public Class frmDebug
             End If
             If Opcao = "gt" Then
                 If Val(Parms(0)) > 64 Then Parms(0) = 0
-                ' SWP_SHOWWINDOW is &H40, which is 64. A second value above 64 becomes 64, and a
-                ' first value above 64 becomes 0.
-                If Val(Parms(1)) > 64 Then Parms(1) = SWP_SHOWWINDOW
+                ' A second value above 64 becomes 64, and a first value above 64 becomes 0.
+                If Val(Parms(1)) > 64 Then Parms(1) = "64"
             End If
             ' Val gives 0 for empty or non-numeric text, so "!" then asks for 40.
             If Opcao = "!" And Val(Parms(0)) = 0 Then Parms(0) = "40"

@@ -67,7 +67,7 @@ Public Class frmNomeArquivo
                     TextoMB(1) = "513" : Call MensagemBusca(TextoMB(1))
                     TextoMB(2) = "514" : Call MensagemBusca(TextoMB(2))
 
-                    If MsgBox(TextoMB(0) & Chr(13) & TextoMB(1), vbQuestion + vbYesNo, TextoMB(2)) = vbNo Then Exit Sub
+                    If MsgBox(TextoMB(0) & vbCr & TextoMB(1), vbQuestion + vbYesNo, TextoMB(2)) = vbNo Then Exit Sub
 
                 End If
 
@@ -91,7 +91,7 @@ Public Class frmNomeArquivo
 
         Dim Proibidos As String = "\/:*?<>|"
 
-        If InStr(Proibidos, e.KeyChar) > 0 Or e.KeyChar = Chr(34) Then e.KeyChar = Chr(0)
+        If InStr(Proibidos, e.KeyChar) > 0 Or e.KeyChar = Chr(34) Then e.KeyChar = vbNullChar
 
     End Sub
 

@@ -19,11 +19,11 @@ Partial Public Class frmPrincipal
         With frmTelaTamanho
             ' ShowDialog throws on a form that is already visible, so the dialog is hidden first.
             .Hide()
-            .cmbTelaTamTileH.Tag = "1"
-            .cmbTelaTamTileV.Tag = "1"
+            .nudTelaTamTileH.Tag = "1"
+            .nudTelaTamTileV.Tag = "1"
             NumTela = Split(lstTela.Items(cmbTelaNome.SelectedIndex), ";")
-            .cmbTelaTamTileH.Value = CSng(NumTela(1))
-            .cmbTelaTamTileV.Value = CSng(NumTela(2))
+            .nudTelaTamTileH.Value = CSng(NumTela(1))
+            .nudTelaTamTileV.Value = CSng(NumTela(2))
             .ShowDialog()
         End With
 
@@ -33,8 +33,8 @@ Partial Public Class frmPrincipal
             Exit Sub
         End If
 
-        Dim nmTileH As Single = frmTelaTamanho.cmbTelaTamTileH.Value
-        Dim nmTileV As Single = frmTelaTamanho.cmbTelaTamTileV.Value
+        Dim nmTileH As Single = frmTelaTamanho.nudTelaTamTileH.Value
+        Dim nmTileV As Single = frmTelaTamanho.nudTelaTamTileV.Value
         ' The sizes are read before Dispose. A default form instance reached after Dispose would
         ' be a new form with its initial values.
         frmTelaTamanho.Dispose()
@@ -171,8 +171,8 @@ Partial Public Class frmPrincipal
         frmTelaTamanho.ShowDialog()
         If frmTelaTamanho.Tag = "X" Then frmTelaTamanho.Dispose() : Exit Sub
 
-        Dim nTileH As Integer = frmTelaTamanho.cmbTelaTamTileH.Value
-        Dim nTileV As Integer = frmTelaTamanho.cmbTelaTamTileV.Value
+        Dim nTileH As Integer = frmTelaTamanho.nudTelaTamTileH.Value
+        Dim nTileV As Integer = frmTelaTamanho.nudTelaTamTileV.Value
         frmTelaTamanho.Dispose()
         With cmbTelaNome
             .Enabled = True

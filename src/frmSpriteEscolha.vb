@@ -36,15 +36,15 @@ Public Class frmSpriteEscolha
             Dim vetCorHead() As String = Split("0;0", ";")
             Dim vetCorDados() As String = Split(picSpriteEscolhaIcones.Tag, ";")
             Dim AuxCor As Integer = picSpriteEscolhaCor.Tag
-            Dim NombreCorPalette
-            Dim NCorBrush
-            Dim NCorPen
+            Dim NomeCor
+            Dim Pincel
+            Dim CorSprite
             Dim ValProc As Integer
             Dim i As Integer
             Dim AuxLinha As String
 
             'define a cor
-            DefineCor(AuxCor, NombreCorPalette, NCorBrush, NCorPen)
+            DefineCor(AuxCor, NomeCor, Pincel, CorSprite)
 
             'monta as linhas de cor
             ValProc = CInt(vetCorDados(2))
@@ -77,7 +77,7 @@ Public Class frmSpriteEscolha
             If chkSpriteYFlipX.Checked = True Then AuxLinha = AuxLinha & " +FLIPX"
             If chkSpriteYFlipY.Checked = True Then AuxLinha = AuxLinha & " +FLIPY"
 
-            AuxLinha = AuxLinha & ", SPR" & Format(ValProc, "00") & NombreCorPalette
+            AuxLinha = AuxLinha & ", SPR" & Format(ValProc, "00") & NomeCor
 
             If chkSpriteOutrosStack.Checked = True Then AuxLinha = AuxLinha & " +CS_ADVANCE"
 

@@ -27,12 +27,12 @@ Partial Class frmTelaTamanho
         Me.btnTelaTamanhoOk = New System.Windows.Forms.ToolStripButton()
         Me.btnTelaTamanhoCancela = New System.Windows.Forms.ToolStripButton()
         Me.lblTelaTamTileH = New System.Windows.Forms.Label()
-        Me.cmbTelaTamTileH = New System.Windows.Forms.NumericUpDown()
+        Me.nudTelaTamTileH = New System.Windows.Forms.NumericUpDown()
         Me.lblTelaTamTileV = New System.Windows.Forms.Label()
-        Me.cmbTelaTamTileV = New System.Windows.Forms.NumericUpDown()
+        Me.nudTelaTamTileV = New System.Windows.Forms.NumericUpDown()
         Me.menTelaTamanho.SuspendLayout()
-        CType(Me.cmbTelaTamTileH, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.cmbTelaTamTileV, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudTelaTamTileH, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudTelaTamTileV, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'menTelaTamanho
@@ -76,15 +76,15 @@ Partial Class frmTelaTamanho
         Me.lblTelaTamTileH.TabIndex = 1
         Me.lblTelaTamTileH.Text = "Largura (tiles)"
         '
-        'cmbTelaTamTileH
+        'nudTelaTamTileH
         '
-        Me.cmbTelaTamTileH.Location = New System.Drawing.Point(184, 46)
-        Me.cmbTelaTamTileH.Maximum = New Decimal(New Integer() {255, 0, 0, 0})
-        Me.cmbTelaTamTileH.Minimum = New Decimal(New Integer() {17, 0, 0, 0})
-        Me.cmbTelaTamTileH.Name = "cmbTelaTamTileH"
-        Me.cmbTelaTamTileH.Size = New System.Drawing.Size(56, 21)
-        Me.cmbTelaTamTileH.TabIndex = 2
-        Me.cmbTelaTamTileH.Value = New Decimal(New Integer() {20, 0, 0, 0})
+        Me.nudTelaTamTileH.Location = New System.Drawing.Point(184, 46)
+        Me.nudTelaTamTileH.Maximum = New Decimal(New Integer() {255, 0, 0, 0})
+        Me.nudTelaTamTileH.Minimum = New Decimal(New Integer() {17, 0, 0, 0})
+        Me.nudTelaTamTileH.Name = "nudTelaTamTileH"
+        Me.nudTelaTamTileH.Size = New System.Drawing.Size(56, 21)
+        Me.nudTelaTamTileH.TabIndex = 2
+        Me.nudTelaTamTileH.Value = New Decimal(New Integer() {20, 0, 0, 0})
         '
         'lblTelaTamTileV
         '
@@ -95,24 +95,24 @@ Partial Class frmTelaTamanho
         Me.lblTelaTamTileV.TabIndex = 3
         Me.lblTelaTamTileV.Text = "Altura (tiles)"
         '
-        'cmbTelaTamTileV
+        'nudTelaTamTileV
         '
-        Me.cmbTelaTamTileV.Location = New System.Drawing.Point(184, 78)
-        Me.cmbTelaTamTileV.Maximum = New Decimal(New Integer() {255, 0, 0, 0})
-        Me.cmbTelaTamTileV.Minimum = New Decimal(New Integer() {9, 0, 0, 0})
-        Me.cmbTelaTamTileV.Name = "cmbTelaTamTileV"
-        Me.cmbTelaTamTileV.Size = New System.Drawing.Size(56, 21)
-        Me.cmbTelaTamTileV.TabIndex = 4
-        Me.cmbTelaTamTileV.Value = New Decimal(New Integer() {12, 0, 0, 0})
+        Me.nudTelaTamTileV.Location = New System.Drawing.Point(184, 78)
+        Me.nudTelaTamTileV.Maximum = New Decimal(New Integer() {255, 0, 0, 0})
+        Me.nudTelaTamTileV.Minimum = New Decimal(New Integer() {9, 0, 0, 0})
+        Me.nudTelaTamTileV.Name = "nudTelaTamTileV"
+        Me.nudTelaTamTileV.Size = New System.Drawing.Size(56, 21)
+        Me.nudTelaTamTileV.TabIndex = 4
+        Me.nudTelaTamTileV.Value = New Decimal(New Integer() {12, 0, 0, 0})
         '
         'frmTelaTamanho
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(264, 120)
-        Me.Controls.Add(Me.cmbTelaTamTileV)
+        Me.Controls.Add(Me.nudTelaTamTileV)
         Me.Controls.Add(Me.lblTelaTamTileV)
-        Me.Controls.Add(Me.cmbTelaTamTileH)
+        Me.Controls.Add(Me.nudTelaTamTileH)
         Me.Controls.Add(Me.lblTelaTamTileH)
         Me.Controls.Add(Me.menTelaTamanho)
         Me.Font = New System.Drawing.Font("Courier New", 9.0!)
@@ -126,8 +126,8 @@ Partial Class frmTelaTamanho
         Me.Text = "IntelliTool - Tamanho da Tela"
         Me.menTelaTamanho.ResumeLayout(False)
         Me.menTelaTamanho.PerformLayout()
-        CType(Me.cmbTelaTamTileH, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.cmbTelaTamTileV, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudTelaTamTileH, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudTelaTamTileV, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -136,7 +136,7 @@ Partial Class frmTelaTamanho
     Friend WithEvents btnTelaTamanhoOk As System.Windows.Forms.ToolStripButton
     Friend WithEvents btnTelaTamanhoCancela As System.Windows.Forms.ToolStripButton
     Friend WithEvents lblTelaTamTileH As System.Windows.Forms.Label
-    Friend WithEvents cmbTelaTamTileH As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudTelaTamTileH As System.Windows.Forms.NumericUpDown
     Friend WithEvents lblTelaTamTileV As System.Windows.Forms.Label
-    Friend WithEvents cmbTelaTamTileV As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudTelaTamTileV As System.Windows.Forms.NumericUpDown
 End Class

@@ -68,8 +68,8 @@ Public Class Sprites
     Private Shared Function Tamanho(H As Integer, V As Integer) As Action(Of Form)
         Return Sub(d)
                    With CType(d, frmTelaTamanho)
-                       .cmbTelaTamTileH.Value = H
-                       .cmbTelaTamTileV.Value = V
+                       .nudTelaTamTileH.Value = H
+                       .nudTelaTamTileV.Value = V
                        .btnTelaTamanhoOk.PerformClick()
                    End With
                End Sub
