@@ -261,7 +261,7 @@ Partial Module modPrincipal
     ''' <summary>
     ''' DoubleClick of the sprite icons: opens the clicked sprite (SpriteIconeClicou_DoubleClick).
     ''' </summary>
-    Public Sub LimpaIcone(sender As Object, e As EventArgs)
+    Public Sub SpriteIcone_DoubleClick(sender As Object, e As EventArgs)
         SpriteIconeClicou_DoubleClick(sender, TryCast(e, MouseEventArgs))
     End Sub
 

@@ -47,7 +47,7 @@ Partial Module modPrincipal
             ' bitmap, and the page's AutoScroll handles overflow.
             .SizeMode = PictureBoxSizeMode.Normal
             AddHandler .MouseDown, AddressOf SpriteIconeClicou_MouseDown
-            AddHandler .DoubleClick, AddressOf LimpaIcone
+            AddHandler .DoubleClick, AddressOf SpriteIcone_DoubleClick
         End With
 
     End Sub
